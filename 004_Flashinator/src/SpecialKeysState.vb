@@ -1,0 +1,10 @@
+''' <summary>
+''' AllowAllKeys is 0, so an unassigned mode allows every key.
+''' </summary>
+Public Enum SpecialKeysState
+
+    AllowAllKeys
+    FileNameKeysOnly
+    FluidNames
+
+End Enum

@@ -1,0 +1,9 @@
+Imports System.Management
+
+
+''' <summary>
+''' Declares no members, so instances carry no state or behavior.
+''' </summary>
+Public Class NICEnableDisable
+
+End Class

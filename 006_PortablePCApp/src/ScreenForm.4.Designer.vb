@@ -1,0 +1,56 @@
+Partial Class ScreenForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LineShape116 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape117 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape118 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape119 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape120 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape121 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape122 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents Log_TabPage_Setup As System.Windows.Forms.TabPage
+    Friend WithEvents Log_TabPage_SelectData As System.Windows.Forms.TabPage
+    Friend WithEvents tchk_Log_MaxLines As TouchCheck
+    Friend WithEvents tcmbo_DataLog_TimeType As TouchCombo
+    Friend WithEvents ShapeContainer26 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape123 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents tcmbo_DataLog_FlowParam As TouchCombo
+    Friend WithEvents tcmbo_DataLog_UserParam3 As TouchCombo
+    Friend WithEvents tcmbo_DataLog_UserParam2 As TouchCombo
+    Friend WithEvents tcmbo_DataLog_UserParam1 As TouchCombo
+    Friend WithEvents LineShape126 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape125 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape124 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents ShapeContainer31 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape128 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape127 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents tcmbo_Log_Status As TouchCombo
+    Friend WithEvents tnud_FlowLimits_Sub As TouchControlUpDown
+    Friend WithEvents Adv_TabPage2_DateTime As System.Windows.Forms.TabPage
+    Friend WithEvents lbl_Time_DateString As System.Windows.Forms.Label
+    Friend WithEvents MonthCalendar1 As System.Windows.Forms.MonthCalendar
+    Friend WithEvents tcmbo_Time_Day As TouchControlUpDown
+    Friend WithEvents tcmbo_Time_Month As TouchControlUpDown
+    Friend WithEvents tcmbo_Time_Year As TouchControlUpDown
+    Friend WithEvents tcmbo_Time_Second As TouchControlUpDown
+    Friend WithEvents tcmbo_Time_Minute As TouchControlUpDown
+    Friend WithEvents tcmbo_Time_Hour As TouchControlUpDown
+    Friend WithEvents tchk_Time_24Hr As TouchCheck
+    Friend WithEvents ShapeContainer32 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape129 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents tnud_Outlier_TTTimeWindow As TouchControlUpDown
+    Friend WithEvents ShapeContainer30 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents tcmbo_Security As TouchCombo
+    Friend WithEvents cbtn_Security_Unlock As CButtonLib.CButton
+    Friend WithEvents cbtn_Security_ChangePassword As CButtonLib.CButton
+    Friend WithEvents Cal_TabPage2_Factory As System.Windows.Forms.TabPage
+    Friend WithEvents dgv_Alerts As System.Windows.Forms.DataGridView
+    Friend WithEvents cbtn_Total_Reset_All As CButtonLib.CButton
+    Friend WithEvents tchk_totalreset_unlock As TouchCheck
+    Friend WithEvents tcmbo_Log_Rate As TouchCombo
+    Friend WithEvents timer_Time_Syncer As System.Windows.Forms.Timer
+    Friend WithEvents cbtn_Time_SetSystem As CButtonLib.CButton
+    Friend WithEvents cbtnSetForQuickBoot As CButtonLib.CButton
+    Friend WithEvents cbtn_RTDA_HI_GRAB As CButtonLib.CButton
+    Friend WithEvents cbtn_RTDB_LO_GRAB As CButtonLib.CButton
+End Class

@@ -1,0 +1,11 @@
+''' <summary>
+''' TypeFloat is one; zero names no type, so an unset field matches nothing.
+''' </summary>
+Public Enum SettingsDataType
+    TypeFloat = 1
+    TypeList
+    TypeString
+    TypeBoolean
+    TypeList2
+    TypeListML
+End Enum

@@ -1,0 +1,21 @@
+''' <summary>
+''' Values follow declaration order, so inserting a member renumbers every later one.
+''' </summary>
+Public Enum SettingsUnits_Entry
+    None = 0
+    Inches_mm
+    FPS_MPS
+    F_C
+    khz
+    TicksToSecs
+    picoSnanoS
+    nanoSmicroS
+    microSmilliS
+    milliFactor
+    Flow
+    FlowUserX100
+    PowerUserX100
+    Total
+    Seconds
+    uFt_um
+End Enum

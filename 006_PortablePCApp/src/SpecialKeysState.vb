@@ -1,0 +1,8 @@
+''' <summary>
+''' AllowAllKeys is zero, so an unset field restricts no keys.
+''' </summary>
+Public Enum SpecialKeysState
+    AllowAllKeys = 0
+    FileNameKeysOnly = 1
+    FluidNames = 2
+End Enum
