@@ -1,0 +1,6 @@
+#!/bin/bash
+# Setup: installs from Debian's packages what the parts need to build and run here (run as root).
+set -e
+export DEBIAN_FRONTEND=noninteractive
+apt-get update -qq
+apt-get install -y -qq mono-runtime libmono-system-windows-forms4.0-cil xvfb xauth > /dev/null
