@@ -4,3 +4,10 @@ set -e
 export DEBIAN_FRONTEND=noninteractive
 apt-get update -qq
 apt-get install -y -qq mono-runtime libmono-system-windows-forms4.0-cil xvfb xauth > /dev/null
+# Native stand-ins (stubs/), built into git-ignored folders; the builds copy them beside the
+# assemblies that load them. Modbus engine over libmodbus; board driver.
+apt-get install -y -qq gcc libc6-dev libmodbus-dev > /dev/null
+cd "$(dirname "$0")/.."
+mkdir -p stubs/mbusslave/build stubs/cgos/build
+gcc -shared -fPIC -O2 -o stubs/mbusslave/build/libmbusslave.net.so stubs/mbusslave/mbusslave.c -lmodbus
+gcc -shared -fPIC -O2 -o stubs/cgos/build/libCgos.so stubs/cgos/cgos.c
