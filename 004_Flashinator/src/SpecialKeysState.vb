@@ -6,5 +6,7 @@ Public Enum SpecialKeysState
     AllowAllKeys
     FileNameKeysOnly
     FluidNames
+    NumericsAllowedNumOnly = 3
+    HexAlpaAllowedHexOnly = 4
 
 End Enum

@@ -503,6 +503,17 @@ Partial Public Class CustomTabControl
         Me.UpdateStyles()
     End Sub
 
+    ''' <summary>
+    ''' The tabs share the control's width equally; GetTabRectangle stretches the first and the last
+    ''' to the edges.
+    ''' </summary>
+    Private Sub SetTabSize()
+        If _AutoStretch AndAlso TabCount > 0 Then
+            Dim TabSize As New Size(Me.Width \ TabCount, MyBase.ItemSize.Height)
+            If MyBase.ItemSize <> TabSize Then MyBase.ItemSize = TabSize
+        End If
+    End Sub
+
 #Region " Control Events"
 
     Private Sub CustomTabControl_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles Me.Layout

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports System.IO
 Imports System.ComponentModel
 
-Imports PortableFullSnapshotV1
+Imports PortablePCApp.PortableFullSnapshotV1
 Imports Microsoft.VisualBasic
 Imports System.Math
 
@@ -122,6 +122,37 @@ Public Class DataLogHandlerClass
     End Property
 
 #Region "Init"
+    ''' <summary>
+    ''' Sets up the parameter slots 0 to DataLogParams, the DataLog arrays (the write pointer can reach
+    ''' MaxFile65kSize), the line buffer the timer empties to disk, the timer and its writer.
+    ''' </summary>
+    Public Sub New(ByVal IsLiveDataLog As Boolean)
+        mIsLiveDataLog = IsLiveDataLog
+
+        ReDim IndexToParameter(DataLogParams)
+        ReDim DataArray(DataLogParams)
+        ReDim DataTyper(DataLogParams)
+        ReDim DataStringer(DataLogParams)
+        ReDim DataUnitsStringer(DataLogParams)
+        ReDim DataUnitsTyper(DataLogParams)
+        ReDim DataDecPlaces(DataLogParams)
+        ReDim DataIntPlaces(DataLogParams)
+        ReDim DataCharConversion(DataLogParams)
+
+        ReDim DataLog_Arrays_Time_double(MaxFile65kSize)
+        ReDim DataLog_Arrays_Flow(MaxFile65kSize)
+        ReDim DataLog_Arrays_User1(MaxFile65kSize)
+        ReDim DataLog_Arrays_User2(MaxFile65kSize)
+        ReDim DataLog_Arrays_User3(MaxFile65kSize)
+
+        ReDim LiveLog_WriteBuffer(99)
+        ReDim LiveLog_WriteCounter(99)
+
+        tmrControlLiveLogToDisk = New System.Windows.Forms.Timer
+        bwWriteLiveLogToDisk = New BackgroundWorker
+        bwWriteLiveLogToDisk.WorkerSupportsCancellation = True
+    End Sub
+
     Public Function getDataLogParams() As Integer
         getDataLogParams = DataLogParams
     End Function

@@ -9,6 +9,11 @@ Public Enum FlexDisplay_MeterCount
     One = 1
     Three = 3
     Four = 4
+
+    'ScreenForm.11's layouts with one, three or four meters plus more; nothing sets them yet.
+    OnePlus = 5
+    ThreePlus = 6
+    FourPlus = 7
 End Enum
 Public Enum FlexDisplay_MetersSizingType
     ''' <summary>

@@ -431,7 +431,7 @@ Public Class FlowmeterSetting
             ' Example: Valids {1,0,1} and lookup {10,20,30} with mGUIValue 1 stop at BASEplace 2
             ' and return 30. If mGUIValue is past the last shown entry, BASEplace ends at Length
             ' and the lookup throws.
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML
                 If (mBASEGUIValidsShowType = True) Then
                     For BASEplace = 0 To mBASEGUIValids.Length - 1 Step 1
                         If (mBASEGUIValids(BASEplace) > 0) Then
@@ -465,7 +465,7 @@ Public Class FlowmeterSetting
         Select Case (mDataType)
             Case (SettingsDataType.TypeBoolean)
                 Return (CUInt(mGUIValue))
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML
                 Return (CInt(mGUIValue))
             Case (SettingsDataType.TypeStringRaw)
                 Return (CStr(mGUIValue).Substring(0, mBASEStrLength))
@@ -492,7 +492,7 @@ Public Class FlowmeterSetting
             ' {10,20,30}: 30 gives count 2 and position 1. 20 is not shown and gives position 0,
             ' the shown entry before it. A value not in the lookup gives the last shown entry. A
             ' match before any shown entry throws.
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML
                 'Find the current BASE Value Index. It should be found.
 
                 GUIindexFound = 0
@@ -544,7 +544,7 @@ Public Class FlowmeterSetting
                     ' the 12/24 and language selections.
                     mFactoryDefaultValue = mDSPValue
                 End If
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML
                 ' The index is a shown-list position, looked up in mGUIListRFIbusLookup, which is
                 ' indexed by shown position.
                 mDSPValue = mGUIListRFIbusLookup(CInt(Value_gui))
@@ -566,7 +566,7 @@ Public Class FlowmeterSetting
         Select Case (mDataType)
             Case (SettingsDataType.TypeBoolean)
                 mGUIValue = CUInt(Value_gui)
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML
                 mGUIValue = CInt(Value_gui)
             Case (SettingsDataType.TypeStringRaw)
                 mGUIValue = CStr(Value_gui).Substring(0, mBASEStrLength)
@@ -625,7 +625,7 @@ Public Class FlowmeterSetting
         Select Case (mDataType)
             Case (SettingsDataType.TypeBoolean)
                 mFactoryDefaultValue = CUInt(Value_base)
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML
                 mFactoryDefaultValue = CInt(Value_base)
             Case (SettingsDataType.TypeStringRaw)
                 mFactoryDefaultValue = CStr(Value_base).Substring(0, mBASEStrLength)
@@ -642,7 +642,7 @@ Public Class FlowmeterSetting
             Case (SettingsDataType.TypeBoolean)
                 SetGUIValue_BaseUnits(CUInt(mFactoryDefaultValue))
 
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeList2, SettingsDataType.TypeListML
                 SetGUIValue_BaseUnits(CInt(mFactoryDefaultValue))
 
             Case (SettingsDataType.TypeStringRaw)
@@ -1100,7 +1100,7 @@ Public Class FlowmeterSetting
                         ' converted here with the current unit mode.
                         SetGUIValue_BaseUnits(CDbl(Val(LineItem(2))))
 
-                    Case (SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2)
+                    Case SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2
                         SetGUIValue_BaseUnits(CInt(Val(LineItem(2))))
 
                     Case (SettingsDataType.TypeBoolean)
@@ -1145,7 +1145,7 @@ Public Class FlowmeterSetting
                 RetString = ParamEnumString + BaseString + GUIString
 
 
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2
                 ' Writes the base value and the shown text, which is in the current language, so
                 ' only the base value is read back.
                 BaseString = " = " + CLng(GetGUIValue_BaseUnits()).ToString.PadRight(20)
@@ -1184,7 +1184,7 @@ Public Class FlowmeterSetting
         Select Case (mDataType)
             Case (SettingsDataType.TypeValue)
                 DSPSendReceiveMatch = False
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2
                 DSPSendReceiveMatch = False
             Case (SettingsDataType.TypeBoolean)
                 DSPSendReceiveMatch = False
@@ -1207,7 +1207,7 @@ Public Class FlowmeterSetting
                     DSPSendReceiveMatch = True
                 End If
 
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2
                 ' Val returns a Double, and the conversion to UInt32 throws on a negative reply.
                 ' Val returns 0 for text that does not start with a number.
                 mDSPValue = CType(Val((New String(Msg.SYMEDORRxDataChars))), UInt32)
@@ -1252,7 +1252,7 @@ Public Class FlowmeterSetting
                     RetMessage = (New clsSYMEDORBusMessage("L"c, CUShort(Me.mParameterNumber), "i"c, CDbl(Me.mRequestedDSPValue).ToString("#0")))
                 End If
 
-            Case (SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2)
+            Case SettingsDataType.TypeList, SettingsDataType.TypeListML, SettingsDataType.TypeList2
                 RetMessage = (New clsSYMEDORBusMessage("L"c, CUShort(Me.mParameterNumber), "i"c, CUInt(Me.mRequestedDSPValue).ToString("#0")))
 
 
@@ -1290,7 +1290,7 @@ Public Class FlowmeterSetting
                         GUICurrentControl.BackColor = mChangedColor
                     Case (SettingsState.SettingChanged)
                         GUICurrentControl.BackColor = mChangedColor
-                    Case (SettingsState.MessageAddedToQueue, SettingsState.DSPResponded)
+                    Case SettingsState.MessageAddedToQueue, SettingsState.DSPResponded
                         GUICurrentControl.BackColor = mChangedColor
                         'Wait for the PowerPC side to set it back to the idle color.
                     Case Else
@@ -1318,7 +1318,7 @@ Public Class FlowmeterSetting
                 End If
                 'This is what is responsible for changing the color after the PowerPC confirmation.
                 Select Case (mStatus)
-                    Case (SettingsState.BaseValueRestored, SettingsState.SettingChanged, SettingsState.MessageAddedToQueue, SettingsState.DSPResponded)
+                    Case SettingsState.BaseValueRestored, SettingsState.SettingChanged, SettingsState.MessageAddedToQueue, SettingsState.DSPResponded
 
                         GUICurrentCombo.BackColor = mChangedColor
 
@@ -1342,7 +1342,7 @@ Public Class FlowmeterSetting
                 End If
                 'This is what is responsible for changing the color after the PowerPC confirmation.
                 Select Case (mStatus)
-                    Case (SettingsState.BaseValueRestored, SettingsState.SettingChanged, SettingsState.MessageAddedToQueue, SettingsState.DSPResponded)
+                    Case SettingsState.BaseValueRestored, SettingsState.SettingChanged, SettingsState.MessageAddedToQueue, SettingsState.DSPResponded
 
                         GUICurrentCombo2.BackColor = mChangedColor
 
@@ -1366,7 +1366,7 @@ Public Class FlowmeterSetting
                 End If
                 'This is what is responsible for changing the color after the PowerPC confirmation.
                 Select Case (mStatus)
-                    Case (SettingsState.BaseValueRestored, SettingsState.SettingChanged, SettingsState.MessageAddedToQueue, SettingsState.DSPResponded)
+                    Case SettingsState.BaseValueRestored, SettingsState.SettingChanged, SettingsState.MessageAddedToQueue, SettingsState.DSPResponded
 
                         GUICurrentComboML.BackColor = mChangedColor
 
@@ -1381,7 +1381,7 @@ Public Class FlowmeterSetting
             Case (SettingsDataType.TypeBoolean)
                 GUICurrentCheck = mGUIControl
                 Select Case (mStatus)
-                    Case (SettingsState.BaseValueRestored, SettingsState.SettingChanged, SettingsState.MessageAddedToQueue, SettingsState.DSPResponded)
+                    Case SettingsState.BaseValueRestored, SettingsState.SettingChanged, SettingsState.MessageAddedToQueue, SettingsState.DSPResponded
                         'The color is set back later on the PowerPC side.
                         GUICurrentCheck.BackColor = mChangedColor
 

@@ -510,7 +510,7 @@ Partial Public Class FlowmeterSettings
                 Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Trinn " + (mWizardCurrentShow + 1).ToString + " av " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Sw
             Case UserLanguage.Swedish
                 Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Steg " + (mWizardCurrentShow + 1).ToString + " av " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Nw
-            Case UserLanguage.Czech
+            Case UserLanguage.Polish
                 Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Krok " + (mWizardCurrentShow + 1).ToString + " z " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Pl
 
             Case Else

@@ -17,9 +17,9 @@ Partial Public Class FlowmeterSettings
 
         ' The meter is sent the new units only on a real change. The cached field is updated
         ' first, so repeated calls with the same value send nothing.
-        If pEntryUnits <> mUnitsEntryType Then
+        If pEntryUnits <> FlowmeterSetting.mUnitsEntryType Then
 
-            mUnitsEntryType = pEntryUnits
+            FlowmeterSetting.mUnitsEntryType = pEntryUnits
             ForceGUI_Base_ListVal(ParameterEnum.RFIBUS_PARAM_UNITS_ENTRY, CInt(pEntryUnits))
 
         End If
@@ -145,7 +145,7 @@ Partial Public Class FlowmeterSettings
         Time1224_24True_ChangeINFFile(pTime1224_24True)
 
         'mTime1224_24True is 0 = 12 hours, 1 = 24 hours
-        Dim temp As Boolean = Not (CBool(Not CBool(mTime1224_24True)))
+        Dim temp As Boolean = Not (CBool(Not CBool(FlowmeterSetting.mTime1224_24True)))
 
         ' The double Not leaves temp equal to CBool(mTime1224_24True). So 0 reads as 12-hour
         ' (False), and any nonzero value reads as 24-hour (True). The meter is written only when
@@ -153,14 +153,14 @@ Partial Public Class FlowmeterSettings
         If pTime1224_24True <> temp Then
 
             If pTime1224_24True Then
-                mTime1224_24True = 1
+                FlowmeterSetting.mTime1224_24True = 1
             Else
-                mTime1224_24True = 0
+                FlowmeterSetting.mTime1224_24True = 0
             End If
 
             ' The field is set to exactly 0 or 1 before it is sent. The meter receives 0 for
             ' 12-hour and 1 for 24-hour under the clock parameter.
-            ForceGUI_Base_ListVal(ParameterEnum.RFIBUS_PARAM_CLOCK_SET_TIMEZONE, CInt(mTime1224_24True))
+            ForceGUI_Base_ListVal(ParameterEnum.RFIBUS_PARAM_CLOCK_SET_TIMEZONE, CInt(FlowmeterSetting.mTime1224_24True))
 
         End If
 

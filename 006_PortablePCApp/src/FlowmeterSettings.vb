@@ -136,12 +136,13 @@ Partial Public Class FlowmeterSettings
     End Function
 
     ''' <summary>
-    ''' Despite the Get prefix, this moves the entry's GUI value on to the next one and returns
-    ''' nothing. An unregistered number throws as in the getters.
+    ''' Moves the entry's GUI value on to the next one and returns the list value it will send. An
+    ''' unregistered number throws as in the getters.
     ''' </summary>
-    Public Sub GetSettingBase_ListNEXTVal(ByVal ParamNumber As modSYMEDORBusComm_Constants.ParameterEnum)
+    Public Function GetSettingBase_ListNEXTVal(ByVal ParamNumber As modSYMEDORBusComm_Constants.ParameterEnum) As Integer
         m_clsSettingArray(SafeFindIndex(ParamNumber)).SetGUIValue_AdvanceNext()
-    End Sub
+        Return GetSettingBase_SYMEDORListVal(ParamNumber)
+    End Function
 
     ''' <summary>
     ''' Unlike the Force_ methods, the getters index with the result of SafeFindIndex directly. An

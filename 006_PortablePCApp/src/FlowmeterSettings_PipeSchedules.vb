@@ -9,6 +9,7 @@ Partial Public Class FlowmeterSettings_PipeSchedules
 
     '*******************************************************************************************************************
     'These contain plain deep-language text equivalents of enumerated values
+    Public mlCap_ScheduledPipeMaterial As PortablePCApp.MultiLanguageStructures.MultiLanguageString
     Public mlccc_ScheduledPipeMaterial As PortablePCApp.MultiLanguageStructures.MultiLanguageComboControlContents
     Public mlccc_DefaultScheduledSchedules As PortablePCApp.MultiLanguageStructures.MultiLanguageComboControlContents    'no schedules appropriate
     ''' <summary>

@@ -65,4 +65,25 @@ Public Enum UserLanguage
     Norwegian
     Korean
     Polish
+
+    'Other names the files use for the same languages. User_Cz and Czech name the Cs (Chinese) slot.
+    Russian = Ruskie
+    Chinese_Simp = ChineseSimplified
+    Chinese_Simplified = ChineseSimplified
+    Portuguese_Brazillian = Portugese
+    Czech = ChineseSimplified
+    User_En = English
+    User_De = German
+    User_Fr = French
+    User_Sp = Spanish
+    User_Jp = Japanese
+    User_Ru = Ruskie
+    User_Cz = ChineseSimplified
+    User_Pg = Portugese
+    User_It = Italian
+    User_Du = Dutch
+    User_Sw = Swedish
+    User_Nw = Norwegian
+    User_Kr = Korean
+    User_Pl = Polish
 End Enum

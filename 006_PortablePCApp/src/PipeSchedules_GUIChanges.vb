@@ -6,4 +6,10 @@ Public Enum PipeSchedules_GUIChanges
     Manual_Schedules
     Manual_NominalSize
     Manual_Liner
+
+    'FlowmeterSettings.5.vb's names for the same changes.
+    ChangeduiMaterial = Manual_Materials
+    ChangeduiSchedule = Manual_Schedules
+    ChangeduiNominalSize = Manual_NominalSize
+    ChangeduiLiner = Manual_Liner
 End Enum

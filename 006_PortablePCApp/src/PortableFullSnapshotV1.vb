@@ -78,7 +78,7 @@ Public Class PortableFullSnapshotV1
     ''' SYMEDORVals, and the same position is read from the language array, so the two arrays must
     ''' line up. A slot whose code is not found keeps its current label.
     ''' </summary>
-    Public Sub UpdateLanguages(ByVal mLanguage As modSYMEDORBusComm_Constants.UserLanguage, _
+    Public Sub UpdateLanguages(ByVal mLanguage As UserLanguage, _
                                ByVal mlccc_SnapshotMonitorListLocal As MultiLanguageStructures.MultiLanguageComboControlContents)
         Dim j As Integer
         Dim TempDataStringer() As String

@@ -25,7 +25,7 @@ Partial Public Class ScreenForm
 
         If SideControl.mSideBarType = SelectedSideControl.LiveGraph Then
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.Y_TimeRange
+                Case SideControl_GraphAxesSeletion.Y_TimeRange
 
                     index = tcmbo_Graph_Setup_TimeRange.TSelectedIndex
                     ' Zoom in steps back one entry in the time-range list and stops at the first
@@ -36,7 +36,7 @@ Partial Public Class ScreenForm
                         tcmbo_Graph_Setup_TimeRange.Invalidate()
                     End If
 
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
 
                     Dim zoom_factor As Double
                     ' The multiplier is used as a divisor below, so it has to be non-zero.
@@ -57,7 +57,7 @@ Partial Public Class ScreenForm
                     y_new_max = y_view_mid + y_half_range
                     mschartFlowGraph.ChartAreas.Item(0).AxisY.ScaleView.Zoom(y_new_min, y_new_max)
 
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
 
                     Dim zoom_factor As Double
 
@@ -73,7 +73,7 @@ Partial Public Class ScreenForm
             End Select
         Else
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.X_TimeRange
+                Case SideControl_GraphAxesSeletion.X_TimeRange
 
                     'this is different than live graph. We zoom in the x axis
 
@@ -90,7 +90,7 @@ Partial Public Class ScreenForm
                     mschartMonitorSignals.ChartAreas.Item(0).AxisX.ScaleView.Zoom(y_new_min, y_new_max)
 
 
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
 
                     Dim zoom_factor As Double
                     zoom_factor = IncDecGetZoomMultiplierMonitor(True, True)
@@ -102,7 +102,7 @@ Partial Public Class ScreenForm
                     y_new_max = y_view_mid + y_half_range
                     mschartMonitorSignals.ChartAreas.Item(0).AxisY.ScaleView.Zoom(y_new_min, y_new_max)
 
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
 
             End Select
         End If
@@ -123,7 +123,7 @@ Partial Public Class ScreenForm
 
         If SideControl.mSideBarType = SelectedSideControl.LiveGraph Then
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.Y_TimeRange
+                Case SideControl_GraphAxesSeletion.Y_TimeRange
 
                     index = tcmbo_Graph_Setup_TimeRange.TSelectedIndex
                     ' Zoom out steps forward one entry in the time-range list.
@@ -133,7 +133,7 @@ Partial Public Class ScreenForm
                         tcmbo_Graph_Setup_TimeRange.Invalidate()
                     End If
 
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
 
                     Dim zoom_factor As Double
                     zoom_factor = IncDecGetZoomMultiplierLive(False, True)
@@ -151,7 +151,7 @@ Partial Public Class ScreenForm
                         mschartFlowGraph.ChartAreas.Item(0).AxisY.ScaleView.ZoomReset()
                     End If
 
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
 
                     Dim zoom_factor As Double
 
@@ -170,7 +170,7 @@ Partial Public Class ScreenForm
             End Select
         Else
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.X_TimeRange
+                Case SideControl_GraphAxesSeletion.X_TimeRange
 
                     'this is different than live graph. We zoom in the x axis
 
@@ -189,7 +189,7 @@ Partial Public Class ScreenForm
                         mschartMonitorSignals.ChartAreas(0).AxisX.ScaleView.ZoomReset()
                     End If
 
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
 
                     Dim zoom_factor As Double
                     zoom_factor = IncDecGetZoomMultiplierMonitor(False, True)
@@ -205,7 +205,7 @@ Partial Public Class ScreenForm
                         mschartMonitorSignals.ChartAreas.Item(0).AxisY.ScaleView.ZoomReset()
                     End If
 
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
 
             End Select
         End If
@@ -221,22 +221,22 @@ Partial Public Class ScreenForm
     Private Sub SideControl_SBGraph_HomeAxis() Handles SideControl_Left.SBGraph_HomeAxis, SideControl_Right.SBGraph_HomeAxis
         If SideControl.mSideBarType = SelectedSideControl.LiveGraph Then
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.Y_TimeRange
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y_TimeRange
+                Case SideControl_GraphAxesSeletion.Y1
                     LiveGraph_Y1_Zoom_Count = 0
                     mschartFlowGraph.ChartAreas.Item(0).AxisY.ScaleView.ZoomReset()
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
                     LiveGraph_Y2_Zoom_Count = 0
                     mschartFlowGraph.ChartAreas.Item(0).AxisY2.ScaleView.ZoomReset()
             End Select
         Else
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.X_TimeRange
+                Case SideControl_GraphAxesSeletion.X_TimeRange
                     mschartMonitorSignals.ChartAreas(0).AxisX.ScaleView.ZoomReset()
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
                     MonitorGraph_Y1_Zoom_Count = 0
                     mschartMonitorSignals.ChartAreas(0).AxisY.ScaleView.ZoomReset()
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
                     MonitorGraph_Y2_Zoom_Count = 0
                     mschartMonitorSignals.ChartAreas(0).AxisY2.ScaleView.ZoomReset()
             End Select
@@ -251,20 +251,20 @@ Partial Public Class ScreenForm
     Private Sub SideControl_SBGraph_ShiftDownAxis() Handles SideControl_Left.SBGraph_ShiftDownAxis, SideControl_Right.SBGraph_ShiftDownAxis
         If SideControl.mSideBarType = SelectedSideControl.LiveGraph Then
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.Y_TimeRange
+                Case SideControl_GraphAxesSeletion.Y_TimeRange
                     tcmbo_Graph_Setup_TimeRange.TSelectedIndex -= 1
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
                     mschartFlowGraph.ChartAreas.Item(0).AxisY.ScaleView.Scroll(ScrollType.SmallDecrement)
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
                     mschartFlowGraph.ChartAreas.Item(0).AxisY2.ScaleView.Scroll(ScrollType.SmallDecrement)
             End Select
         Else
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.X_TimeRange
+                Case SideControl_GraphAxesSeletion.X_TimeRange
                     mschartMonitorSignals.ChartAreas(0).AxisX.ScaleView.Scroll(ScrollType.SmallDecrement)
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
                     mschartMonitorSignals.ChartAreas(0).AxisY.ScaleView.Scroll(ScrollType.SmallDecrement)
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
                     mschartMonitorSignals.ChartAreas(0).AxisY2.ScaleView.Scroll(ScrollType.SmallDecrement)
             End Select
         End If
@@ -278,20 +278,20 @@ Partial Public Class ScreenForm
     Private Sub SideControl_SBGraph_ShiftUpAxis() Handles SideControl_Left.SBGraph_ShiftUpAxis, SideControl_Right.SBGraph_ShiftUpAxis
         If SideControl.mSideBarType = SelectedSideControl.LiveGraph Then
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.Y_TimeRange
+                Case SideControl_GraphAxesSeletion.Y_TimeRange
                     tcmbo_Graph_Setup_TimeRange.TSelectedIndex += 1
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
                     mschartFlowGraph.ChartAreas.Item(0).AxisY.ScaleView.Scroll(ScrollType.SmallIncrement)
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
                     mschartFlowGraph.ChartAreas.Item(0).AxisY2.ScaleView.Scroll(ScrollType.SmallIncrement)
             End Select
         Else
             Select Case SideControl_Left.GetGraphAxesSelection()
-                Case SideControl.SideControl_GraphAxesSeletion.X_TimeRange
+                Case SideControl_GraphAxesSeletion.X_TimeRange
                     mschartMonitorSignals.ChartAreas(0).AxisX.ScaleView.Scroll(ScrollType.SmallIncrement)
-                Case SideControl.SideControl_GraphAxesSeletion.Y1
+                Case SideControl_GraphAxesSeletion.Y1
                     mschartMonitorSignals.ChartAreas(0).AxisY.ScaleView.Scroll(ScrollType.SmallIncrement)
-                Case SideControl.SideControl_GraphAxesSeletion.Y2
+                Case SideControl_GraphAxesSeletion.Y2
                     mschartMonitorSignals.ChartAreas(0).AxisY2.ScaleView.Scroll(ScrollType.SmallIncrement)
             End Select
         End If

@@ -129,12 +129,12 @@ Partial Public Class ScreenForm
         ' After a clear the button is disabled and the unlock box unchecked, so each further clear
         ' needs a fresh unlock.
         cbtn_Displays_Graph_Delete.Enabled = False
-        tchk_Displays_Graph_UnlockDelete.Checked = TCheckedEnum.UnChecked
+        tchk_Displays_Graph_UnlockDelete.Checked = TouchCheck.TouchCheckState.Unchecked
     End Sub
 
     Private Sub tchk_Displays_Graph_UnlockDelete_TCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tchk_Displays_Graph_UnlockDelete.TCheckedChanged
         ' Any state other than UnChecked enables the delete button.
-        If (tchk_Displays_Graph_UnlockDelete.Checked <> TCheckedEnum.UnChecked) Then
+        If (tchk_Displays_Graph_UnlockDelete.Checked <> TouchCheck.TouchCheckState.Unchecked) Then
             cbtn_Displays_Graph_Delete.Enabled = True
         Else
             cbtn_Displays_Graph_Delete.Enabled = False

@@ -10,4 +10,8 @@ Public Enum SelectedSideControl
     MonitorGraph
     ExtendedPanels
 
+    'SideControl's names for the monitor graph and the scrolling panels.
+    HistoricGraph = MonitorGraph
+    ScrollingPanel1 = ExtendedPanels
+
 End Enum

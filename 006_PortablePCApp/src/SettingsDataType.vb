@@ -8,4 +8,8 @@ Public Enum SettingsDataType
     TypeBoolean
     TypeList2
     TypeListML
+
+    'FlowmeterSetting's names for the numeric and the plain string type.
+    TypeValue = TypeFloat
+    TypeStringRaw = TypeString
 End Enum

@@ -11,4 +11,7 @@ Public Enum SettingsState
     DSPResponded
     GUIUpdated
 
+    'FlowmeterSetting colours a setting in this state as changed; nothing sets it yet.
+    BaseValueRestored = 6
+
 End Enum

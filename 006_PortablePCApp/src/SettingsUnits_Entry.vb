@@ -18,4 +18,16 @@ Public Enum SettingsUnits_Entry
     Total
     Seconds
     uFt_um
+
+    'FlowmeterSetting's conversion Selects name the same conversions so.
+    linIn = Inches_mm
+    linFt = FPS_MPS
+    linMicron = uFt_um
+    linNanoSec = picoSnanoS
+    linMicroSec = nanoSmicroS
+    linMilliSec = microSmilliS
+    linSec = TicksToSecs
+    volFlow = FlowUserX100
+    volTotal = PowerUserX100
+    custom = None
 End Enum

@@ -5,4 +5,6 @@ Public Enum SpecialKeysState
     AllowAllKeys = 0
     FileNameKeysOnly = 1
     FluidNames = 2
+    NumericsAllowedNumOnly = 3
+    HexAlpaAllowedHexOnly = 4
 End Enum

@@ -434,29 +434,29 @@ Public Class ThicknessModule
         mGetDataPingPong = Not mGetDataPingPong
         If mGetDataPingPong Then
             'Get all the peak messages
-            Dim getpk1timemsg As New clsSYMEDORBusMessage("M"c, MonitorDataEnum.MonitorData_Pk1Time, "i"c)
+            Dim getpk1timemsg As New clsSYMEDORBusMessage("M"c, CUShort(MonitorDataEnum.MonitorData_Pk1Time), "i"c)
             ScreenForm.commInternalComm.AddMessageRequest(getpk1timemsg)
 
-            Dim getpk2timemsg As New clsSYMEDORBusMessage("M"c, MonitorDataEnum.MonitorData_Pk2Time, "i"c)
+            Dim getpk2timemsg As New clsSYMEDORBusMessage("M"c, CUShort(MonitorDataEnum.MonitorData_Pk2Time), "i"c)
             ScreenForm.commInternalComm.AddMessageRequest(getpk2timemsg)
 
-            Dim getpkmtimemsg As New clsSYMEDORBusMessage("M"c, MonitorDataEnum.MonitorData_PkmTime, "i"c)
+            Dim getpkmtimemsg As New clsSYMEDORBusMessage("M"c, CUShort(MonitorDataEnum.MonitorData_PkmTime), "i"c)
             ScreenForm.commInternalComm.AddMessageRequest(getpkmtimemsg)
 
-            Dim getrpktimemsg As New clsSYMEDORBusMessage("M"c, MonitorDataEnum.MonitorData_Rpktime, "i"c)
+            Dim getrpktimemsg As New clsSYMEDORBusMessage("M"c, CUShort(MonitorDataEnum.MonitorData_Rpktime), "i"c)
             ScreenForm.commInternalComm.AddMessageRequest(getrpktimemsg)
         Else
             'Get the value that is displayed on the button
-            Dim getpk1valuemsg As New clsSYMEDORBusMessage("M"c, MonitorDataEnum.MonitorData_Pk1Val, "i"c)
+            Dim getpk1valuemsg As New clsSYMEDORBusMessage("M"c, CUShort(MonitorDataEnum.MonitorData_Pk1Val), "i"c)
             ScreenForm.commInternalComm.AddMessageRequest(getpk1valuemsg)
 
-            Dim getpk2valuemsg As New clsSYMEDORBusMessage("M"c, MonitorDataEnum.MonitorData_Pk2Val, "i"c)
+            Dim getpk2valuemsg As New clsSYMEDORBusMessage("M"c, CUShort(MonitorDataEnum.MonitorData_Pk2Val), "i"c)
             ScreenForm.commInternalComm.AddMessageRequest(getpk2valuemsg)
 
-            Dim getpkmvalusmsg As New clsSYMEDORBusMessage("M"c, MonitorDataEnum.MonitorData_PkmVal, "i"c)
+            Dim getpkmvalusmsg As New clsSYMEDORBusMessage("M"c, CUShort(MonitorDataEnum.MonitorData_PkmVal), "i"c)
             ScreenForm.commInternalComm.AddMessageRequest(getpkmvalusmsg)
 
-            Dim getbestamsg As New clsSYMEDORBusMessage("M"c, MonitorDataEnum.MonitorData_BestAutoVal, "i"c)
+            Dim getbestamsg As New clsSYMEDORBusMessage("M"c, CUShort(MonitorDataEnum.MonitorData_BestAutoVal), "i"c)
             ScreenForm.commInternalComm.AddMessageRequest(getbestamsg)
 
         End If

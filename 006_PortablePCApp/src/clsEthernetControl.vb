@@ -749,7 +749,7 @@ Public Class clsEthernetControl
         Dim cmd As String = "cscript.exe """ & System.IO.Path.Combine(cPath, "disableenable.vbs") & """"
         ' This waits at most 15 seconds. If the script runs longer, Shell returns and the
         ' script keeps running.
-        Shell(cmd, AppWinStyle.MaximizedFocus, WaitOnReturn:=True, Timeout:=15000)
+        Shell(cmd, AppWinStyle.MaximizedFocus, Wait:=True, Timeout:=15000)
 
     End Sub
     Sub ResetNIC_NET()
@@ -789,8 +789,8 @@ Public Class clsEthernetControl
     Sub ResetNIC_netsh()
         ' This acts only on an interface named exactly "Local Area Connection", and each step
         ' waits up to 5 seconds.
-        Shell("netsh interface set interface ""Local Area Connection"" DISABLED", AppWinStyle.MaximizedFocus, WaitOnReturn:=True, Timeout:=5000)
-        Shell("netsh interface set interface ""Local Area Connection"" ENABLED", AppWinStyle.MaximizedFocus, WaitOnReturn:=True, Timeout:=5000)
+        Shell("netsh interface set interface ""Local Area Connection"" DISABLED", AppWinStyle.MaximizedFocus, Wait:=True, Timeout:=5000)
+        Shell("netsh interface set interface ""Local Area Connection"" ENABLED", AppWinStyle.MaximizedFocus, Wait:=True, Timeout:=5000)
 
     End Sub
     Sub ResetNIC_devcon()

@@ -243,6 +243,53 @@ Public Module modSYMEDORBusComm_Constants
         ''' and value.
         ''' </summary>
         RFIBUS_MONITOR_UNKNOWN = 32766
+
+        'ThicknessModule asks for the wall-thickness readings by these names.
+        MonitorData_BestAutoVal = RFIBUS_MONITOR_METER_WALLTHICKNESS_X
+        MonitorData_Pk1Val = RFIBUS_MONITOR_METER_WALLTHICKNESS_PK1
+        MonitorData_Pk2Val = RFIBUS_MONITOR_METER_WALLTHICKNESS_PK2
+        MonitorData_PkmVal = RFIBUS_MONITOR_METER_WALLTHICKNESS_PKM
+        MonitorData_Pk1Time = RFIBUS_MONITOR_METER_WALLTHICKNESS_IDX_PK1
+        MonitorData_Pk2Time = RFIBUS_MONITOR_METER_WALLTHICKNESS_IDX_PK2
+        MonitorData_PkmTime = RFIBUS_MONITOR_METER_WALLTHICKNESS_IDX_PKM
+        MonitorData_Rpktime = RFIBUS_MONITOR_METER_WALLTHICKNESS_IDX_RPK
+
+        'ScreenForm.5's DataTable_SetValueByMonitor names these; the meter sends none of them, so they
+        'take numbers of their own above every monitor code.
+        AP_Setpoint = 20001
+        RESD__r = 20002
+        RESD2_r2 = 20003
+        BP_Bypass = 20004
+        pressure_down = 20005
+        Back_Pressure_CA = 20006
+        LocationSense = 20007
+        AD_Final = 20008
+        BP_Final = 20009
+        FlowX_FlowRate = 20010
+        control = 20011
+        pressure_up = 20012
+        Back_Pressure_Sense = 20013
+        control_Y = 20014
+        Pressure_Correction = 20015
+        AP_Setpoint_Calc = 20016
+        Flow_Setpoint = 20017
+        Bypass_Setpoint = 20018
+        Pump_Flowrate = 20019
+        flow_calc = 20020
+        GraphicDestValue = 20021
+        flow_calc_alt = 20022
+        flow_setpoint_alt = 20023
+        A1_Acceptor_Number_Cycles_ = 20024
+        A2_Acceptor_Number_Cycles_ = 20025
+        B1_Bypass_Number_Cycles_ = 20026
+        B2_Bypass_Number_Cycles__ = 20027
+        PWM_Acceptor = 20028
+        PWM_Bypass = 20029
+        PWM_Reference = 20030
+        PWM_LocationSense = 20031
+        PWM_Monitor = 20032
+        Acceptor_Watchdog_ = 20033
+        Bypass_Watchdog_ = 20034
     End Enum
 
     ''' <summary>
@@ -283,6 +330,9 @@ Public Module modSYMEDORBusComm_Constants
         ''' selectable views. New views must go above it, or END will stop being the count.
         ''' </summary>
         MONITOR_WAVEFORM_SELECTTYPE_END
+
+        'ScreenForm.7's name for the best autocorrelation view.
+        MONITOR_WAVEFORM_SELECTTYPE_DOP_ACORR = MONITOR_WAVEFORM_SELECTTYPE_DOP_BEST_ACORR
     End Enum
 
     ''' <summary>
@@ -830,6 +880,96 @@ Public Module modSYMEDORBusComm_Constants
         ''' members are scoped to their own enum.
         ''' </summary>
         RFIBUS_MONITOR_UNKNOWN = 32766
+
+        'FlowmeterSettings.2.vb registers the settings under these names; each is the code the rest
+        'of the program looks the same setting up by. The filter sensitivity has no such code.
+        RFIBUS_PARAM_DISPLAY_TIME224 = RFIBUS_PARAM_CLOCK_SET_TIMEZONE
+        RFIBUS_PARAM_DISPLAY_BACKLIGHT_BRIGHTNESS = RFIBUS_PARAM_BACKLIGHT_BRIGHTNESS
+        RFIBUS_PARAM_DISPLAY_BACKLIGHT_POWER_OFF_TIMER_ENABLE = RFIBUS_PARAM_DISPLAY_OFFTIMER_ENABLED
+        RFIBUS_PARAM_DISPLAY_BACKLIGHT_POWER_OFF_TIMER_MINUTES = RFIBUS_PARAM_DISPLAY_OFFTIMER_MINUTES
+        RFIBUS_PARAM_UNITS_TOTAL_EXPONENT = RFIBUS_PARAM_UNITS_TOTAL_EXP
+        RFIBUS_PARAM_MONITOR_FLEXMETER_SELECTION1 = RFIBUS_PARAM_DISPLAYS_METER1_MONITOR
+        RFIBUS_PARAM_MONITOR_FLEXMETER_SELECTION2 = RFIBUS_PARAM_DISPLAYS_METER2_MONITOR
+        RFIBUS_PARAM_MONITOR_FLEXMETER_SELECTION3 = RFIBUS_PARAM_DISPLAYS_METER3_MONITOR
+        RFIBUS_PARAM_MONITOR_FLEXMETER_SELECTION4 = RFIBUS_PARAM_DISPLAYS_METER4_MONITOR
+        RFIBUS_PARAM_MONITOR_GRAPHSELECTION_PARAM_LEFT = RFIBUS_PARAM_GRAPH_TRACE1_MONITOR
+        RFIBUS_PARAM_MONITOR_GRAPHSELECTION_PARAM_RIGHT = RFIBUS_PARAM_GRAPH_TRACE2_MONITOR
+        RFIBUS_PARAM_MONITOR_GRAPHSELECTION_TIMERANGE = RFIBUS_PARAM_GRAPH_TIMESCALE
+        RFIBUS_PARAM_METER_HYBRID_MODE = RFIBUS_PARAM_HYBRID_METHOD
+        RFIBUS_PARAM_METER_HYBRID_SWITCHOVER_PERCENT = RFIBUS_PARAM_HYBRID_TT_AMPL_DROPOUT
+        RFIBUS_PARAM_ENERGY_CALC_REVERSE_RTD = RFIBUS_PARAM_ENERGY_SWAP_RTD
+        RFIBUS_PARAM_ENERGY_CALC_ENABLE = RFIBUS_PARAM_ENERGY_ENABLE
+        RFIBUS_PARAM_CUTOFF_SUBSTITUTE_USERUNITS = RFIBUS_PARAM_CUTOFF_REPLACEMENT
+        RFIBUS_PARAM_FILTER_METER_FILTER_TYPE = RFIBUS_PARAM_FILTER_ADAPTIVE_TYPE
+        RFIBUS_PARAM_FILTER_METER_FILTER_DAMPING = RFIBUS_PARAM_FILTER_DAMP_TIME
+        RFIBUS_PARAM_FILTER_METER_FILTER_SENSITIVITY = 3001
+        RFIBUS_PARAM_VELOCITY_TRANSIT_TIME_WINDOW = RFIBUS_PARAM_FILTER_REJECT_TIME
+        RFIBUS_PARAM_FILTER_METER_FILTER_HYSTERESIS = RFIBUS_PARAM_FILTER_HYSTERESIS
+        RFIBUS_PARAM_FLUID_SOS_FPS = RFIBUS_PARAM_FLUID_SOUNDSPEED
+        RFIBUS_PARAM_FLUID_SOS_TEMPCO_FPS_DEGF = RFIBUS_PARAM_FLUID_SOUNDSPEED_TEMPCO
+        RFIBUS_PARAM_FLUID_SPECIFIC_GRAVITY_GPERCC = RFIBUS_PARAM_FLUID_SPECGRAVITY
+        RFIBUS_PARAM_FLUID_VISCOCITY_CP = RFIBUS_PARAM_FLUID_VISCOCITY
+        RFIBUS_PARAM_FLUID_SPECIFIC_HEAT = RFIBUS_PARAM_FLUID_HEATCAPACITY
+        RFIBUS_PARAM_FLUID_TEMP_NOMINAL_DEGF = RFIBUS_PARAM_FLUID_NOMINAL_TEMP
+        RFIBUS_PARAM_PIPE_ROUGHNESS_UFT = RFIBUS_PARAM_PIPE_ROUGHNESS
+        RFIBUS_PARAM_LINER_ROUGHNESS_UFT = RFIBUS_PARAM_LINER_ROUGHNESS
+        RFIBUS_PARAM_TRANSIT_TX_WAVEOUT_SELECT_TYPE = RFIBUS_PARAM_TRANSIT_WAVEOUT_TYPE
+        RFIBUS_PARAM_TRANSIT_TX_WAVEOUT_DURATION_TIME_UNITS = RFIBUS_PARAM_TRANSIT_WAVEOUT_LENGTH
+        RFIBUS_PARAM_TRANSIT_TX_WAVEOUT_MODE_FREQ_CENTER_KHZ = RFIBUS_PARAM_TRANSIT_WAVEOUT_CENTER
+        RFIBUS_PARAM_TRANSIT_TX_WAVEOUT_MODE_FREQ_VARY_KHZ = RFIBUS_PARAM_TRANSIT_WAVEOUT_ADJUST
+        RFIBUS_PARAM_TRANSIT_APERTURE_ANALYSIS_METHOD = RFIBUS_PARAM_TRANSIT_ANALYSIS_METHOD
+        RFIBUS_PARAM_TRANSIT_APERTURE_DURATION_USERUNITS = RFIBUS_PARAM_TRANSIT_APERTURE_LENGTH
+        RFIBUS_PARAM_TRANSIT_TX_AUTO_ENABLE = RFIBUS_PARAM_TRANSIT_WAVEOUT_AUTOTXAMP
+        RFIBUS_PARAM_TRANSIT_DUCERDRIVE_GAIN_DIV = RFIBUS_PARAM_TRANSIT_WAVEOUT_AMPLITUDE
+        RFIBUS_PARAM_TRANSIT_AMP_GAIN_DIV = RFIBUS_PARAM_TRANSIT_AGC_MANGAIN
+        RFIBUS_PARAM_TRANSIT_AGC_ENABLE = RFIBUS_PARAM_TRANSIT_AGC_METHOD
+        RFIBUS_PARAM_TRANSIT_FUDGE_FACTOR_THOUSANDTHS = RFIBUS_PARAM_TRANSIT_FUDGEFACTOR
+        RFIBUS_PARAM_TRANSIT_POSITIVE_FLOW_LEFTRIGHT = RFIBUS_PARAM_TRANSIT_POSITIVEFLOW
+        RFIBUS_PARAM_TRANSIT_REYNOLDS_CORRECTION = RFIBUS_PARAM_TRANSIT_REYNOLDS
+        RFIBUS_PARAM_TRANSIT_SOS_CORRECTION = RFIBUS_PARAM_TRANSIT_SOSCORRECTING
+        RFIBUS_PARAM_DOP_TX_FREQUENCY_KHZ = RFIBUS_PARAM_DOP_CUST_TX_FREQ
+        RFIBUS_PARAM_DOP_ANGLE_THOUSANDTHS_INCH = RFIBUS_PARAM_DOP_DOPANGLE
+        RFIBUS_PARAM_DOP_VARIABLE_PRF_DIVISOR = RFIBUS_PARAM_DOP_DECIRATE
+        RFIBUS_PARAM_DOP_MANUAL_RX_GAIN_DIV = RFIBUS_PARAM_DOP_AGC_MANGAIN
+        RFIBUS_PARAM_DOP_AGC_ENABLE = RFIBUS_PARAM_DOP_AGC_METHOD
+        RFIBUS_PARAM_DOP_FUDGE_FACTOR_THOUSANDTHS = RFIBUS_PARAM_DOP_FUDGEFACTOR
+        RFIBUS_PARAM_DOP_POSITIVE_FLOW_UPDOWN = RFIBUS_PARAM_DOP_POSITIVEFLOW
+        RFIBUS_PARAM_DOP_REYNOLDS_CORRECTION = RFIBUS_PARAM_DOP_REYNOLDS
+        RFIBUS_PARAM_IO_ANALOG420_MODE = RFIBUS_PARAM_IO_OUT_CURRENT1_TYPE
+        RFIBUS_PARAM_IO_VOLTAGE_MODE = RFIBUS_PARAM_IO_OUT_VOLTAGE1_TYPE
+        RFIBUS_PARAM_IO_DIGOUT_MODE = RFIBUS_PARAM_IO_OUT_DIGITAL1_TYPE
+        RFIBUS_PARAM_IO_DIGOUT_MULT = RFIBUS_PARAM_IO_OUT_DIGITAL1_TOTALMULT
+        RFIBUS_PARAM_IO_OUT_SCALE_TYPE = RFIBUS_PARAM_IO_OUT_DATASOURCE
+        RFIBUS_PARAM_IO_OUT_SCALE_FLOW_MIN = RFIBUS_PARAM_IO_OUT_FLOWMIN
+        RFIBUS_PARAM_IO_OUT_SCALE_FLOW_MAX = RFIBUS_PARAM_IO_OUT_FLOWMAX
+        RFIBUS_PARAM_IO_DIGIN_MODE = RFIBUS_PARAM_IO_IN_DIN1_TYPE
+        RFIBUS_PARAM_IO_VINPUT_MODE = RFIBUS_PARAM_IO_IN_VIN1_TYPE
+        RFIBUS_PARAM_IO_TEST_OUTPUTS = RFIBUS_PARAM_IO_TESTMODE_ENABLE
+        RFIBUS_PARAM_IO_TEST_VOUT_MILLIVOLT = RFIBUS_PARAM_IO_OUTC_TEST
+        RFIBUS_PARAM_IO_TEST_IOUT_MICROAMP = RFIBUS_PARAM_IO_OUTA_TEST
+        RFIBUS_PARAM_IO_TEST_DOUT_FREQ_TENTHS = RFIBUS_PARAM_IO_OUTE_TEST
+        RFIBUS_PARAM_DATALOG_STATUS = RFIBUS_PARAM_DATALOG_CONTROL
+        RFIBUS_PARAM_DATALOG_RATE = RFIBUS_PARAM_DATALOG_LOGRATE_MS
+        RFIBUS_PARAM_DATALOG_TIME_TYPE = RFIBUS_PARAM_DATALOG_TIMETYPE
+        RFIBUS_PARAM_DATALOG_FLOWRATE_TYPE = RFIBUS_PARAM_DATALOG_FLOWPARAM
+        RFIBUS_PARAM_DATALOG_USER_DATA1 = RFIBUS_PARAM_DATALOG_USER1PARAM
+        RFIBUS_PARAM_DATALOG_USER_DATA2 = RFIBUS_PARAM_DATALOG_USER2PARAM
+        RFIBUS_PARAM_DATALOG_USER_DATA3 = RFIBUS_PARAM_DATALOG_USER3PARAM
+        RFIBUS_PARAM_CALIBRATION_DTT_LOOPLOOP_TANK_FLOWRATE_GPM = RFIBUS_PARAM_CAL_POINT_1
+        RFIBUS_PARAM_CALIBRATION_DTT_LOOPNO_LOOP_TANK_FLOWRATE_GPM = RFIBUS_PARAM_CAL_POINT_2
+        RFIBUS_PARAM_CALIBRATION_DTT_LOOPSPOOLUP_FLOWRATE_GPM = RFIBUS_PARAM_CAL_POINT_3
+        RFIBUS_PARAM_CALIBRATION_DOPPLER_LOOPLOOP_TANK_FLOWRATE_GPM = RFIBUS_PARAM_CAL_POINT_4
+        RFIBUS_PARAM_CALIBRATION_RTD_VALUE_AT_SOURCE_IOUT_MULTIPLIED_BY_1000 = RFIBUS_PARAM_CAL_POINT_5
+        RFIBUS_PARAM_CALIBRATION_RTDA_VALUE_AT_LO_TEMPERATURE_MULTIPLIED_BY_1000 = RFIBUS_PARAM_CAL_POINT_6
+        RFIBUS_PARAM_CALIBRATION_RTDA_VALUE_AT_HI_TEMPERATURE_MULTIPLIED_BY_1000 = RFIBUS_PARAM_CAL_POINT_7
+        RFIBUS_PARAM_CALIBRATION_RTDB_VALUE_AT_LO_TEMPERATURE_MULTIPLIED_BY_1000 = RFIBUS_PARAM_CAL_POINT_8
+        RFIBUS_PARAM_CALIBRATION_RTDB_VALUE_AT_HI_TEMPERATURE_MULTIPLIED_BY_1000 = RFIBUS_PARAM_CAL_POINT_9
+        RFIBUS_PARAM_CALIBRATION_ANALOG_4MA_THOUSANDTHS_MULTIPLIED_BY_1000 = RFIBUS_PARAM_CAL_POINT_10
+        RFIBUS_PARAM_CALIBRATION_ANALOG_20MA_THOUSANDTHS_MULTIPLIED_BY_1000 = RFIBUS_PARAM_CAL_POINT_11
+        RFIBUS_PARAM_CALIBRATION_THERMOCOUPLE_VALUE_AT_SOURCE_IOUT_MULTIPLIED_BY_1000 = RFIBUS_PARAM_CAL_POINT_12
+        RFIBUS_PARAM_CALIBRATION_DTT_HARDTUBE_FLOWRATE_GPM = RFIBUS_PARAM_CAL_POINT_13
+        SYMEDOR_BUS_PARAM_CALIBRATION_LAST_CAL_DATE = RFIBUS_PARAM_CAL_LASTCALDATE
+        SYMEDOR_BUS_PARAM_CALIBRATION_STANDARD_SERIAL_NUM = RFIBUS_PARAM_CAL_SERIALNUMBER
     End Enum
 
 #Region "WORLD ENUMERATIONS"
@@ -1037,6 +1177,16 @@ Public Module modSYMEDORBusComm_Constants
         EnergyUnits_MJ
         EnergyUnits_kWh
         EnergyUnits_MWh
+
+        'PortableFullSnapshotV1's names.
+        RFIbus_EnergyUnits_BTUs = EnergyUnits_BTU
+        RFIbus_EnergyUnits_MBTUs = EnergyUnits_MBTU
+        RFIbus_EnergyUnits_MMBTUs = EnergyUnits_MMBTU
+        RFIbus_EnergyUnits_Tons = EnergyUnits_TON
+        RFIbus_EnergyUnits_kJs = EnergyUnits_kJ
+        RFIbus_EnergyUnits_MJs = EnergyUnits_MJ
+        RFIbus_EnergyUnits_kWh_s = EnergyUnits_kWh
+        RFIbus_EnergyUnits_MWh_s = EnergyUnits_MWh
     End Enum
     Public Enum RFIbus_PowerUnits As Integer
         PowerUnits_Custom = 0
@@ -1048,6 +1198,16 @@ Public Module modSYMEDORBusComm_Constants
         PowerUnits_MMBTUperHr
         PowerUnits_kJperHr
         PowerUnits_MJperHr
+
+        'PortableFullSnapshotV1's names.
+        RFIbus_PowerUnits_Watts = PowerUnits_Watts
+        RFIbus_PowerUnits_kW = PowerUnits_kW
+        RFIbus_PowerUnits_MW = PowerUnits_MW
+        RFIbus_PowerUnits_BTUh = PowerUnits_BTUperHr
+        RFIbus_PowerUnits_MBTUh = PowerUnits_MBTUperHr
+        RFIbus_PowerUnits_MMBTUh = PowerUnits_MMBTUperHr
+        RFIbus_PowerUnits_kJh = PowerUnits_kJperHr
+        RFIbus_PowerUnits_MJh = PowerUnits_MJperHr
     End Enum
 #End Region
 #End Region
@@ -1186,6 +1346,29 @@ Public Module modSYMEDORBusComm_Constants
         ''' FlowUnitsVolume_endoflist is 15, the number of volume units. Add new units above it.
         ''' </summary>
         FlowUnitsVolume_endoflist
+
+        'The short names FlowmeterSetting and DataLogHandlerClass use, and PortableFullSnapshotV1's.
+        USGal = FlowUnitsVolume_USGallons
+        L = FlowUnitsVolume_Liters
+        Liter = FlowUnitsVolume_Liters
+        USMGal = FlowUnitsVolume_MGallons
+        CuFt = FlowUnitsVolume_CubicFeet
+        AcreFt = FlowUnitsVolume_AcreFeet
+        Obl = FlowUnitsVolume_OilBarrel
+        Lbl = FlowUnitsVolume_LiqBarrel
+        Ft = FlowUnitsVolume_Feet
+        M = FlowUnitsVolume_Meters
+        Lbs = FlowUnitsVolume_Pounds
+        Kg = FlowUnitsVolume_KiloGrams
+        UKGal = FlowUnitsVolume_UKGallons
+        UKMGal = FlowUnitsVolume_UKMGallons
+        FlowUnitsVolume_Acre = FlowUnitsVolume_AcreFeet
+        FlowUnitsVolume_Obbl = FlowUnitsVolume_OilBarrel
+        FlowUnitsVolume_Lbbl = FlowUnitsVolume_LiqBarrel
+        FlowUnitsVolume_FPipe = FlowUnitsVolume_Feet
+        FlowUnitsVolume_MPipe = FlowUnitsVolume_Meters
+        FlowUnitsVolume_lbs = FlowUnitsVolume_Pounds
+        FlowUnitsVolume_Kgs = FlowUnitsVolume_KiloGrams
     End Enum
     '13 = UKGal
     '14 = UKMGal
@@ -1199,6 +1382,22 @@ Public Module modSYMEDORBusComm_Constants
         ''' FlowUnitsRate_endoflist is 5, the count of rate entries including Custom.
         ''' </summary>
         FlowUnitsRate_endoflist
+
+        'The short names FlowmeterSetting and DataLogHandlerClass use, and PortableFullSnapshotV1's.
+        Sec = FlowUnitsRate_Second
+        Min = FlowUnitsRate_Minute
+        Hour = FlowUnitsRate_Hour
+        Day = FlowUnitsRate_Day
+        FlowUnitsTime_second = FlowUnitsRate_Second
+        FlowUnitsTime_minute = FlowUnitsRate_Minute
+        FlowUnitsTime_hour = FlowUnitsRate_Hour
+        FlowUnitsTime_day = FlowUnitsRate_Day
+
+        'FlowmeterSettings.7.vb keeps the power units in this enum by position (W = 1 ... MJ/hr = 8);
+        'these are the last three positions.
+        FlowUnitsRate_MegaBTUperHr = 6
+        FlowUnitsRate_kJperHr = 7
+        FlowUnitsRate_MJperHr = 8
     End Enum
 
     ''' <summary>
