@@ -1,0 +1,64 @@
+''' <summary>
+''' PortablePCApp's own rules that need no ScreenForm: the frame checks, the meter messages, the
+''' snapshot decoder and a setting's units.
+''' </summary>
+Public Class PortablePCAppRulesTests
+
+    Private Shared Function Frame(ByVal Text As String) As Byte()
+        Return New PortablePCApp.clsSYMEDORBusMessage().SYMEDORMsgFromString(Text)
+    End Function
+
+    <Fact>
+    Public Sub FrameChecksFindTheEndOfAFrame()
+        ' Modbus RTU: read 10 holding registers of unit 1, CRC 0xCDC5 low byte first.
+        Dim Rtu() As Byte = {&H1, &H3, &H0, &H0, &H0, &HA, &HC5, &HCD}
+        Assert.True(PortablePCApp.modbusCRC.CheckArrayForCRC(Rtu, Rtu.Length, 0))
+        Rtu(5) = &HB
+        Assert.False(PortablePCApp.modbusCRC.CheckArrayForCRC(Rtu, Rtu.Length, 0))
+
+        Dim Reply() As Byte = Frame("R2426i1234")
+        Assert.True(PortablePCApp.modbusCRC.CheckArrayForCR(Reply, Reply.Length, 0))
+        Assert.False(PortablePCApp.modbusCRC.CheckArrayForCR(Reply, Reply.Length - 1, 0))
+    End Sub
+
+    <Fact>
+    Public Sub MessageIsAssembledAndReplyDisassembled()
+        Dim Request As New PortablePCApp.clsSYMEDORBusMessage("R"c, 2426US, "i"c)
+        Assert.Equal(Frame("R2426i"), Request.TxBytes)
+
+        Dim Reply As New PortablePCApp.clsSYMEDORBusMessage With {.RxBytes = Frame("R2426i1234")}
+        Reply.DissassembleRx()
+        Assert.False(Reply.SYMEDORRxDissassembleError)
+        Assert.Equal("R"c, Reply.Rx_Cmd)
+        Assert.Equal(2426US, Reply.Rx_Param)
+        Assert.Equal("i"c, Reply.Rx_DataTypeChar)
+        Assert.Equal("1234", New String(Reply.SYMEDORRxDataChars))
+
+        Dim Rejected As New PortablePCApp.clsSYMEDORBusMessage With {.RxBytes = Frame("E2426")}
+        Rejected.DissassembleRx()
+        Assert.False(Rejected.SYMEDORRxDissassembleError)
+        Assert.Equal(2426US, Rejected.Rx_Param)
+    End Sub
+
+    <Fact>
+    Public Sub FullSnapshotLineIsDecoded()
+        ' Version 1, then the 58 monitors in PortableFullSnapshotV1's order: flow first, the
+        ' Reynolds number (an integer) eighth, the last one 58th.
+        Dim Fields As New List(Of String) From {"1", "123.45"}
+        For i As Integer = 2 To 58
+            Fields.Add(i.ToString)
+        Next
+        Fields(8) = "-12.7"
+        Fields(58) = "7.5"
+        Dim Reply As New PortablePCApp.clsSYMEDORBusMessage With {.RxBytes = Frame("M1552s" & String.Join(",", Fields))}
+        Reply.DissassembleRx()
+        Dim Decoder As New PortablePCApp.UniversalSnapshotDecoder
+        Decoder.SYMEDORBus_MonitorSnapshots_Decoder(Reply)
+
+        Dim Snapshot As PortablePCApp.PortableFullSnapshotV1 = Decoder.Snapshot_FlowData
+        Assert.Equal(123.45D, Snapshot.GetDataDecimal(PortablePCApp.MonitorDataEnum.RFIBUS_MONITOR_METER_FLOWRATE))
+        Assert.Equal(-13D, Snapshot.GetDataDecimal(PortablePCApp.MonitorDataEnum.RFIBUS_MONITOR_METER_REYNOLDS_NUMBER))
+        Assert.Equal(7.5D, CDec(Snapshot.DataArray(58)))
+    End Sub
+
+End Class
