@@ -116,18 +116,21 @@ Public Class CButton
 
     ''' <summary>
     ''' The blend's colours and positions in the form a gradient brush accepts: positions from 0 up
-    ''' to 1, never going back.
+    ''' to 1, never going back. A path gradient runs from its edge (0) to its centre (1), so for it
+    ''' the blend is turned round: the first colour sits at the centre point.
     ''' </summary>
-    Private Function BrushBlend() As ColorBlend
+    Private Function BrushBlend(ByVal fromCentre As Boolean) As ColorBlend
         Dim n As Integer = Math.Min(mColorFillBlend.iColor.Length, mColorFillBlend.iPoint.Length)
         Dim blend As New ColorBlend(Math.Max(n, 2))
-        For i As Integer = 0 To blend.Colors.Length - 1
-            Dim k As Integer = Math.Min(i, n - 1)
+        Dim last As Integer = blend.Colors.Length - 1
+        For i As Integer = 0 To last
+            Dim k As Integer = Math.Min(If(fromCentre, last - i, i), n - 1)
+            Dim p As Single = Math.Max(0.0!, Math.Min(1.0!, mColorFillBlend.iPoint(k)))
             blend.Colors(i) = Dimmed(mColorFillBlend.iColor(k))
-            blend.Positions(i) = Math.Max(If(i = 0, 0.0!, blend.Positions(i - 1)), Math.Min(1.0!, mColorFillBlend.iPoint(k)))
+            blend.Positions(i) = Math.Max(If(i = 0, 0.0!, blend.Positions(i - 1)), If(fromCentre, 1 - p, p))
         Next
         blend.Positions(0) = 0.0!
-        blend.Positions(blend.Positions.Length - 1) = 1.0!
+        blend.Positions(last) = 1.0!
         Return blend
     End Function
 
@@ -141,11 +144,11 @@ Public Class CButton
                 Dim brush As New PathGradientBrush(path)
                 brush.CenterPoint = New PointF(r.Left + FocalPoints.CenterPtX * r.Width, r.Top + FocalPoints.CenterPtY * r.Height)
                 brush.FocusScales = New PointF(FocalPoints.FocusPtX, FocalPoints.FocusPtY)
-                brush.InterpolationColors = BrushBlend()
+                brush.InterpolationColors = BrushBlend(True)
                 Return brush
             Case eFillType.GradientLinear, eFillType.ColorFillBlend
                 Dim brush As New LinearGradientBrush(r, Color.Black, Color.White, FillTypeLinear)
-                brush.InterpolationColors = BrushBlend()
+                brush.InterpolationColors = BrushBlend(False)
                 Return brush
             Case Else
                 Return New SolidBrush(Dimmed(ColorFillSolid))

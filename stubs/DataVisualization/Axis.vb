@@ -89,6 +89,7 @@ Public Class Axis
         If Not (Double.IsNaN(lo) OrElse Double.IsNaN(hi)) Then Return
         Dim dataMin As Double = Double.PositiveInfinity
         Dim dataMax As Double = Double.NegativeInfinity
+        Dim columns As Boolean = False
         For Each s As Series In SeriesOn()
             Dim x As Double() = s.XValues()
             For i As Integer = 0 To s.Points.Count - 1
@@ -96,11 +97,13 @@ Public Class Axis
                 dataMin = Math.Min(dataMin, v)
                 dataMax = Math.Max(dataMax, v)
             Next
-            If IsX AndAlso s.ChartType = SeriesChartType.Column AndAlso s.Points.Count > 0 Then
-                dataMin -= 0.5
-                dataMax += 0.5
-            End If
+            columns = columns OrElse (s.ChartType = SeriesChartType.Column AndAlso s.Points.Count > 0)
         Next
+        If IsX AndAlso columns Then
+            ' Room for the columns' width on either side.
+            dataMin -= 0.5
+            dataMax += 0.5
+        End If
         If Double.IsInfinity(dataMin) Then
             dataMin = 0
             dataMax = 100

@@ -106,11 +106,6 @@ Public Class Chart
     End Sub
 
     Private Sub DrawArea(ByVal g As Graphics, ByVal a As ChartArea, ByVal ar As RectangleF)
-        If a.BackColor.A > 0 Then
-            Using brush As New SolidBrush(a.BackColor)
-                g.FillRectangle(brush, ar)
-            End Using
-        End If
         For Each lg As Legend In Legends
             If lg.DockedToChartArea = a.Name Then ar = DrawLegend(g, lg, ar)
         Next
@@ -131,9 +126,20 @@ Public Class Chart
                 margin(If(ax.Kind = Axis.KindY, 0, If(ax.Kind = Axis.KindX2, 1, If(ax.Kind = Axis.KindY2, 2, 3)))) = room + titleHeight + 8
             End If
         Next
+        If a.AxisX.IsShown() Then
+            ' Half the widest X label fits beside the plot at either end.
+            Dim half As Single = a.AxisX.Marks(0, DateTimeIntervalType.Auto).ConvertAll(Function(v) g.MeasureString(a.AxisX.LabelText(v), a.AxisX.LabelStyle.Font).Width / 2).DefaultIfEmpty().Max()
+            margin(0) = Math.Max(margin(0), half)
+            margin(2) = Math.Max(margin(2), half)
+        End If
         Dim plot As New RectangleF(ar.X + margin(0), ar.Y + margin(1), ar.Width - margin(0) - margin(2), ar.Height - margin(1) - margin(3))
         If plot.Width < 2 OrElse plot.Height < 2 Then Return
         mPlots(a) = plot
+        If a.BackColor.A > 0 Then
+            Using brush As New SolidBrush(a.BackColor)
+                g.FillRectangle(brush, plot)
+            End Using
+        End If
 
         For Each ax As Axis In a.Axes
             If ax.IsShown() Then DrawAxis(g, ax, plot)
