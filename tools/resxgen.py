@@ -18,14 +18,16 @@ import sys
 import zlib
 
 SWF = "System.Windows.Forms, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089"
+SD = "System.Drawing, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"
 
 
 def png(w, h, rgb):
-    raw = b"".join(b"\x00" + bytes(rgb) * w for _ in range(h))
+    # 32-bit RGBA: Mono leaves transparent labels blank over a 24-bit background image
+    raw = b"".join(b"\x00" + (bytes(rgb) + b"\xff") * w for _ in range(h))
 
     def chunk(kind, data):
         return struct.pack(">I", len(data)) + kind + data + struct.pack(">I", zlib.crc32(kind + data))
-    return (b"\x89PNG\r\n\x1a\n" + chunk(b"IHDR", struct.pack(">IIBBBBB", w, h, 8, 2, 0, 0, 0))
+    return (b"\x89PNG\r\n\x1a\n" + chunk(b"IHDR", struct.pack(">IIBBBBB", w, h, 8, 6, 0, 0, 0))
             + chunk(b"IDAT", zlib.compress(raw, 9)) + chunk(b"IEND", b""))
 
 
@@ -82,6 +84,15 @@ def binary_formatter(type_name, data):
     return bytes(out)
 
 
+def rectangle_f():
+    out = bytearray(struct.pack("<BiiII", 0, 1, -1, 1, 0))
+    out += b"\x0c" + struct.pack("<i", 2) + lpstring(SD)
+    out += b"\x05" + struct.pack("<i", 1) + lpstring("System.Drawing.RectangleF") + struct.pack("<i", 4)
+    out += b"".join(lpstring(m) for m in ("x", "y", "width", "height"))
+    out += b"\x00" * 4 + b"\x0b" * 4 + struct.pack("<i", 2)                     # four Singles
+    return bytes(out + struct.pack("<4f", 0, 0, 0, 0) + b"\x0b")
+
+
 def entry(key, spec):
     parts = spec.split(":")
     if parts[0] == "image":
@@ -95,8 +106,9 @@ def entry(key, spec):
         return ('  <data name="%s" mimetype="application/x-microsoft.net.object.binary.base64">\n'
                 '    <value>%s</value>\n  </data>\n' % (key, base64.b64encode(imagelist(int(parts[1]), cx, cy)).decode()))
     if parts[0] == "rectf":
-        return ('  <data name="%s" type="System.Drawing.RectangleF, System.Drawing">\n'
-                '    <value>0, 0, 0, 0</value>\n  </data>\n' % key)
+        # RectangleF has no TypeConverter: its resx value is a BinaryFormatter record, as the designer writes it
+        return ('  <data name="%s" mimetype="application/x-microsoft.net.object.binary.base64">\n'
+                '    <value>%s</value>\n  </data>\n' % (key, base64.b64encode(rectangle_f()).decode()))
     raise SystemExit("unknown spec " + spec)
 
 
