@@ -4,5 +4,5 @@ set -e
 export DEBIAN_FRONTEND=noninteractive
 apt-get update -qq
 apt-get install -y -qq mono-runtime libmono-system-windows-forms4.0-cil xvfb xauth gcc libc6-dev > /dev/null
-# the Windows-host stand-in (stubs/winhost), built into stubs/winhost/out/
+# the Windows-host stand-in (stubs/winhost), built into stubs/winhost/build/
 bash "$(dirname "$0")/../stubs/winhost/make.sh"

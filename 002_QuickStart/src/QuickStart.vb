@@ -140,7 +140,7 @@ Partial Public Class QuickStart
 
 #End Region
         'perform all conditional tests
-        If (bPreviousUpdatePresent <> bForceLanuageSwitch) Or (bLockOutBefore <> bLockOut) Then
+        If (bPreviousUpdatePresent <> bIsUpdatePresent) Or (bLockOutBefore <> bLockOut) Then
             bForceLanuageSwitch = True
         Else : bForceLanuageSwitch = False
         End If
@@ -183,10 +183,12 @@ Partial Public Class QuickStart
         If DetectEMB.Exists = False Then
             Statuslevel = StatusLabel.DebugModeLaunchAPP
             LaunchApp(False)
+            Return
         End If
         If DetectDebug.Exists = True Then
             Statuslevel = StatusLabel.DebugModeLaunchAPP
             LaunchApp(False)
+            Return
         End If
 
         LaunchApp(True)

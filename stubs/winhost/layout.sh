@@ -7,9 +7,12 @@ set -e
 repo=$(cd "$(dirname "$0")/../.." && pwd)
 root=${WINHOST_ROOT:?WINHOST_ROOT names the drive root}
 config=${CONFIGURATION:-Debug}
+# a new root is the embedded unit: EMBMode.inf (without it QuickStart starts the debug copy on D:)
+[ -d "$root/C" ] || embedded=1
 mkdir -p "$root/C/Program Files/PortableFlowmeter/state" \
 	"$root/D/Program Files/PortableFlowmeter/state" "$root/D/Flowmeter/state" "$root/D/Flowmeter/Sites" \
 	"$root/E"
+[ -z "$embedded" ] || touch "$root/D/Program Files/PortableFlowmeter/state/EMBMode.inf"
 place() { # built program, folder on the drives
 	if [ -f "$repo/$1" ]; then
 		mkdir -p "$root/$2"

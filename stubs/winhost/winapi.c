@@ -5,7 +5,7 @@
  * It answers as Windows XP Embedded (SP2) answers, or as a desktop Windows XP (SP3) when
  * WINHOST_OS=desktop. What Linux can do it does (the clock is read, memory is moved, files are
  * opened); what only Windows can do (power off, restart, log off, set the clock, lock, unlock or
- * dismount a volume, monitor power) succeeds and is written as one line to the host log named
+ * dismount a volume, monitor power, change the display mode) succeeds and is written as one line to the host log named
  * by WINHOST_LOG, so a run can be checked. It never changes this machine's clock or power.
  */
 #define _GNU_SOURCE
@@ -387,4 +387,61 @@ intptr_t SendMessageA(intptr_t hwnd, DWORD msg, intptr_t wparam, intptr_t lparam
 	else
 		host_log("SendMessageA 0x%X 0x%X 0x%X 0x%X", (int)hwnd, msg, (int)wparam, (int)lparam);
 	return 0;
+}
+
+/* the display modes of the unit's 800x480 panel and its 640x480 mode, in Windows' order */
+typedef struct {
+	char dmDeviceName[32];
+	WORD dmSpecVersion, dmDriverVersion, dmSize, dmDriverExtra;
+	DWORD dmFields;
+	int32_t dmPosition[4];
+	short dmColor, dmDuplex, dmYResolution, dmTTOption, dmCollate;
+	char dmFormName[32];
+	WORD dmLogPixels;
+	DWORD dmBitsPerPel, dmPelsWidth, dmPelsHeight, dmDisplayFlags, dmDisplayFrequency;
+} DEVMODEA;
+
+#define DM_BITSPERPEL 0x40000
+#define DM_PELSWIDTH 0x80000
+#define DM_PELSHEIGHT 0x100000
+#define DM_DISPLAYFREQUENCY 0x400000
+#define ENUM_CURRENT_SETTINGS (-1)
+#define ENUM_REGISTRY_SETTINGS (-2)
+#define DISP_CHANGE_BADMODE (-2)
+
+static const DWORD modes[][3] = { { 640, 480, 8 }, { 800, 480, 8 }, { 640, 480, 16 }, { 800, 480, 16 },
+				  { 640, 480, 32 }, { 800, 480, 32 } };
+static int current_mode = 5;
+
+BOOL EnumDisplaySettingsA(const char *device, DWORD mode, DEVMODEA *dm)
+{
+	int i = (int)mode == ENUM_CURRENT_SETTINGS || (int)mode == ENUM_REGISTRY_SETTINGS ? current_mode : (int)mode;
+	(void)device;
+	if (i < 0 || i >= (int)(sizeof modes / sizeof *modes) || dm->dmSize < sizeof *dm) {
+		set_error(ERROR_INVALID_PARAMETER);
+		return 0;
+	}
+	snprintf(dm->dmDeviceName, sizeof dm->dmDeviceName, "DISPLAY");
+	dm->dmFields = DM_BITSPERPEL | DM_PELSWIDTH | DM_PELSHEIGHT | DM_DISPLAYFREQUENCY;
+	dm->dmPelsWidth = modes[i][0];
+	dm->dmPelsHeight = modes[i][1];
+	dm->dmBitsPerPel = modes[i][2];
+	dm->dmDisplayFlags = 0;
+	dm->dmDisplayFrequency = 60;
+	return 1;
+}
+
+int ChangeDisplaySettingsA(const DEVMODEA *dm, DWORD flags)
+{
+	int i;
+	for (i = 0; dm && i < (int)(sizeof modes / sizeof *modes); i++)
+		/* the app's DEVMODE holds dmBitsPerPel in 16 bits */
+		if (dm->dmPelsWidth == modes[i][0] && dm->dmPelsHeight == modes[i][1] && (WORD)dm->dmBitsPerPel == modes[i][2]) {
+			host_log("ChangeDisplaySettingsA %ux%ux%u 0x%X", modes[i][0], modes[i][1], modes[i][2], flags);
+			current_mode = i;
+			return 0; /* DISP_CHANGE_SUCCESSFUL */
+		}
+	host_log("ChangeDisplaySettingsA %ux%ux%u 0x%X refused: no such mode", dm ? dm->dmPelsWidth : 0,
+		 dm ? dm->dmPelsHeight : 0, dm ? (WORD)dm->dmBitsPerPel : 0, flags);
+	return DISP_CHANGE_BADMODE;
 }

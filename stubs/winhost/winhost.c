@@ -9,7 +9,7 @@
  *  - serial ports: a pseudo-terminal takes the modem-line requests (TIOCMGET/TIOCMSET/TIOCMBIS/
  *    TIOCMBIC) that only a real port knows, so SerialPort.Open works on it.
  *  - process names: a program run by Mono shows as its assembly's name (PortablePCApp, GarleRix,
- *    Flashinator), not as mono-sgen, to the process list of the programs.
+ *    Flashinator), not as mono-sgen, to the programs on the same stand-in host (same drive root).
  *  - .bat files: started through the command interpreter on PATH (cmd), as Windows starts them.
  * The Windows DLL entry points (kernel32, user32, advapi32, coredll) are in winapi.c, in the same
  * library. $WINHOST_ROOT is read on every call; with it unset no path is changed.
@@ -283,11 +283,32 @@ static int assembly_of(long pid, char *out)
 	return 1;
 }
 
+/* the process pid runs on this stand-in host: with the same drive root */
+static int same_host(long pid)
+{
+	const char *root = getenv("WINHOST_ROOT");
+	char name[64], env[65536], want[PATH_MAX + 16];
+	size_t want_len;
+	ssize_t n;
+	int fd;
+
+	if (!root || !*root) return 0;
+	snprintf(name, sizeof name, "/proc/%ld/environ", pid);
+	if ((fd = open(name, O_RDONLY)) < 0) return 0;
+	n = read(fd, env + 1, sizeof env - 2);
+	close(fd);
+	if (n <= 0) return 0;
+	env[0] = 0;
+	want_len = snprintf(want, sizeof want, "%cWINHOST_ROOT=%s", 0, root) + 1;
+	return memmem(env, n + 1, want, want_len) != NULL;
+}
+
 /*
  * Mono names a process after the module in /proc/<pid>/maps that is the process's executable
  * (it follows symbolic links to compare them). For another Mono process this gives a copy of its
  * maps in which the runtime's file is named by a link <tmp>/winhost-<uid>/<Assembly>.exe that
  * leads to the runtime, so the process is named after its assembly, as on Windows. -1: not one.
+ * Only processes on the same stand-in host (the same drive root) are named so.
  */
 static int proc_maps(const char *path)
 {
@@ -301,7 +322,7 @@ static int proc_maps(const char *path)
 
 	if (strncmp(path, "/proc/", 6) != 0) return -1;
 	pid = strtol(path + 6, &end, 10);
-	if (end == path + 6 || strcmp(end, "/maps") != 0 || pid == getpid()) return -1;
+	if (end == path + 6 || strcmp(end, "/maps") != 0 || pid == getpid() || !same_host(pid)) return -1;
 	snprintf(link_path, sizeof link_path, "/proc/%ld/exe", pid);
 	if ((n = readlink(link_path, exe, sizeof exe - 1)) <= 0) return -1;
 	exe[n] = 0;
