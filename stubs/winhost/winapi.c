@@ -37,7 +37,6 @@ typedef uint16_t WORD;
 #define ERROR_INSUFFICIENT_BUFFER 122
 #define ERROR_MOD_NOT_FOUND 126
 #define ERROR_NO_SUCH_PRIVILEGE 1313
-#define ERROR_PRIVILEGE_NOT_HELD 1314
 
 static __thread DWORD last_error;
 
@@ -355,17 +354,14 @@ BOOL AdjustTokenPrivileges(intptr_t token, BOOL disable_all, const TOKEN_PRIVILE
 #define EWX_POWEROFF 8
 #define EWX_FORCEIFHUNG 0x10
 
+/* Under Mono the programs take their non-NT path (Environment.OSVersion is Unix), which asks
+ * without SeShutdownPrivilege: every request is recorded and succeeds. */
 BOOL ExitWindowsEx(DWORD flags, DWORD reason)
 {
 	char what[96];
 	snprintf(what, sizeof what, "%s%s%s%s%s%s", (flags & 0xB) ? "" : "|EWX_LOGOFF", (flags & EWX_SHUTDOWN) ? "|EWX_SHUTDOWN" : "",
 		 (flags & EWX_REBOOT) ? "|EWX_REBOOT" : "", (flags & EWX_POWEROFF) ? "|EWX_POWEROFF" : "",
 		 (flags & EWX_FORCE) ? "|EWX_FORCE" : "", (flags & EWX_FORCEIFHUNG) ? "|EWX_FORCEIFHUNG" : "");
-	if ((flags & (EWX_SHUTDOWN | EWX_REBOOT | EWX_POWEROFF)) && !shutdown_enabled) {
-		host_log("ExitWindowsEx %s 0x%X refused: SeShutdownPrivilege not enabled", what + 1, reason);
-		set_error(ERROR_PRIVILEGE_NOT_HELD);
-		return 0;
-	}
 	host_log("ExitWindowsEx %s 0x%X", what + 1, reason);
 	return 1;
 }
