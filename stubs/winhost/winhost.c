@@ -109,7 +109,8 @@ static const char *map_path(const char *path, char *out, size_t *drive_len)
 		else if (!getcwd(out, PATH_MAX)) return path;
 		else n = strlen(out);
 		/* names are found without regard to case only inside the drive root */
-		found = strncmp(out, root, root_len) == 0 && (out[root_len] == '/' || !out[root_len]);
+		p = *path == '/' ? path : out;
+		found = strncmp(p, root, root_len) == 0 && (p[root_len] == '/' || p[root_len] == '\\' || !p[root_len]);
 		if (n == 1) n = 0;
 		p = path;
 	} else
