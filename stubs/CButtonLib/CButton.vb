@@ -114,45 +114,67 @@ Public Class CButton
         Return Color.FromArgb(c.A, Math.Max(0, Math.Min(255, c.R + factor)), Math.Max(0, Math.Min(255, c.G + factor)), Math.Max(0, Math.Min(255, c.B + factor)))
     End Function
 
+    Private Function HasBlend() As Boolean
+        Return mColorFillBlend IsNot Nothing AndAlso mColorFillBlend.iColor IsNot Nothing AndAlso mColorFillBlend.iPoint IsNot Nothing _
+            AndAlso Math.Min(mColorFillBlend.iColor.Length, mColorFillBlend.iPoint.Length) > 0
+    End Function
+
     ''' <summary>
     ''' The blend's colours and positions in the form a gradient brush accepts: positions from 0 up
-    ''' to 1, never going back. A path gradient runs from its edge (0) to its centre (1), so for it
-    ''' the blend is turned round: the first colour sits at the centre point.
+    ''' to 1, never going back.
     ''' </summary>
-    Private Function BrushBlend(ByVal fromCentre As Boolean) As ColorBlend
+    Private Function BrushBlend() As ColorBlend
         Dim n As Integer = Math.Min(mColorFillBlend.iColor.Length, mColorFillBlend.iPoint.Length)
         Dim blend As New ColorBlend(Math.Max(n, 2))
         Dim last As Integer = blend.Colors.Length - 1
         For i As Integer = 0 To last
-            Dim k As Integer = Math.Min(If(fromCentre, last - i, i), n - 1)
-            Dim p As Single = Math.Max(0.0!, Math.Min(1.0!, mColorFillBlend.iPoint(k)))
+            Dim k As Integer = Math.Min(i, n - 1)
             blend.Colors(i) = Dimmed(mColorFillBlend.iColor(k))
-            blend.Positions(i) = Math.Max(If(i = 0, 0.0!, blend.Positions(i - 1)), If(fromCentre, 1 - p, p))
+            blend.Positions(i) = Math.Max(If(i = 0, 0.0!, blend.Positions(i - 1)), Math.Max(0.0!, Math.Min(1.0!, mColorFillBlend.iPoint(k))))
         Next
         blend.Positions(0) = 0.0!
         blend.Positions(last) = 1.0!
         Return blend
     End Function
 
-    Private Function FillBrush(ByVal path As GraphicsPath, ByVal r As Rectangle) As Brush
-        If mColorFillBlend Is Nothing OrElse mColorFillBlend.iColor Is Nothing OrElse mColorFillBlend.iPoint Is Nothing _
-            OrElse Math.Min(mColorFillBlend.iColor.Length, mColorFillBlend.iPoint.Length) = 0 Then
-            Return New SolidBrush(Dimmed(ColorFillSolid))
+    ''' <summary>
+    ''' Fills the shape with the blend from the centre point (the first colour) out to the edge (the
+    ''' last), as rings of the shape shrunk toward that point: a path gradient brush draws only a
+    ''' round spot under Mono.
+    ''' </summary>
+    Private Sub FillFromCentre(ByVal g As Graphics, ByVal path As GraphicsPath, ByVal r As Rectangle)
+        Const Rings As Integer = 24
+        Dim blend As ColorBlend = BrushBlend()
+        Dim centre As New PointF(r.Left + FocalPoints.CenterPtX * r.Width, r.Top + FocalPoints.CenterPtY * r.Height)
+        For i As Integer = Rings To 1 Step -1
+            Dim d As Single = CSng(i / Rings)
+            Dim k As Integer = 1
+            While k < blend.Positions.Length - 1 AndAlso blend.Positions(k) < d
+                k += 1
+            End While
+            Dim span As Single = blend.Positions(k) - blend.Positions(k - 1)
+            Dim f As Single = If(span > 0, Math.Min(1.0!, (d - blend.Positions(k - 1)) / span), 1.0!)
+            Dim c0 As Color = blend.Colors(k - 1)
+            Dim c1 As Color = blend.Colors(k)
+            Dim c As Color = Color.FromArgb(CInt(c0.A + (CInt(c1.A) - c0.A) * f), CInt(c0.R + (CInt(c1.R) - c0.R) * f),
+                                            CInt(c0.G + (CInt(c1.G) - c0.G) * f), CInt(c0.B + (CInt(c1.B) - c0.B) * f))
+            Using ring As GraphicsPath = CType(path.Clone(), GraphicsPath), m As New Matrix, brush As New SolidBrush(c)
+                m.Translate(centre.X, centre.Y)
+                m.Scale(d, d)
+                m.Translate(-centre.X, -centre.Y)
+                ring.Transform(m)
+                g.FillPath(brush, ring)
+            End Using
+        Next
+    End Sub
+
+    Private Function FillBrush(ByVal r As Rectangle) As Brush
+        If HasBlend() AndAlso (FillType = eFillType.GradientLinear OrElse FillType = eFillType.ColorFillBlend) Then
+            Dim brush As New LinearGradientBrush(r, Color.Black, Color.White, FillTypeLinear)
+            brush.InterpolationColors = BrushBlend()
+            Return brush
         End If
-        Select Case FillType
-            Case eFillType.Gradient, eFillType.GradientPath
-                Dim brush As New PathGradientBrush(path)
-                brush.CenterPoint = New PointF(r.Left + FocalPoints.CenterPtX * r.Width, r.Top + FocalPoints.CenterPtY * r.Height)
-                brush.FocusScales = New PointF(FocalPoints.FocusPtX, FocalPoints.FocusPtY)
-                brush.InterpolationColors = BrushBlend(True)
-                Return brush
-            Case eFillType.GradientLinear, eFillType.ColorFillBlend
-                Dim brush As New LinearGradientBrush(r, Color.Black, Color.White, FillTypeLinear)
-                brush.InterpolationColors = BrushBlend(False)
-                Return brush
-            Case Else
-                Return New SolidBrush(Dimmed(ColorFillSolid))
-        End Select
+        Return New SolidBrush(Dimmed(ColorFillSolid))
     End Function
 
     ''' <summary>
@@ -183,9 +205,13 @@ Public Class CButton
         Dim r As New Rectangle(0, 0, Width - 1, Height - 1)
         If r.Width < 2 OrElse r.Height < 2 Then Return
         Using path As GraphicsPath = ShapePath(r)
-            Using brush As Brush = FillBrush(path, r)
-                g.FillPath(brush, path)
-            End Using
+            If HasBlend() AndAlso (FillType = eFillType.Gradient OrElse FillType = eFillType.GradientPath) Then
+                FillFromCentre(g, path, r)
+            Else
+                Using brush As Brush = FillBrush(r)
+                    g.FillPath(brush, path)
+                End Using
+            End If
             Using pen As New Pen(BorderColor)
                 g.DrawPath(pen, path)
             End Using
