@@ -86,7 +86,10 @@ Public Class Axis
     Friend Sub GetRange(ByRef lo As Double, ByRef hi As Double)
         lo = Minimum
         hi = Maximum
-        If Not (Double.IsNaN(lo) OrElse Double.IsNaN(hi)) Then Return
+        If Not (Double.IsNaN(lo) OrElse Double.IsNaN(hi)) Then
+            If hi <= lo Then hi = lo + 1
+            Return
+        End If
         Dim dataMin As Double = Double.PositiveInfinity
         Dim dataMax As Double = Double.NegativeInfinity
         Dim columns As Boolean = False
@@ -144,7 +147,11 @@ Public Class Axis
         Dim lo As Double = ScaleView.ViewMinimum
         Dim hi As Double = ScaleView.ViewMaximum
         Dim markStep As Double = stepInterval * days
-        If Not markStep > 0 OrElse (hi - lo) / markStep > 50 Then markStep = NiceStep(hi - lo)
+        If Not markStep > 0 OrElse (hi - lo) / markStep > 50 Then
+            markStep = NiceStep(hi - lo)
+            ' Points numbered 1, 2, 3 ... are marked at whole numbers.
+            If IsX AndAlso markStep < 1 AndAlso SeriesOn().TrueForAll(Function(s) s.IsNumbered()) Then markStep = 1
+        End If
         Dim first As Double = Math.Ceiling(lo / markStep - 0.000001) * markStep
         Dim list As New List(Of Double)
         For i As Integer = 0 To 50

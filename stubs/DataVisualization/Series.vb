@@ -35,17 +35,18 @@ Public Class Series
     ''' </summary>
     Friend Function XValues() As Double()
         Dim x(Points.Count - 1) As Double
-        Dim allZero As Boolean = True
+        Dim numbered As Boolean = IsNumbered()
         For i As Integer = 0 To Points.Count - 1
-            x(i) = Points(i).XValue
-            If x(i) <> 0 Then allZero = False
+            x(i) = If(numbered, i + 1, Points(i).XValue)
         Next
-        If allZero Then
-            For i As Integer = 0 To x.Length - 1
-                x(i) = i + 1
-            Next
-        End If
         Return x
+    End Function
+
+    Friend Function IsNumbered() As Boolean
+        For Each p As DataPoint In Points
+            If p.XValue <> 0 Then Return False
+        Next
+        Return True
     End Function
 
 End Class
