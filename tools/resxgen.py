@@ -6,7 +6,7 @@
 SPEC is one of
     image:WxH[:RRGGBB]      a PNG of one flat colour (System.Drawing.Bitmap)
     imagelist:N:WxH         an ImageListStreamer holding N flat images, each a shade lighter than the last
-    rectf                   an empty System.Drawing.RectangleF (designer trackers)
+    rectf                   an empty System.Drawing.RectangleF (designer trackers), BinaryFormatter-serialized
 
 Mono can read an ImageListStreamer but not write one, so the stream is produced here in the layout that
 the framework's reader takes: a BinaryFormatter record of class ImageListStreamer whose Data member is
@@ -18,6 +18,7 @@ import sys
 import zlib
 
 SWF = "System.Windows.Forms, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089"
+SD = "System.Drawing, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"
 
 
 def png(w, h, rgb):
@@ -82,6 +83,16 @@ def binary_formatter(type_name, data):
     return bytes(out)
 
 
+def rectf():
+    # RectangleF has no TypeConverter: the designer's resx holds it BinaryFormatter-serialized
+    out = bytearray(struct.pack("<BiiII", 0, 1, -1, 1, 0))
+    out += b"\x0c" + struct.pack("<i", 2) + lpstring(SD)
+    out += b"\x05" + struct.pack("<i", 1) + lpstring("System.Drawing.RectangleF") + struct.pack("<i", 4)
+    out += b"".join(lpstring(m) for m in ("x", "y", "width", "height")) + b"\x00" * 4 + b"\x0b" * 4
+    out += struct.pack("<i", 2) + struct.pack("<ffff", 0, 0, 0, 0) + b"\x0b"
+    return bytes(out)
+
+
 def entry(key, spec):
     parts = spec.split(":")
     if parts[0] == "image":
@@ -95,8 +106,8 @@ def entry(key, spec):
         return ('  <data name="%s" mimetype="application/x-microsoft.net.object.binary.base64">\n'
                 '    <value>%s</value>\n  </data>\n' % (key, base64.b64encode(imagelist(int(parts[1]), cx, cy)).decode()))
     if parts[0] == "rectf":
-        return ('  <data name="%s" type="System.Drawing.RectangleF, System.Drawing">\n'
-                '    <value>0, 0, 0, 0</value>\n  </data>\n' % key)
+        return ('  <data name="%s" mimetype="application/x-microsoft.net.object.binary.base64">\n'
+                '    <value>%s</value>\n  </data>\n' % (key, base64.b64encode(rectf()).decode()))
     raise SystemExit("unknown spec " + spec)
 
 
