@@ -1362,8 +1362,11 @@ Public Class FlowmeterSettings_ControlContents
             Case UserLanguage.ChineseSimplified
                 Clbl.Font = New Font(strFont_Cs, iFontSz, iFontWt)
 
-            Case UserLanguage.Japanese
+            Case UserLanguage.Korean
                 Clbl.Font = New Font(strFont_Kr, iFontSz, iFontWt)
+
+            Case UserLanguage.Japanese
+                Clbl.Font = New Font(strFont_Jp, iFontSz, iFontWt)
 
             Case UserLanguage.Ruskie
                 Clbl.Font = New Font("Arial", iFontSz, iFontWt)

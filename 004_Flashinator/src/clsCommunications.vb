@@ -500,9 +500,11 @@ Public Class clsCommunications
     ''' </summary>
     Private Sub tmrCommunicationsMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrCommunicationsMain.Tick
         Dim mMessagesToProcessPerLoop As Integer = 10
-        ' The presence of this file alone requests reprogramming; its contents are not read.
+        ' The presence of this file alone requests reprogramming; its contents are not read. The
+        ' request is taken once: the file goes, or every tick would start the update over.
         Dim fiReprogramMode As New IO.FileInfo("D:\Program Files\PortableFlowmeter\state\AutoDSPUpdate.inf")
         If fiReprogramMode.Exists Then
+            fiReprogramMode.Delete()
             EnterReprogrammingMode()
         End If
         If mReProgrammingMode Then
@@ -873,13 +875,12 @@ Public Class clsCommunications
             End Try
             ' RxBytes holds only the bytes read on this tick, or Nothing when none arrived. States
             ' that need more than one tick's data copy it into their own buffers. ReDim takes an
-            ' upper bound, so RxBytes has bytecountRead + 1 elements, and loops over it also see a
-            ' trailing 0.
+            ' upper bound, so RxBytes is sized to bytecountRead - 1.
             If 0 < bytesAvailable Then
                 ReDim UART_ByteArray(bytesAvailable)
                 bytecountRead = serialPort.Read(UART_ByteArray, 0, bytesAvailable)
                 ReDim ReprogrammingTransaction.RxBytes(0)
-                ReDim ReprogrammingTransaction.RxBytes(bytecountRead)
+                ReDim ReprogrammingTransaction.RxBytes(bytecountRead - 1)
                 Array.Copy(UART_ByteArray, 0, ReprogrammingTransaction.RxBytes, 0, bytecountRead)
             Else
                 ReprogrammingTransaction.RxBytes = Nothing
@@ -1012,6 +1013,7 @@ Public Class clsCommunications
 
                 ReprogrammingTransaction.StateCounter_Limit = 500
                 If ReprogrammingTransaction.StateCounter > ReprogrammingTransaction.StateCounter_Limit Then
+                    UpdaterForm.tcheck_UpdateFlowmeterStep.Checked = 2
                     ReprogrammingTransaction.State = ReprogrammingState.ExitReprogrammingMode
                     ReprogrammingTransaction.StateCounter = 0
                 End If
@@ -1125,6 +1127,7 @@ Public Class clsCommunications
                     If fiUb.Exists Then
                         sLinesArray = System.IO.File.ReadAllLines(fiUb.FullName)
                     Else
+                        UpdaterForm.tcheck_UpdateFlowmeterStep.Checked = 2
                         ReprogrammingTransaction.State = ReprogrammingState.ExitReprogrammingMode
                         Exit Select
                     End If
