@@ -11,3 +11,5 @@ cd "$(dirname "$0")/.."
 mkdir -p stubs/mbusslave/build stubs/cgos/build
 gcc -shared -fPIC -O2 -o stubs/mbusslave/build/libmbusslave.net.so stubs/mbusslave/mbusslave.c -lmodbus
 gcc -shared -fPIC -O2 -o stubs/cgos/build/libCgos.so stubs/cgos/cgos.c
+# the Windows-host stand-in (stubs/winhost), built into stubs/winhost/build/
+bash stubs/winhost/make.sh
