@@ -60,8 +60,8 @@ Public Class ModbusTests
             Assert.True(slave.GetResetStatus())
             slave.ClearResetStatus()
             slave.Stop_ModbusTCP_Server()
-            WaitFor(Function() Not slave.ServerRunning)
-            Assert.Equal("Modbus Server Stopped", slave.ServerStatus)
+            WaitFor(Function() slave.ServerStatus = "Modbus Server Stopped")
+            Assert.False(slave.ServerRunning)
         Next
     End Sub
 
