@@ -7,7 +7,9 @@
  *    without regard to case, as on Windows. Folders are made with their parents on the drive, as
  *    .NET on Windows makes each folder of a path.
  *  - serial ports: a pseudo-terminal takes the modem-line requests (TIOCMGET/TIOCMSET/TIOCMBIS/
- *    TIOCMBIC) that only a real port knows, so SerialPort.Open works on it.
+ *    TIOCMBIC) that only a real port knows, so SerialPort.Open works on it; each fd keeps the DTR
+ *    and RTS bits set on it until it is closed, and each change is sent to the meter stand-in
+ *    that serves the pty (a datagram on ${METER_TIOCM_DIR:-/tmp}/tiocm-pts-N.sock).
  *  - process names: a program run by Mono shows as its assembly's name (PortablePCApp, GarleRix,
  *    Flashinator), not as mono-sgen, to the programs on the same stand-in host (same drive root).
  *  - .bat files: started through the command interpreter on PATH (cmd), as Windows starts them.
@@ -28,10 +30,12 @@
 #include <strings.h>
 #include <sys/ioctl.h>
 #include <sys/mman.h>
+#include <sys/socket.h>
 #include <sys/stat.h>
 #include <sys/statfs.h>
 #include <sys/statvfs.h>
 #include <sys/time.h>
+#include <sys/un.h>
 #include <unistd.h>
 #include <utime.h>
 
@@ -422,6 +426,26 @@ int execvp(const char *file, char *const argv[])
 
 static int modem_lines[1024];
 
+/*
+ * Tells the meter stand-in the lines of the pty it serves: one datagram with the fd's bits in
+ * decimal to ${METER_TIOCM_DIR:-/tmp}/tiocm-pts-N.sock for /dev/pts/N. Nobody listening is no error.
+ */
+static void tell_lines(int fd)
+{
+	const char *dir = getenv("METER_TIOCM_DIR");
+	char tty[64], text[16];
+	struct sockaddr_un to = { .sun_family = AF_UNIX };
+	int e = errno, s;
+
+	if (ttyname_r(fd, tty, sizeof tty) == 0 && strncmp(tty, "/dev/pts/", 9) == 0 &&
+	    snprintf(to.sun_path, sizeof to.sun_path, "%s/tiocm-pts-%s.sock", dir && *dir ? dir : "/tmp", tty + 9) < (int)sizeof to.sun_path &&
+	    (s = socket(AF_UNIX, SOCK_DGRAM | SOCK_NONBLOCK | SOCK_CLOEXEC, 0)) >= 0) {
+		sendto(s, text, snprintf(text, sizeof text, "%d", modem_lines[fd]), MSG_DONTWAIT, (struct sockaddr *)&to, sizeof to);
+		close(s);
+	}
+	errno = e;
+}
+
 int ioctl(int fd, unsigned long req, ...)
 {
 	REAL(ioctl);
@@ -429,7 +453,7 @@ int ioctl(int fd, unsigned long req, ...)
 	va_start(ap, req);
 	void *arg = va_arg(ap, void *);
 	va_end(ap);
-	int r = real_ioctl(fd, req, arg);
+	int e = errno, r = real_ioctl(fd, req, arg);
 
 	/* a pseudo-terminal has no modem lines: keep what the program set, as a port would */
 	if (r == -1 && (errno == ENOTTY || errno == EINVAL) && fd >= 0 && fd < 1024 && arg &&
@@ -439,7 +463,17 @@ int ioctl(int fd, unsigned long req, ...)
 		else if (req == TIOCMSET) modem_lines[fd] = *bits;
 		else if (req == TIOCMBIS) modem_lines[fd] |= *bits;
 		else modem_lines[fd] &= ~*bits;
+		if (req != TIOCMGET) tell_lines(fd);
+		errno = e;
 		r = 0;
 	}
 	return r;
+}
+
+/* a closed port's lines are forgotten: the next file on that fd starts with none */
+int close(int fd)
+{
+	REAL(close);
+	if (fd >= 0 && fd < 1024) modem_lines[fd] = 0;
+	return real_close(fd);
 }
