@@ -1,0 +1,4 @@
+' Stands in for the InvokeMethodOptions class of System.Management (WMI): the options of a method call.
+Public Class InvokeMethodOptions
+
+End Class
