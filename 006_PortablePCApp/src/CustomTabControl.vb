@@ -364,7 +364,7 @@ Partial Public Class CustomTabControl
 
         If TabPages(index).ImageIndex > -1 AndAlso ImageList IsNot Nothing Then
             image = ImageList.Images(TabPages(index).ImageIndex)
-        ElseIf TabPages(index).ImageKey.Trim.Length > 0 AndAlso ImageList IsNot Nothing Then
+        ElseIf Trim(TabPages(index).ImageKey).Length > 0 AndAlso ImageList IsNot Nothing Then
             image = ImageList.Images(TabPages(index).ImageKey)
         End If
 

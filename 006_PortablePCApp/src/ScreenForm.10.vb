@@ -478,7 +478,7 @@ Partial Public Class ScreenForm
     ''' Load only opens the startup dialog. Comm setup is left to the first timer tick after that
     ''' dialog has finished.
     ''' </summary>
-    Private Sub ScreenForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScreenForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         My.Forms.dlgStartupSetup.Show()
         My.Forms.dlgStartupSetup.BringToFront()
 

@@ -10,7 +10,7 @@ Partial Public Class ScreenForm
     Public Shared WithEvents ModbusTCPControl As New ModbusTCPSlave
     Public Shared WithEvents KeyPadNetAddress As New TKeyPadNetAddresses ' used for KeyPadIP and KeyPadSubnet
     Public WithEvents commInternalComm As clsSYMEDORBusComm_Portable
-    Private WithEvents EnterNewSiteForm As TNewSite
+    Private WithEvents EnterNewSiteForm As New TNewSite
 
     Public Sub Status_SetFlow(ByVal flow As Single)
     End Sub

@@ -232,14 +232,9 @@ Partial Public Class ScreenForm
     '******************************
 
 #Region " File System Variables "
-    ''' <summary>
-    ''' These paths start as Nothing. Path.Combine raises ArgumentNullException for a Nothing part,
-    ''' while the &amp; operator treats Nothing as an empty string and builds a path with no drive
-    ''' part.
-    ''' </summary>
-    Public Base_ExternalStorage_BasePath As String 'USB or SDcard drive, chosen on first launch
-    Public Sites_ExternalStorage_BasePath As String 'USB or SDcard drive, set to "<storage>\Sites"
-    Public Sites_BasePath As String 'USB or internal Flash drive, set to "<storage>\Sites"
+    Public Base_ExternalStorage_BasePath As String = "E:\FlowMeter" 'USB or SDcard drive, chosen on first launch
+    Public Sites_ExternalStorage_BasePath As String = "E:\FlowMeter\Sites" 'USB or SDcard drive, set to "<storage>\Sites"
+    Public Sites_BasePath As String = "D:\FlowMeter\Sites" 'USB or internal Flash drive, set to "<storage>\Sites"
     ''' <summary>
     ''' Arrays start as Nothing. Length, UBound and For Each all fail on Nothing, so check IsNot
     ''' Nothing before reading either list.
@@ -439,10 +434,7 @@ Partial Public Class ScreenForm
     Dim EntryUnitsStr, FlowUnitsStr, TotalUnitsStr, PowerUnitsStr, EnergyUnitsStr As String
     Public bThicknessMode As Boolean
 
-    ''' <summary>
-    ''' Nothing until created. Graph code that runs before that must not touch it.
-    ''' </summary>
-    Public LiveGraphHelper As GraphAxesHelpers
+    Public LiveGraphHelper As New GraphAxesHelpers
     Dim bDidMasterTabsJustChange As Boolean
 
     '------------------------------------------------------------------------------------------
