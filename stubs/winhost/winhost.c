@@ -109,7 +109,8 @@ static const char *map_path(const char *path, char *out, size_t *drive_len)
 		else if (!getcwd(out, PATH_MAX)) return path;
 		else n = strlen(out);
 		/* names are found without regard to case only inside the drive root */
-		found = strncmp(out, root, root_len) == 0 && (out[root_len] == '/' || !out[root_len]);
+		p = *path == '/' ? path : out;
+		found = strncmp(p, root, root_len) == 0 && (p[root_len] == '/' || p[root_len] == '\\' || !p[root_len]);
 		if (n == 1) n = 0;
 		p = path;
 	} else
@@ -152,6 +153,7 @@ WRAP1(int, __lxstat, (int v, const char *path, struct stat *st), (v, path_m, st)
 WRAP1(int, __lxstat64, (int v, const char *path, struct stat64 *st), (v, path_m, st))
 WRAP1(int, fstatat, (int fd, const char *path, struct stat *st, int fl), (fd, path_m, st, fl))
 WRAP1(int, fstatat64, (int fd, const char *path, struct stat64 *st, int fl), (fd, path_m, st, fl))
+WRAP1(int, statx, (int fd, const char *path, int fl, unsigned int mask, struct statx *st), (fd, path_m, fl, mask, st))
 WRAP1(int, statfs, (const char *path, struct statfs *st), (path_m, st))
 WRAP1(int, statfs64, (const char *path, struct statfs64 *st), (path_m, st))
 WRAP1(int, statvfs, (const char *path, struct statvfs *st), (path_m, st))
