@@ -335,7 +335,7 @@ Partial Public Class ScreenForm
             ' until LiveLogState_Stopped_Handler runs.
             commInternalComm.LiveDataLog.LiveDataLog_UserRequestStop()
             lbl_Log_CurrentLogStatus.Font = commInternalComm.Settings.ComboInits.MultiLanguage_GetCurrentFont(10, Drawing.FontStyle.Bold)
-            lbl_Log_CurrentLogStatus.Text = commInternalComm.Settings.ComboInits.p_mlstr_Log_LastLogFN & ": " & commInternalComm.LiveDataLog.fiDataLogName.Name & vbNewLine & _
+            lbl_Log_CurrentLogStatus.Text = commInternalComm.Settings.ComboInits.p_mlstr_Log_LastLogFN & ": " & commInternalComm.LiveDataLog.fiDataLogName?.Name & vbNewLine & _
                                             commInternalComm.Settings.ComboInits.p_mlstr_Log_NumLines & ": " & CStr(commInternalComm.LiveDataLog.LiveLog_CurrentSize_Lines).PadRight(7) & _
                                             commInternalComm.Settings.ComboInits.p_mlstr_Log_Duration & ": " & ((-(commInternalComm.LiveDataLog.LiveLog_RecordingTime.Ticks) / (36 * (10 ^ 9))).ToString("F2").PadLeft(9)) & " " & commInternalComm.Settings.ComboInits.p_mlstr_Log_DurationHours
         ElseIf (tcmbo_Log_Status.TSelectedIndex = 1) Then
