@@ -61,4 +61,28 @@ Public Class PortablePCAppRulesTests
         Assert.Equal(7.5D, CDec(Snapshot.DataArray(58)))
     End Sub
 
+    <Fact>
+    Public Sub PipeDiameterConvertsBetweenMilliInchesAndTheShownUnits()
+        Dim Box As New PortablePCApp.TouchControlUpDown
+        Dim Caption As New PortablePCApp.MultiLanguageStructures.MultiLanguageString With {.En = "Pipe OD"}
+        Dim OD As New PortablePCApp.FlowmeterSetting(PortablePCApp.ParameterEnum.RFIBUS_PARAM_PIPE_OD, Box, Caption, PortablePCApp.SettingsDataType.TypeFloat, True)
+        OD.BaseRange(250, 200000, 0)
+        OD.InitUnits(PortablePCApp.SettingsUnits_Base.milliInches, PortablePCApp.SettingsUnits_Entry.Inches_mm, 3)
+        Try
+            PortablePCApp.FlowmeterSetting.mUnitsEntryType = PortablePCApp.SettingsUnits_EntryType.English
+            OD.InitGUIValue_BaseUnits(1400)
+            Assert.Equal(1.4, Box.Value, 3)
+
+            PortablePCApp.FlowmeterSetting.mUnitsEntryType = PortablePCApp.SettingsUnits_EntryType.Metric
+            OD.InitGUIValue_BaseUnits(1400)
+            Assert.Equal(35.6, Box.Value, 3)
+
+            ' 50.8 mm entered goes to the meter as 2000 thousandths of an inch.
+            OD.InitGUI(50.8, 250, 200000, 0)
+            Assert.Equal(Frame("L2323i2000"), OD.GenerateSYMEDORMsg_From_ReqDSPValue().TxBytes)
+        Finally
+            PortablePCApp.FlowmeterSetting.mUnitsEntryType = PortablePCApp.SettingsUnits_EntryType.English
+        End Try
+    End Sub
+
 End Class
