@@ -13,6 +13,8 @@
  *  - process names: a program run by Mono shows as its assembly's name (PortablePCApp, GarleRix,
  *    Flashinator), not as mono-sgen, to the programs on the same stand-in host (same drive root).
  *  - .bat files: started through the command interpreter on PATH (cmd), as Windows starts them.
+ *  - programs started by a drive path: Mono is given the path of the folder the drive path names,
+ *    so the program finds the dlls and the .config beside it.
  * The Windows DLL entry points (kernel32, user32, advapi32, coredll) are in winapi.c, in the same
  * library. $WINHOST_ROOT is read on every call; with it unset no path is changed.
  */
@@ -46,6 +48,7 @@ int __lxstat(int v, const char *path, struct stat *st);
 int __lxstat64(int v, const char *path, struct stat64 *st);
 extern char **environ;
 static int proc_maps(const char *path);
+static int drive_list(const char *path);
 
 #define REAL(name) static __typeof__(name) *real_##name; \
 	if (!real_##name) real_##name = (__typeof__(name) *)dlsym(RTLD_NEXT, #name)
@@ -196,6 +199,7 @@ WRAP1(int, symlink, (const char *target, const char *path), (target, path_m))
 		mode_t mode = 0; \
 		if (fl & (O_CREAT | O_TMPFILE)) { va_list ap; va_start(ap, fl); mode = va_arg(ap, mode_t); va_end(ap); } \
 		int maps = proc_maps(path); \
+		if (maps < 0) maps = drive_list(path); \
 		return maps >= 0 ? maps : OPEN_CALL; \
 	}
 #define OPEN_CALL real_open(path_m, fl, mode)
@@ -373,6 +377,7 @@ FILE *fopen(const char *path, const char *mode)
 	REAL(fopen);
 	MAPPED(path);
 	int maps = proc_maps(path);
+	if (maps < 0) maps = drive_list(path);
 	return maps >= 0 ? fdopen(maps, mode) : real_fopen(path_m, mode);
 }
 
@@ -381,7 +386,95 @@ FILE *fopen64(const char *path, const char *mode)
 	return fopen(path, mode);
 }
 
+/* ---- drives ---- */
+
+#define DRIVE_NO_ROOT_DIR 1
+#define DRIVE_REMOVABLE 2
+#define DRIVE_FIXED 3
+
+/* the type of the drive that a root path such as "C:\" names: C: and D: are the PC's disks, any
+ * other drive folder under the root is a removable stick */
+static unsigned int drive_type(const unsigned short *name, int len)
+{
+	char drive[3] = { 0, ':', 0 }, buf[PATH_MAX];
+	struct stat st;
+	if (len < 2 || name[1] != ':' || name[0] > 127 || !isalpha(name[0])) return DRIVE_NO_ROOT_DIR;
+	drive[0] = toupper(name[0]);
+	if (stat(map_path(drive, buf, NULL), &st) != 0 || !S_ISDIR(st.st_mode)) return DRIVE_NO_ROOT_DIR;
+	return drive[0] == 'C' || drive[0] == 'D' ? DRIVE_FIXED : DRIVE_REMOVABLE;
+}
+
+/*
+ * Mono lists the drives (DriveInfo.GetDrives, Environment.GetLogicalDrives) from the mount
+ * table /proc/self/mountinfo, and takes a drive's type from its file system type, which never
+ * makes a removable drive on Linux. On a stand-in host (WINHOST_ROOT set) the process sees a mount
+ * table of the drive root's drives, "C:\" for the folder C, in drive order, and Mono's drive-type
+ * call is answered by drive_type. Sizes and free space are those of the file system that holds
+ * each drive folder (statvfs of the drive path, mapped above). -1: not the mount table.
+ */
+static int drive_list(const char *path)
+{
+	const char *root = getenv("WINHOST_ROOT");
+	char own[64], folder[PATH_MAX], *src, *d;
+	void (*add_internal_call)(const char *, const void *);
+	static int registered;
+	struct dirent *e;
+	struct stat st;
+	DIR *dir;
+	int out, letter, n = 0;
+
+	snprintf(own, sizeof own, "/proc/%d/mountinfo", (int)getpid());
+	if (!root || !*root || (strcmp(path, "/proc/self/mountinfo") != 0 && strcmp(path, own) != 0)) return -1;
+	if (!registered && (add_internal_call = dlsym(RTLD_DEFAULT, "mono_add_internal_call")) != NULL) {
+		add_internal_call("System.IO.DriveInfo::GetDriveTypeInternal", (const void *)drive_type);
+		registered = 1;
+	}
+	if ((out = memfd_create("mountinfo", 0)) < 0 || !(dir = opendir(root))) return out;
+	for (letter = 'A'; letter <= 'Z'; letter++) {
+		rewinddir(dir);
+		while ((e = readdir(dir)) != NULL)
+			if (toupper((unsigned char)e->d_name[0]) == letter && !e->d_name[1]) break;
+		snprintf(folder, sizeof folder, "%s/%s", root, e ? e->d_name : "");
+		if (!e || stat(folder, &st) != 0 || !S_ISDIR(st.st_mode)) continue;
+		/* the source, the drive folder, with the spaces escaped as the kernel does */
+		n++;
+		dprintf(out, "%d 1 0:%d / %c:\\134 rw - %s ", n, n, letter, letter == 'C' || letter == 'D' ? "ntfs" : "vfat");
+		for (src = folder; *src; src = d + 1) {
+			d = src + strcspn(src, " \t\n\\");
+			write(out, src, d - src);
+			if (!*d) break;
+			dprintf(out, "\\%03o", *d);
+		}
+		dprintf(out, " rw\n");
+	}
+	closedir(dir);
+	lseek(out, 0, SEEK_SET);
+	return out;
+}
+
 /* ---- .bat files ---- */
+
+static int is_mono(const char *path)
+{
+	const char *base = strrchr(path, '/');
+	return strncmp(base ? base + 1 : path, "mono", 4) == 0;
+}
+
+/*
+ * Mono takes a program's folder (its application base, where the dlls beside it and its .config
+ * are found) from the assembly's path as given: a drive path is given to Mono as the folder it
+ * names. args: argv with its first .exe argument mapped.
+ */
+#define MONO_ARGS(args, argv) \
+	size_t argc_, i_; \
+	for (argc_ = 0; argv[argc_]; argc_++); \
+	char *args[argc_ + 1], exe_[PATH_MAX]; \
+	memcpy(args, argv, (argc_ + 1) * sizeof *args); \
+	for (i_ = 1; i_ < argc_; i_++) \
+		if (strlen(argv[i_]) > 4 && strcasecmp(argv[i_] + strlen(argv[i_]) - 4, ".exe") == 0) { \
+			args[i_] = (char *)map_path(argv[i_], exe_, NULL); \
+			break; \
+		}
 
 int execve(const char *path, char *const argv[], char *const envp[])
 {
@@ -408,6 +501,10 @@ int execve(const char *path, char *const argv[], char *const envp[])
 		errno = ENOENT;
 		return -1;
 	}
+	if (is_mono(path_m)) {
+		MONO_ARGS(args, argv);
+		return real_execve(path_m, args, envp);
+	}
 	return real_execve(path_m, argv, envp);
 }
 
@@ -419,7 +516,12 @@ int execv(const char *path, char *const argv[])
 int execvp(const char *file, char *const argv[])
 {
 	REAL(execvp);
-	return strchr(file, '/') ? execve(file, argv, environ) : real_execvp(file, argv);
+	if (strchr(file, '/')) return execve(file, argv, environ);
+	if (is_mono(file)) {
+		MONO_ARGS(args, argv);
+		return real_execvp(file, args);
+	}
+	return real_execvp(file, argv);
 }
 
 /* ---- serial ports ---- */
