@@ -1,8 +1,9 @@
 #!/bin/bash
 # Lays out the drive root ($WINHOST_ROOT) as the product's install does: drives C: and D: (the
-# PC's disks) and E: (the USB stick with the updater), the state folders, and each built program
-# (its output folder with its dlls) where QuickStart starts it. A program that is not built yet is
-# left out; files already on the drives stay.
+# PC's disks) and E: (the USB stick with the updater), the state folders, the dash folder's tools
+# (dash/: EnableHORM.bat, UpdateBIOS.bat, TouchCal.exe), and each built program (its output folder
+# with its dlls) where QuickStart starts it. A program that is not built yet is left out; files
+# already on the drives stay.
 set -e
 repo=$(cd "$(dirname "$0")/../.." && pwd)
 root=${WINHOST_ROOT:?WINHOST_ROOT names the drive root}
@@ -11,7 +12,8 @@ config=${CONFIGURATION:-Debug}
 [ -d "$root/C" ] || embedded=1
 mkdir -p "$root/C/Program Files/PortableFlowmeter/state" \
 	"$root/D/Program Files/PortableFlowmeter/state" "$root/D/Flowmeter/state" "$root/D/Flowmeter/Sites" \
-	"$root/E"
+	"$root/E" "$root/C/Program Files/PortableFlowmeter/dash"
+cp -L "$repo/stubs/winhost/dash/"* "$root/C/Program Files/PortableFlowmeter/dash/"
 [ -z "$embedded" ] || touch "$root/D/Program Files/PortableFlowmeter/state/EMBMode.inf"
 place() { # built program, folder on the drives
 	if [ -f "$repo/$1" ]; then
