@@ -436,7 +436,7 @@ static int drive_list(const char *path)
 			if (toupper((unsigned char)e->d_name[0]) == letter && !e->d_name[1]) break;
 		snprintf(folder, sizeof folder, "%s/%s", root, e ? e->d_name : "");
 		if (!e || stat(folder, &st) != 0 || !S_ISDIR(st.st_mode)) continue;
-		/* the source, the drive folder, with the spaces escaped as the kernel does */
+		/* mount point C:\ and source (the drive folder) escaped as the kernel writes them */
 		n++;
 		dprintf(out, "%d 1 0:%d / %c:\\134 rw - %s ", n, n, letter, letter == 'C' || letter == 'D' ? "ntfs" : "vfat");
 		for (src = folder; *src; src = d + 1) {
@@ -452,7 +452,7 @@ static int drive_list(const char *path)
 	return out;
 }
 
-/* ---- .bat files ---- */
+/* ---- starting programs: drive paths and .bat files ---- */
 
 static int is_mono(const char *path)
 {
