@@ -1,8 +1,8 @@
 #!/bin/bash
 # Lays out the drive root ($WINHOST_ROOT) as the product's install does: drives C: and D: (the
 # PC's disks) and E: (the USB stick with the updater), the state folders, the dash folder's tools
-# (dash/: EnableHORM.bat, UpdateBIOS.bat, TouchCal.exe), and each built program (its output folder
-# with its dlls) where QuickStart starts it. A program that is not built yet is left out; files
+# (dash/: EnableHORM.bat, UpdateBIOS.bat, TouchCal.exe), devcon.exe beside the app, and each built
+# program (its output folder with its dlls) where QuickStart starts it. A program that is not built yet is left out; files
 # already on the drives stay.
 set -e
 repo=$(cd "$(dirname "$0")/../.." && pwd)
@@ -22,5 +22,7 @@ place() { # built program, folder on the drives
 	fi
 }
 place "006_PortablePCApp/src/bin/$config/PortablePCApp.exe" "C/Program Files/PortableFlowmeter/app"
+# the app ships devcon beside itself (clsEthernetControl runs it only when it is there)
+[ ! -d "$root/C/Program Files/PortableFlowmeter/app" ] || cp -L "$repo/stubs/winhost/system32/devcon.exe" "$root/C/Program Files/PortableFlowmeter/app/"
 place "001_GarleRix/src/bin/$config/GarleRix.exe" "C/Program Files/PortableFlowmeter/dash"
 place "004_Flashinator/src/bin/$config/Flashinator.exe" "E/PortableFlowmeter/updater"
