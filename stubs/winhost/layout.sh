@@ -20,5 +20,7 @@ place() { # built program, folder on the drives
 	fi
 }
 place "006_PortablePCApp/src/bin/$config/PortablePCApp.exe" "C/Program Files/PortableFlowmeter/app"
+# the app ships devcon beside itself (clsEthernetControl runs it only when it is there)
+[ ! -d "$root/C/Program Files/PortableFlowmeter/app" ] || cp -L "$repo/stubs/winhost/system32/devcon.exe" "$root/C/Program Files/PortableFlowmeter/app/"
 place "001_GarleRix/src/bin/$config/GarleRix.exe" "C/Program Files/PortableFlowmeter/dash"
 place "004_Flashinator/src/bin/$config/Flashinator.exe" "E/PortableFlowmeter/updater"
