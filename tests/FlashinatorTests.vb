@@ -35,7 +35,7 @@ Public Class FlashinatorTests
     End Function
 
     ''' <summary>A tap in the middle of a CButton: the mouse down and up that raise ClickButtonArea.</summary>
-    Private Shared Sub Tap(ByVal target As Control)
+    Friend Shared Sub Tap(ByVal target As Control)
         Dim args As New MouseEventArgs(MouseButtons.Left, 1, target.Width \ 2, target.Height \ 2, 0)
         For Each handler As String In {"OnMouseDown", "OnMouseUp"}
             GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {args})

@@ -48,9 +48,9 @@ Public Class TKeyPadNetAddresses
         CButton1.ClickButtonArea, CButtonD.ClickButtonArea
         '-------------------------------
         Dim tmpCButton As CButtonLib.CButton = CType(Sender, CButtonLib.CButton)
-        ' The button caption is passed as the key, so a digit key's caption must stay a single
-        ' digit.
-        Me.AddDigitDot(tmpCButton.Text)
+        ' The first character of the button caption is the key: a digit, or the dot of the
+        ' ".  /  Tab" key.
+        Me.AddDigitDot(tmpCButton.Text.Substring(0, 1))
     End Sub
     '-------------------------------------------------------------------------------
     Public Sub AddDigitDot(ByVal digidot As String)

@@ -294,7 +294,7 @@ Public Class clsEthernetControl
 
     Sub ChangeDGateway(ByVal NewGateway As String)
         'Checks input parameters
-        If NewGateway = strDefaultGateway_Factory Then
+        If NewGateway = strDefaultGateway Then
             Return
         End If
         If Not IsValidDGateway(NewGateway) Then
@@ -302,7 +302,7 @@ Public Class clsEthernetControl
         End If
 
         'Checks rules and executes
-        strDefaultGateway_Factory = NewGateway
+        strDefaultGateway = NewGateway
 
         'Output to EthernetXXXXbuffer
         SaveEthernetSettings()
@@ -381,9 +381,9 @@ Public Class clsEthernetControl
     End Function
 
     Function IsValidPort(ByVal NewPort As Integer) As Boolean
-        ' Only port 500 passes, so any other value read from the file or passed to ChangePort
-        ' leaves int_ModbusTCP_Port as it was.
-        If NewPort = 500 Then
+        ' Only port 502, the one the Modbus server serves, passes, so any other value read from
+        ' the file or passed to ChangePort leaves int_ModbusTCP_Port as it was.
+        If NewPort = 502 Then
             Return True
         Else
             Return False
