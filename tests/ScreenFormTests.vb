@@ -1,0 +1,63 @@
+Imports System.Reflection
+Imports PortablePCApp
+
+''' <summary>
+''' PortablePCApp's main form as the program builds it (the My.Forms default instance), with the
+''' Windows-host stand-in loaded and a drive root of the test's own.
+''' </summary>
+Public Class ScreenFormTests
+    Implements IDisposable
+
+    Private ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "sf" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(Root, "C"))
+        Directory.CreateDirectory(Path.Combine(Root, "D"))
+        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
+        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        PortablePCApp.My.MyProject.Forms.ScreenForm = Nothing
+        Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)
+        Directory.Delete(Root, True)
+    End Sub
+
+    ''' <summary>Presses an arrow, as a tap on it does.</summary>
+    Private Shared Sub Press(ByVal arrow As BigNav)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(arrow, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub BigNavArrowsPageThroughEveryTabInTheCodesOrderAndWrap()
+        Dim f = PortablePCApp.My.MyProject.Forms.ScreenForm
+        ' the first monitor tick makes the comm object that every page change reads
+        f.commInternalComm = New clsSYMEDORBusComm_Portable
+        f.CreateControl()
+        Dim groups() As CustomTabControl = {f.Display_CTabControl, f.Site_CTabControl, f.Meter_CTabControl, f.Log_CTabControl,
+                                            f.IO_CTabControl, f.Advanced_CTabControl, f.Cal_CTabControl, f.System_CTabControl}
+        Dim visited As New List(Of TabPage)
+        For Each group In groups
+            For Each page As TabPage In group.TabPages
+                Assert.Same(group, f.Main_TabControl.SelectedTab.Controls(0))
+                Assert.Same(page, group.SelectedTab)
+                visited.Add(page)
+                Press(f.BigNav_Right)
+            Next
+        Next
+        ' past System's last page the ring starts again on the meters
+        Assert.Equal(0, f.Main_TabControl.SelectedIndex)
+        Assert.Same(f.Display_TabPage2_Meters, f.Display_CTabControl.SelectedTab)
+        ' the pages the code reaches by number
+        Assert.Equal(New TabPage() {f.Site_TabPage_Fluid, f.Meter_TabPage2_Filter, f.Log_TabPage_SelectData, f.Adv_TabPage2_Signals},
+                     New TabPage() {f.Site_CTabControl.TabPages(1), f.Meter_CTabControl.TabPages(3), f.Log_CTabControl.TabPages(1), f.Advanced_CTabControl.TabPages(0)})
+        Assert.Equal(New TabPage() {f.Adv_TabPage2_Power, f.Adv_TabPage2_Disk, f.Adv_TabPage2_Storage, f.Adv_TabPage2_DateTime, f.Adv_TabPage2_Update, f.Adv_TabPage2_IntComm},
+                     New TabPage() {f.System_CTabControl.TabPages(1), f.System_CTabControl.TabPages(2), f.System_CTabControl.TabPages(4), f.System_CTabControl.TabPages(6), f.System_CTabControl.TabPages(7), f.System_CTabControl.TabPages(8)})
+        Assert.Equal(visited.Count, visited.Distinct().Count())
+        ' and back: left from the first page is System's last
+        Press(f.BigNav_Left)
+        Assert.Equal(7, f.Main_TabControl.SelectedIndex)
+        Assert.Same(f.Adv_TabPage2_IntComm, f.System_CTabControl.SelectedTab)
+    End Sub
+
+End Class
