@@ -321,7 +321,7 @@ Public Class dlgStartupSetup
         SetupTime_mS = SetupTimeMax_mS
     End Sub
 
-    Private Sub tchkStartUsingLastUnits_Click(sender As Object, e As System.EventArgs) Handles tchkStartUsingLastUnits.Click
+    Private Sub tchkStartUsingLastUnits_Click(sender As Object, e As System.EventArgs) Handles tchkStartUsingLastUnits.TCheckedChanged
         '*_TCheckedChanged will control checked status and text colors
         StartupSelection = Settings_Reload.Use_No_Site_Last_FlowTotalUnits
         ' Clicking an option leaves 5000 ms of the 20000 ms window, so the countdown jumps to 5
@@ -332,16 +332,16 @@ Public Class dlgStartupSetup
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler is attached to tchkStartUsingWizard.Click.
+    ''' Despite its name, this handler is attached to tchkStartUsingWizard.TCheckedChanged.
     ''' </summary>
-    Private Sub tchkStartUsingLastSettings_Click(sender As Object, e As System.EventArgs) Handles tchkStartUsingWizard.Click
+    Private Sub tchkStartUsingLastSettings_Click(sender As Object, e As System.EventArgs) Handles tchkStartUsingWizard.TCheckedChanged
         '*_TCheckedChanged will control checked status and text colors
         StartupSelection = Settings_Reload.Use_Wizard
         SetupTime_mS = SetupTimeMax_mS - SetupTimeClickedRemaining_mS
         SetupSelectionChangedLock = True
     End Sub
 
-    Private Sub tchkStartUsingFactoryDefaults_Click(sender As Object, e As System.EventArgs) Handles tchkStartUsingFactoryDefaults.Click
+    Private Sub tchkStartUsingFactoryDefaults_Click(sender As Object, e As System.EventArgs) Handles tchkStartUsingFactoryDefaults.TCheckedChanged
         '*_TCheckedChanged will control checked status and text colors
         StartupSelection = Settings_Reload.Use_No_Site_Factory_Defaults
         SetupTime_mS = SetupTimeMax_mS - SetupTimeClickedRemaining_mS
