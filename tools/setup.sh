@@ -6,6 +6,8 @@ apt-get update -qq
 apt-get install -y -qq mono-runtime libmono-system-windows-forms4.0-cil xvfb xauth > /dev/null
 # Linux's ping, which the Windows-host stand-in's ping hands its echo requests to
 apt-get install -y -qq iputils-ping > /dev/null
+# ip (network namespaces, veth), which the network card's stand-in (stubs/netcard) uses
+apt-get install -y -qq iproute2 > /dev/null
 # Native stand-ins (stubs/), built into git-ignored folders; the builds copy them beside the
 # assemblies that load them. Modbus engine over libmodbus; board driver.
 apt-get install -y -qq gcc libc6-dev libmodbus-dev > /dev/null
