@@ -205,7 +205,7 @@ Public Class FlowmeterSetting
             ' special cases in GUI value display and also for which corresponding BASE value to use.
             '******************************
 
-            Case (SettingsUnits_Entry.None)
+            Case (SettingsUnits_Entry.milliFactor)
                 'Force no units for now.
                 mGUICaptionUnits = ""
 
@@ -265,7 +265,7 @@ Public Class FlowmeterSetting
             Case (SettingsUnits_Entry.volTotal)
                 mGUICaptionUnits = " (" + mGUIUserPowerUnitsCaption + ")"
 
-            Case (SettingsUnits_Entry.custom)
+            Case (SettingsUnits_Entry.None)
                 mGUICaptionUnits = ""
 
             Case Else
@@ -298,7 +298,7 @@ Public Class FlowmeterSetting
                     Return (Math.Round(ValBase * 0.3048))
                 End If
 
-            Case (SettingsUnits_Entry.None)
+            Case (SettingsUnits_Entry.milliFactor)
                 Return (ValBase / 1000)
 
             Case (SettingsUnits_Entry.linNanoSec)
@@ -311,7 +311,7 @@ Public Class FlowmeterSetting
             Case (SettingsUnits_Entry.linMilliSec)
                 Return (ValBase / 1000)
 
-            ' Seconds use tenths as base: 25 shows as 2.5. The other time units and None divide by
+            ' Seconds use tenths as base: 25 shows as 2.5. The other time units and milliFactor divide by
             ' 1000: 2500 shows as 2.5.
             Case (SettingsUnits_Entry.linSec)
                 Return (ValBase / 10)
@@ -343,7 +343,7 @@ Public Class FlowmeterSetting
             Case (SettingsUnits_Entry.volTotal)
                 Return (ValBase / 100)
 
-            Case (SettingsUnits_Entry.custom)
+            Case (SettingsUnits_Entry.None)
                 ' Sets base value, but not units multiplier etc. until later reselect or reset.
                 Return (ValBase)
 
@@ -370,7 +370,7 @@ Public Class FlowmeterSetting
                     Return (System.Math.Round(ValGUI / 0.3048))
                 End If
 
-            Case (SettingsUnits_Entry.None)
+            Case (SettingsUnits_Entry.milliFactor)
                 Return (ValGUI * 1000)
 
             Case (SettingsUnits_Entry.linNanoSec)
@@ -409,7 +409,7 @@ Public Class FlowmeterSetting
             Case (SettingsUnits_Entry.volTotal)
                 Return (ValGUI * 100)
 
-            Case (SettingsUnits_Entry.custom)
+            Case (SettingsUnits_Entry.None)
                 Return (ValGUI)
 
             Case Else

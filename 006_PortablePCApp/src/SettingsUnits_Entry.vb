@@ -29,5 +29,4 @@ Public Enum SettingsUnits_Entry
     linSec = TicksToSecs
     volFlow = FlowUserX100
     volTotal = PowerUserX100
-    custom = None
 End Enum
