@@ -1203,6 +1203,26 @@ Partial Public Class FlowmeterSettings_ControlContents
                                                      1, 1, 1, 1, 1, 1, 1, 1, 1, 1,
                                                      1, 1, 1, 1, 1, 1, 1, 1, 1}
 
+        ' The pipe table's material list names the same materials in the same order, with its own
+        ' codes and flags (ScheduleHelper, made just before this runs).
+        ScheduleHelper.mlCap_ScheduledPipeMaterial = mlCap_Pipe_Material
+        With ScheduleHelper.mlccc_ScheduledPipeMaterial
+            .En = mlccc_Pipe_Material.En
+            .De = mlccc_Pipe_Material.De
+            .Fr = mlccc_Pipe_Material.Fr
+            .Sp = mlccc_Pipe_Material.Sp
+            .Jp = mlccc_Pipe_Material.Jp
+            .Ru = mlccc_Pipe_Material.Ru
+            .Cs = mlccc_Pipe_Material.Cs
+            .Kr = mlccc_Pipe_Material.Kr
+            .Pg = mlccc_Pipe_Material.Pg
+            .It = mlccc_Pipe_Material.It
+            .Du = mlccc_Pipe_Material.Du
+            .Sw = mlccc_Pipe_Material.Sw
+            .Nw = mlccc_Pipe_Material.Nw
+            .Pl = mlccc_Pipe_Material.Pl
+        End With
+
 
         mlCap_Pipe_Diameter.En = "Pipe OD"
         mlCap_Pipe_Diameter.De = "Außendurchmesser des Rohres"

@@ -407,8 +407,8 @@ Partial Public Class FlowmeterSettings_PipeSchedules
                 If (Val(mlccc_Nominal_Sz_Eng.En(i + 1)) = 0.0#) Then mlccc_Active_NominalSizes.Valids(i + 1) = 0
             End If
             Active_OD_Array(i) = tmpOD(i)
-            ' Wall thickness is half the difference between OD and ID. For example, (0.1143 -
-            ' 0.1023) / 2 = 0.006.
+            ' Wall thickness is half the difference between OD and ID. For example, (4.5 -
+            ' 4.026) / 2 = 0.237.
             Active_WT_Array(i) = (tmpOD(i) - tmpID(i)) / (2.0F)
         Next i
     End Sub
@@ -616,9 +616,9 @@ Partial Public Class FlowmeterSettings_PipeSchedules
         ' entry. Slot k therefore reads table row k - 1. The value must not exceed the length of
         ' the active table, or indexing throws.
         If (mSelectedNominalSize_RFIbus > 0) Then
-            ' Table values are scaled by 1000 into base units. For example, OD 0.1143 and ID
-            ' 0.1023 give a WT of 0.006, so Active_OD_BaseUnits = 114.3 and Active_WT_BaseUnits =
-            ' 6.0.
+            ' Table values are scaled by 1000 into base units. For example, OD 4.5 and ID
+            ' 4.026 give a WT of 0.237, so Active_OD_BaseUnits = 4500 and Active_WT_BaseUnits =
+            ' 237.
             Active_OD_BaseUnits = 1000.0F * Active_OD_Array(mSelectedNominalSize_RFIbus - 1)
             Active_WT_BaseUnits = 1000.0F * Active_WT_Array(mSelectedNominalSize_RFIbus - 1)
             Active_LWT_BaseUnits = 0.0F
