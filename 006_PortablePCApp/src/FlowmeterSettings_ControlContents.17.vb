@@ -274,17 +274,15 @@ Partial Public Class FlowmeterSettings_ControlContents
         End With
         ' The flow and user data lists are the snapshot monitor list (a structure, so each is a copy)
         ' with their own flags: the flow list offers only the meter, transit-time and Doppler flow
-        ' rates, the user list every monitor, "Nothing" (32766, no data) included.
+        ' rates, the user list the monitor table's monitors and "Nothing" (32766, no data).
         mlccc_DataLog_FlowType = mlccc_SnapshotMonitorList
         mlccc_DataLog_FlowType.Valids = New Integer(mlccc_SnapshotMonitorList.SYMEDORVals.Length - 1) {}
         mlccc_DataLog_FlowType.Valids(Array.IndexOf(mlccc_SnapshotMonitorList.SYMEDORVals, 1102)) = 1
         mlccc_DataLog_FlowType.Valids(Array.IndexOf(mlccc_SnapshotMonitorList.SYMEDORVals, 1204)) = 1
         mlccc_DataLog_FlowType.Valids(Array.IndexOf(mlccc_SnapshotMonitorList.SYMEDORVals, 1302)) = 1
-        mlccc_DataLog_UserType = mlccc_SnapshotMonitorList
-        mlccc_DataLog_UserType.Valids = New Integer(mlccc_SnapshotMonitorList.SYMEDORVals.Length - 1) {}
-        For i As Integer = 0 To mlccc_DataLog_UserType.Valids.Length - 1
-            mlccc_DataLog_UserType.Valids(i) = 1
-        Next
+        mlccc_DataLog_UserType = mlccc_Monitor_GraphMeterTable
+        mlccc_DataLog_UserType.Valids = CType(mlccc_Monitor_GraphMeterTable.Valids.Clone(), Integer())
+        mlccc_DataLog_UserType.Valids(Array.IndexOf(mlccc_Monitor_GraphMeterTable.SYMEDORVals, 32766)) = 1
     End Sub
 #End Region
 
