@@ -1135,6 +1135,7 @@ Partial Class ScreenForm
         'tcmbo_PipeTable_Material
         '
         Me.tcmbo_PipeTable_Material.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_PipeTable_Material.Items = New String() {"Custom"}
         Me.tcmbo_PipeTable_Material.LabelCaption = "Pipe Material"
         Me.tcmbo_PipeTable_Material.LabelSizePercentage = 50.0R
         Me.tcmbo_PipeTable_Material.Location = New System.Drawing.Point(6, 6)
@@ -1142,11 +1143,13 @@ Partial Class ScreenForm
         Me.tcmbo_PipeTable_Material.Name = "tcmbo_PipeTable_Material"
         Me.tcmbo_PipeTable_Material.Size = New System.Drawing.Size(600, 46)
         Me.tcmbo_PipeTable_Material.TabIndex = 0
+        Me.tcmbo_PipeTable_Material.TSelectedIndex = 0
         Me.tcmbo_PipeTable_Material.UseLabel = True
         '
         'tcmbo_PipeTable_Schedule
         '
         Me.tcmbo_PipeTable_Schedule.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_PipeTable_Schedule.Items = New String() {"-"}
         Me.tcmbo_PipeTable_Schedule.LabelCaption = "Schedule"
         Me.tcmbo_PipeTable_Schedule.LabelSizePercentage = 50.0R
         Me.tcmbo_PipeTable_Schedule.Location = New System.Drawing.Point(6, 58)
@@ -1154,11 +1157,13 @@ Partial Class ScreenForm
         Me.tcmbo_PipeTable_Schedule.Name = "tcmbo_PipeTable_Schedule"
         Me.tcmbo_PipeTable_Schedule.Size = New System.Drawing.Size(600, 46)
         Me.tcmbo_PipeTable_Schedule.TabIndex = 1
+        Me.tcmbo_PipeTable_Schedule.TSelectedIndex = 0
         Me.tcmbo_PipeTable_Schedule.UseLabel = True
         '
         'tcmbo_PipeTable_NominalSize
         '
         Me.tcmbo_PipeTable_NominalSize.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_PipeTable_NominalSize.Items = New String() {"-"}
         Me.tcmbo_PipeTable_NominalSize.LabelCaption = "Nominal Size"
         Me.tcmbo_PipeTable_NominalSize.LabelSizePercentage = 50.0R
         Me.tcmbo_PipeTable_NominalSize.Location = New System.Drawing.Point(6, 110)
@@ -1166,11 +1171,13 @@ Partial Class ScreenForm
         Me.tcmbo_PipeTable_NominalSize.Name = "tcmbo_PipeTable_NominalSize"
         Me.tcmbo_PipeTable_NominalSize.Size = New System.Drawing.Size(600, 46)
         Me.tcmbo_PipeTable_NominalSize.TabIndex = 2
+        Me.tcmbo_PipeTable_NominalSize.TSelectedIndex = 0
         Me.tcmbo_PipeTable_NominalSize.UseLabel = True
         '
         'tcmbo_PipeTable_LinerSchedule
         '
         Me.tcmbo_PipeTable_LinerSchedule.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_PipeTable_LinerSchedule.Items = New String() {"None"}
         Me.tcmbo_PipeTable_LinerSchedule.LabelCaption = "Liner"
         Me.tcmbo_PipeTable_LinerSchedule.LabelSizePercentage = 50.0R
         Me.tcmbo_PipeTable_LinerSchedule.Location = New System.Drawing.Point(6, 162)
@@ -1178,6 +1185,7 @@ Partial Class ScreenForm
         Me.tcmbo_PipeTable_LinerSchedule.Name = "tcmbo_PipeTable_LinerSchedule"
         Me.tcmbo_PipeTable_LinerSchedule.Size = New System.Drawing.Size(600, 46)
         Me.tcmbo_PipeTable_LinerSchedule.TabIndex = 3
+        Me.tcmbo_PipeTable_LinerSchedule.TSelectedIndex = 0
         Me.tcmbo_PipeTable_LinerSchedule.UseLabel = True
         '
         'Site_TabPage_Pipe
