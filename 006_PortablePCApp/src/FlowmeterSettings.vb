@@ -192,9 +192,8 @@ Partial Public Class FlowmeterSettings
     End Function
 
     ''' <summary>
-    ''' Returns the array length, not -1, when no entry matches, so a caller must compare the result
-    ''' with Length before indexing. The search is linear, and with duplicate parameter numbers the
-    ''' first one wins.
+    ''' Returns -1 when no entry matches. The search is linear, and with duplicate parameter numbers
+    ''' the first one wins.
     ''' </summary>
     Private Function FindIndex(ByVal ParamNumber As modSYMEDORBusComm_Constants.ParameterEnum) As Integer
         Dim returnIndex As Integer
@@ -208,7 +207,7 @@ Partial Public Class FlowmeterSettings
             End If
         Next
         If returnIndex = m_clsSettingArray.Length Then
-            i = -1
+            returnIndex = -1
         End If
         Return returnIndex
     End Function

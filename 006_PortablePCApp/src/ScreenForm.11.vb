@@ -409,7 +409,7 @@ Partial Public Class ScreenForm
             Case SideControl_GraphAxesSeletion.Control_None
             Case SideControl_GraphAxesSeletion.Control_X1
                 If SideControl.mSideBarType = SelectedSideControl.LiveGraph Then
-                    mschartMonitorSignals.ChartAreas(0).AxisX.ScaleView.Zoomable = False
+                    mschartFlowGraph.ChartAreas(0).AxisX.ScaleView.Zoomable = False
                 Else
                     mschartMonitorSignals.ChartAreas(0).AxisX.ScaleView.Zoomable = False
                 End If
