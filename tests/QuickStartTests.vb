@@ -58,11 +58,11 @@ Public Class QuickStartTests
     End Function
 
     ''' <summary>Runs the form's messages (and its 1 s timer) until the condition holds.</summary>
-    Private Sub WaitFor(ByVal condition As Func(Of Boolean))
+    Friend Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim until = DateTime.Now.AddSeconds(15)
         While Not condition() And DateTime.Now < until
             Application.DoEvents()
-            Threading.Thread.Sleep(50)
+            Threading.Thread.Sleep(1)
         End While
         Assert.True(condition())
     End Sub
