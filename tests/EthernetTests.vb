@@ -8,6 +8,7 @@ Public Class EthernetTests
     Private ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "et" & Guid.NewGuid().ToString("N"))
     Private ReadOnly Namespace_ As String = "et" & Guid.NewGuid().ToString("N").Substring(0, 8)
     Private ReadOnly Settings As String = Path.Combine(Root, "D/Flowmeter/state/ethernet.inf")
+    Private Shared ReadOnly Repo As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../"))
     Private Const ClassKey As String = "HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002BE10318}\"
 
     Public Sub New()
@@ -61,7 +62,7 @@ Public Class EthernetTests
     <Fact>
     Public Sub EthernetPage_AddressFromTheKeypad_IsSavedWrittenToTheCardsKeyAndTheCardReset()
         ' The unit's card, installed: its driver's registry entries.
-        Dim card As New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../stubs/netcard/run")) With {.UseShellExecute = False}
+        Dim card As New ProcessStartInfo(Repo & "stubs/netcard/run") With {.UseShellExecute = False}
         card.EnvironmentVariables("NETCARD_NS") = Namespace_
         Process.Start(card).WaitForExit()
         Directory.CreateDirectory(Path.Combine(Root, "C/Program Files/PortableFlowmeter/app"))
@@ -73,6 +74,7 @@ Public Class EthernetTests
         AddHandler PortablePCApp.ScreenForm.KeyPadNetAddress.VisibleChanged, AddressOf TypeAddress
         Dim resets As Integer = File.ReadAllLines(Path.Combine(Root, "host.log")).Count(Function(l) l.Contains("devcon"))
         FlashinatorTests.Tap(f.cbtn_Ethernet_EditIP)
+        Assert.True(f.Enabled)
 
         Assert.Contains(File.ReadAllLines(Settings), Function(l) l.StartsWith(" 4102 =") AndAlso l.Split("="c)(2).Trim = "10.1.2.3")
         Assert.Equal({"10.1.2.3"}, Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\Tcpip\Parameters\Interfaces\" & guid, "IPAddress", Nothing))

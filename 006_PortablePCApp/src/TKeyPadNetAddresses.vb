@@ -14,8 +14,9 @@ Public Class TKeyPadNetAddresses
     '-------------------------------------------------------------------------------
     Private Sub TCancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TCancel_Button.Click
         ' Cancel never writes mCurrentValue, so the caller still sees the value given to
-        ' InitializeTKeyPadNetAddress.
-        Me.Hide()
+        ' InitializeTKeyPadNetAddress. The dialog ends through its DialogResult, which hides it
+        ' as Hide does (under Mono, Hide leaves the form below disabled).
+        Me.DialogResult = DialogResult.Cancel
     End Sub
     '-------------------------------------------------------------------------------
     Private Sub TOK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TOK_Button.Click
@@ -29,7 +30,7 @@ Public Class TKeyPadNetAddresses
         End If
         '-------------------------------
         If IsValidNetAddress(mCurrentValue) Then
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
         Else
             Me.TOK_Button.Enabled = False
             Me.Label3.Text = "Invalid"
