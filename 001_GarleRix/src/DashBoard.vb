@@ -32,20 +32,16 @@ Public Class DashBoard
     ''' <summary>
     ''' Each toggle offers the opposite of what its marker says now.
     ''' </summary>
+    Private Sub ShowToggle(ByVal cbtn As CButtonLib.CButton, ByVal strMarkerFile As String, ByVal strSet As String, ByVal strClear As String)
+        languagecontrols.MultiLanguage_ChangeControl(cbtn, languagecontrols.mLanguage, If(New System.IO.FileInfo(strMarkerFile).Exists, strClear, strSet), 9, FontStyle.Bold)
+    End Sub
+
     Private Sub ShowCalMode()
-        If New System.IO.FileInfo(CalModeFile).Exists Then
-            languagecontrols.MultiLanguage_ChangeControl(cbtnCalMode, languagecontrols.mLanguage, languagecontrols.p_mlstr_CalModeClear, 9, FontStyle.Bold)
-        Else
-            languagecontrols.MultiLanguage_ChangeControl(cbtnCalMode, languagecontrols.mLanguage, languagecontrols.p_mlstr_CalModeSet, 9, FontStyle.Bold)
-        End If
+        ShowToggle(cbtnCalMode, CalModeFile, languagecontrols.p_mlstr_CalModeSet, languagecontrols.p_mlstr_CalModeClear)
     End Sub
 
     Private Sub ShowQuickStart()
-        If New System.IO.FileInfo(DOHibernateFile).Exists Then
-            languagecontrols.MultiLanguage_ChangeControl(cbtnQuickStart, languagecontrols.mLanguage, languagecontrols.p_mlstr_HibernateClear, 9, FontStyle.Bold)
-        Else
-            languagecontrols.MultiLanguage_ChangeControl(cbtnQuickStart, languagecontrols.mLanguage, languagecontrols.p_mlstr_HibernateSet, 9, FontStyle.Bold)
-        End If
+        ShowToggle(cbtnQuickStart, DOHibernateFile, languagecontrols.p_mlstr_HibernateSet, languagecontrols.p_mlstr_HibernateClear)
     End Sub
 
     ''' <summary>
