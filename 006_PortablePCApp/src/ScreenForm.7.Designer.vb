@@ -719,7 +719,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Displays_Graph_UnlockDelete.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Displays_Graph_UnlockDelete.Checked = CType(0, UShort)
-        Me.tchk_Displays_Graph_UnlockDelete.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Displays_Graph_UnlockDelete.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Displays_Graph_UnlockDelete.ForeColor = System.Drawing.Color.Black
         Me.tchk_Displays_Graph_UnlockDelete.LabelText = "Unlock Delete"
         Me.tchk_Displays_Graph_UnlockDelete.Location = New System.Drawing.Point(6, 176)
@@ -965,7 +965,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Sites_UnlockLoadDefaults.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Sites_UnlockLoadDefaults.Checked = CType(0, UShort)
-        Me.tchk_Sites_UnlockLoadDefaults.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Sites_UnlockLoadDefaults.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Sites_UnlockLoadDefaults.ForeColor = System.Drawing.Color.Black
         Me.tchk_Sites_UnlockLoadDefaults.LabelText = "Unlock Load Defaults"
         Me.tchk_Sites_UnlockLoadDefaults.Location = New System.Drawing.Point(6, 186)
@@ -1031,7 +1031,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Fluid_SoundSpeed.ButtonSizeRatio = 0.9R
         Me.tnud_Fluid_SoundSpeed.DecimalPlaces = 0
-        Me.tnud_Fluid_SoundSpeed.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Fluid_SoundSpeed.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Fluid_SoundSpeed.HelperTitle = "Sound Speed"
         Me.tnud_Fluid_SoundSpeed.LabelCaption = "Sound Speed"
         Me.tnud_Fluid_SoundSpeed.LabelSizePercentage = 50.0R
@@ -1046,7 +1046,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Fluid_SoundSpeedTempco.ButtonSizeRatio = 0.9R
         Me.tnud_Fluid_SoundSpeedTempco.DecimalPlaces = 0
-        Me.tnud_Fluid_SoundSpeedTempco.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Fluid_SoundSpeedTempco.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Fluid_SoundSpeedTempco.HelperTitle = "Sound Speed Tempco"
         Me.tnud_Fluid_SoundSpeedTempco.LabelCaption = "Sound Speed Tempco"
         Me.tnud_Fluid_SoundSpeedTempco.LabelSizePercentage = 50.0R
@@ -1061,7 +1061,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Fluid_SpecificGravity.ButtonSizeRatio = 0.9R
         Me.tnud_Fluid_SpecificGravity.DecimalPlaces = 3
-        Me.tnud_Fluid_SpecificGravity.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Fluid_SpecificGravity.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Fluid_SpecificGravity.HelperTitle = "Specific Gravity"
         Me.tnud_Fluid_SpecificGravity.LabelCaption = "Specific Gravity"
         Me.tnud_Fluid_SpecificGravity.LabelSizePercentage = 50.0R
@@ -1076,7 +1076,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Fluid_Viscocity.ButtonSizeRatio = 0.9R
         Me.tnud_Fluid_Viscocity.DecimalPlaces = 3
-        Me.tnud_Fluid_Viscocity.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Fluid_Viscocity.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Fluid_Viscocity.HelperTitle = "Viscosity"
         Me.tnud_Fluid_Viscocity.LabelCaption = "Viscosity"
         Me.tnud_Fluid_Viscocity.LabelSizePercentage = 50.0R
@@ -1091,7 +1091,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Fluid_SpecificHeat.ButtonSizeRatio = 0.9R
         Me.tnud_Fluid_SpecificHeat.DecimalPlaces = 3
-        Me.tnud_Fluid_SpecificHeat.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Fluid_SpecificHeat.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Fluid_SpecificHeat.HelperTitle = "Specific Heat"
         Me.tnud_Fluid_SpecificHeat.LabelCaption = "Specific Heat"
         Me.tnud_Fluid_SpecificHeat.LabelSizePercentage = 50.0R
@@ -1106,7 +1106,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Fluid_Nominal.ButtonSizeRatio = 0.9R
         Me.tnud_Fluid_Nominal.DecimalPlaces = 1
-        Me.tnud_Fluid_Nominal.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Fluid_Nominal.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Fluid_Nominal.HelperTitle = "Nominal Temperature"
         Me.tnud_Fluid_Nominal.LabelCaption = "Nominal Temperature"
         Me.tnud_Fluid_Nominal.LabelSizePercentage = 50.0R
@@ -1135,6 +1135,7 @@ Partial Class ScreenForm
         'tcmbo_PipeTable_Material
         '
         Me.tcmbo_PipeTable_Material.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_PipeTable_Material.Items = New String() {"Custom"}
         Me.tcmbo_PipeTable_Material.LabelCaption = "Pipe Material"
         Me.tcmbo_PipeTable_Material.LabelSizePercentage = 50.0R
         Me.tcmbo_PipeTable_Material.Location = New System.Drawing.Point(6, 6)
@@ -1142,11 +1143,13 @@ Partial Class ScreenForm
         Me.tcmbo_PipeTable_Material.Name = "tcmbo_PipeTable_Material"
         Me.tcmbo_PipeTable_Material.Size = New System.Drawing.Size(600, 46)
         Me.tcmbo_PipeTable_Material.TabIndex = 0
+        Me.tcmbo_PipeTable_Material.TSelectedIndex = 0
         Me.tcmbo_PipeTable_Material.UseLabel = True
         '
         'tcmbo_PipeTable_Schedule
         '
         Me.tcmbo_PipeTable_Schedule.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_PipeTable_Schedule.Items = New String() {"-"}
         Me.tcmbo_PipeTable_Schedule.LabelCaption = "Schedule"
         Me.tcmbo_PipeTable_Schedule.LabelSizePercentage = 50.0R
         Me.tcmbo_PipeTable_Schedule.Location = New System.Drawing.Point(6, 58)
@@ -1154,11 +1157,13 @@ Partial Class ScreenForm
         Me.tcmbo_PipeTable_Schedule.Name = "tcmbo_PipeTable_Schedule"
         Me.tcmbo_PipeTable_Schedule.Size = New System.Drawing.Size(600, 46)
         Me.tcmbo_PipeTable_Schedule.TabIndex = 1
+        Me.tcmbo_PipeTable_Schedule.TSelectedIndex = 0
         Me.tcmbo_PipeTable_Schedule.UseLabel = True
         '
         'tcmbo_PipeTable_NominalSize
         '
         Me.tcmbo_PipeTable_NominalSize.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_PipeTable_NominalSize.Items = New String() {"-"}
         Me.tcmbo_PipeTable_NominalSize.LabelCaption = "Nominal Size"
         Me.tcmbo_PipeTable_NominalSize.LabelSizePercentage = 50.0R
         Me.tcmbo_PipeTable_NominalSize.Location = New System.Drawing.Point(6, 110)
@@ -1166,11 +1171,13 @@ Partial Class ScreenForm
         Me.tcmbo_PipeTable_NominalSize.Name = "tcmbo_PipeTable_NominalSize"
         Me.tcmbo_PipeTable_NominalSize.Size = New System.Drawing.Size(600, 46)
         Me.tcmbo_PipeTable_NominalSize.TabIndex = 2
+        Me.tcmbo_PipeTable_NominalSize.TSelectedIndex = 0
         Me.tcmbo_PipeTable_NominalSize.UseLabel = True
         '
         'tcmbo_PipeTable_LinerSchedule
         '
         Me.tcmbo_PipeTable_LinerSchedule.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_PipeTable_LinerSchedule.Items = New String() {"None"}
         Me.tcmbo_PipeTable_LinerSchedule.LabelCaption = "Liner"
         Me.tcmbo_PipeTable_LinerSchedule.LabelSizePercentage = 50.0R
         Me.tcmbo_PipeTable_LinerSchedule.Location = New System.Drawing.Point(6, 162)
@@ -1178,6 +1185,7 @@ Partial Class ScreenForm
         Me.tcmbo_PipeTable_LinerSchedule.Name = "tcmbo_PipeTable_LinerSchedule"
         Me.tcmbo_PipeTable_LinerSchedule.Size = New System.Drawing.Size(600, 46)
         Me.tcmbo_PipeTable_LinerSchedule.TabIndex = 3
+        Me.tcmbo_PipeTable_LinerSchedule.TSelectedIndex = 0
         Me.tcmbo_PipeTable_LinerSchedule.UseLabel = True
         '
         'Site_TabPage_Pipe
@@ -1212,7 +1220,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Pipe_Diameter.ButtonSizeRatio = 0.9R
         Me.tnud_Pipe_Diameter.DecimalPlaces = 3
-        Me.tnud_Pipe_Diameter.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Pipe_Diameter.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Pipe_Diameter.HelperTitle = "Outside Diameter"
         Me.tnud_Pipe_Diameter.LabelCaption = "Outside Diameter"
         Me.tnud_Pipe_Diameter.LabelSizePercentage = 50.0R
@@ -1227,7 +1235,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Pipe_Wall.ButtonSizeRatio = 0.9R
         Me.tnud_Pipe_Wall.DecimalPlaces = 3
-        Me.tnud_Pipe_Wall.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Pipe_Wall.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Pipe_Wall.HelperTitle = "Wall Thickness"
         Me.tnud_Pipe_Wall.LabelCaption = "Wall Thickness"
         Me.tnud_Pipe_Wall.LabelSizePercentage = 50.0R
@@ -1242,7 +1250,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Pipe_Roughness.ButtonSizeRatio = 0.9R
         Me.tnud_Pipe_Roughness.DecimalPlaces = 0
-        Me.tnud_Pipe_Roughness.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Pipe_Roughness.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Pipe_Roughness.HelperTitle = "Roughness"
         Me.tnud_Pipe_Roughness.LabelCaption = "Roughness"
         Me.tnud_Pipe_Roughness.LabelSizePercentage = 50.0R
@@ -1304,7 +1312,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Liner_Wall.ButtonSizeRatio = 0.9R
         Me.tnud_Liner_Wall.DecimalPlaces = 3
-        Me.tnud_Liner_Wall.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Liner_Wall.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Liner_Wall.HelperTitle = "Liner Thickness"
         Me.tnud_Liner_Wall.LabelCaption = "Liner Thickness"
         Me.tnud_Liner_Wall.LabelSizePercentage = 50.0R
@@ -1319,7 +1327,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Liner_Roughness.ButtonSizeRatio = 0.9R
         Me.tnud_Liner_Roughness.DecimalPlaces = 0
-        Me.tnud_Liner_Roughness.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Liner_Roughness.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Liner_Roughness.HelperTitle = "Liner Roughness"
         Me.tnud_Liner_Roughness.LabelCaption = "Liner Roughness"
         Me.tnud_Liner_Roughness.LabelSizePercentage = 50.0R
@@ -1521,7 +1529,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Meter_Hybrid_Switchover.ButtonSizeRatio = 0.9R
         Me.tnud_Meter_Hybrid_Switchover.DecimalPlaces = 0
-        Me.tnud_Meter_Hybrid_Switchover.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Meter_Hybrid_Switchover.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Meter_Hybrid_Switchover.HelperTitle = "Hybrid Switchover %"
         Me.tnud_Meter_Hybrid_Switchover.LabelCaption = "Hybrid Switchover %"
         Me.tnud_Meter_Hybrid_Switchover.LabelSizePercentage = 50.0R
@@ -1575,7 +1583,7 @@ Partial Class ScreenForm
         '
         Me.tchk_totalreset_unlock.BackColor = System.Drawing.Color.Transparent
         Me.tchk_totalreset_unlock.Checked = CType(0, UShort)
-        Me.tchk_totalreset_unlock.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_totalreset_unlock.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_totalreset_unlock.ForeColor = System.Drawing.Color.Black
         Me.tchk_totalreset_unlock.LabelText = "Unlock Total Reset"
         Me.tchk_totalreset_unlock.Location = New System.Drawing.Point(6, 110)
@@ -1625,7 +1633,7 @@ Partial Class ScreenForm
         '
         Me.tnud_FlowLimits_Min.ButtonSizeRatio = 0.9R
         Me.tnud_FlowLimits_Min.DecimalPlaces = 2
-        Me.tnud_FlowLimits_Min.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_FlowLimits_Min.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_FlowLimits_Min.HelperTitle = "Flow Limit Min"
         Me.tnud_FlowLimits_Min.LabelCaption = "Flow Limit Min"
         Me.tnud_FlowLimits_Min.LabelSizePercentage = 50.0R
@@ -1640,7 +1648,7 @@ Partial Class ScreenForm
         '
         Me.tnud_FlowLimits_Max.ButtonSizeRatio = 0.9R
         Me.tnud_FlowLimits_Max.DecimalPlaces = 2
-        Me.tnud_FlowLimits_Max.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_FlowLimits_Max.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_FlowLimits_Max.HelperTitle = "Flow Limit Max"
         Me.tnud_FlowLimits_Max.LabelCaption = "Flow Limit Max"
         Me.tnud_FlowLimits_Max.LabelSizePercentage = 50.0R
@@ -1655,7 +1663,7 @@ Partial Class ScreenForm
         '
         Me.tnud_FlowLimits_Low.ButtonSizeRatio = 0.9R
         Me.tnud_FlowLimits_Low.DecimalPlaces = 2
-        Me.tnud_FlowLimits_Low.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_FlowLimits_Low.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_FlowLimits_Low.HelperTitle = "Low Flow Cutoff"
         Me.tnud_FlowLimits_Low.LabelCaption = "Low Flow Cutoff"
         Me.tnud_FlowLimits_Low.LabelSizePercentage = 50.0R
@@ -1670,7 +1678,7 @@ Partial Class ScreenForm
         '
         Me.tnud_FlowLimits_Sub.ButtonSizeRatio = 0.9R
         Me.tnud_FlowLimits_Sub.DecimalPlaces = 2
-        Me.tnud_FlowLimits_Sub.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_FlowLimits_Sub.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_FlowLimits_Sub.HelperTitle = "Substitute Flow"
         Me.tnud_FlowLimits_Sub.LabelCaption = "Substitute Flow"
         Me.tnud_FlowLimits_Sub.LabelSizePercentage = 50.0R
@@ -1715,7 +1723,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Meter_Filter_Damping.ButtonSizeRatio = 0.9R
         Me.tnud_Meter_Filter_Damping.DecimalPlaces = 1
-        Me.tnud_Meter_Filter_Damping.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Meter_Filter_Damping.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Meter_Filter_Damping.HelperTitle = "Damping"
         Me.tnud_Meter_Filter_Damping.LabelCaption = "Damping"
         Me.tnud_Meter_Filter_Damping.LabelSizePercentage = 50.0R
@@ -1730,7 +1738,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Meter_Filter_Sensitivity.ButtonSizeRatio = 0.9R
         Me.tnud_Meter_Filter_Sensitivity.DecimalPlaces = 0
-        Me.tnud_Meter_Filter_Sensitivity.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Meter_Filter_Sensitivity.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Meter_Filter_Sensitivity.HelperTitle = "Sensitivity"
         Me.tnud_Meter_Filter_Sensitivity.LabelCaption = "Sensitivity"
         Me.tnud_Meter_Filter_Sensitivity.LabelSizePercentage = 50.0R
@@ -1745,7 +1753,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Meter_Filter_Hysteresis.ButtonSizeRatio = 0.9R
         Me.tnud_Meter_Filter_Hysteresis.DecimalPlaces = 0
-        Me.tnud_Meter_Filter_Hysteresis.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Meter_Filter_Hysteresis.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Meter_Filter_Hysteresis.HelperTitle = "Hysteresis"
         Me.tnud_Meter_Filter_Hysteresis.LabelCaption = "Hysteresis"
         Me.tnud_Meter_Filter_Hysteresis.LabelSizePercentage = 50.0R
@@ -1760,7 +1768,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Outlier_TTTimeWindow.ButtonSizeRatio = 0.9R
         Me.tnud_Outlier_TTTimeWindow.DecimalPlaces = 0
-        Me.tnud_Outlier_TTTimeWindow.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Outlier_TTTimeWindow.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Outlier_TTTimeWindow.HelperTitle = "Bad Data Reject"
         Me.tnud_Outlier_TTTimeWindow.LabelCaption = "Bad Data Reject"
         Me.tnud_Outlier_TTTimeWindow.LabelSizePercentage = 50.0R
@@ -1775,7 +1783,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Filter_SignalCutoff.ButtonSizeRatio = 0.9R
         Me.tnud_Filter_SignalCutoff.DecimalPlaces = 0
-        Me.tnud_Filter_SignalCutoff.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Filter_SignalCutoff.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Filter_SignalCutoff.HelperTitle = "Signal Cutoff"
         Me.tnud_Filter_SignalCutoff.LabelCaption = "Signal Cutoff"
         Me.tnud_Filter_SignalCutoff.LabelSizePercentage = 50.0R
@@ -1807,7 +1815,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Energy_Enable.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Energy_Enable.Checked = CType(0, UShort)
-        Me.tchk_Energy_Enable.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Energy_Enable.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Energy_Enable.ForeColor = System.Drawing.Color.Black
         Me.tchk_Energy_Enable.LabelText = "Energy Enable"
         Me.tchk_Energy_Enable.Location = New System.Drawing.Point(6, 6)
@@ -1820,7 +1828,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Energy_ReverseRTD.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Energy_ReverseRTD.Checked = CType(0, UShort)
-        Me.tchk_Energy_ReverseRTD.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Energy_ReverseRTD.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Energy_ReverseRTD.ForeColor = System.Drawing.Color.Black
         Me.tchk_Energy_ReverseRTD.LabelText = "Reverse RTD"
         Me.tchk_Energy_ReverseRTD.Location = New System.Drawing.Point(310, 6)
@@ -1920,7 +1928,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Log_MaxLines.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Log_MaxLines.Checked = CType(0, UShort)
-        Me.tchk_Log_MaxLines.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Log_MaxLines.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Log_MaxLines.ForeColor = System.Drawing.Color.Black
         Me.tchk_Log_MaxLines.LabelText = "Limit Log Lines"
         Me.tchk_Log_MaxLines.Location = New System.Drawing.Point(6, 110)
@@ -2099,7 +2107,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Out_Digital_Multiplier.ButtonSizeRatio = 0.9R
         Me.tnud_Out_Digital_Multiplier.DecimalPlaces = 0
-        Me.tnud_Out_Digital_Multiplier.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Out_Digital_Multiplier.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Out_Digital_Multiplier.HelperTitle = "Digital Multiplier"
         Me.tnud_Out_Digital_Multiplier.LabelCaption = "Digital Multiplier"
         Me.tnud_Out_Digital_Multiplier.LabelSizePercentage = 50.0R
@@ -2140,7 +2148,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Out_FlowMin.ButtonSizeRatio = 0.9R
         Me.tnud_Out_FlowMin.DecimalPlaces = 2
-        Me.tnud_Out_FlowMin.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Out_FlowMin.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Out_FlowMin.HelperTitle = "Scale Min"
         Me.tnud_Out_FlowMin.LabelCaption = "Scale Min"
         Me.tnud_Out_FlowMin.LabelSizePercentage = 50.0R
@@ -2155,7 +2163,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Out_FlowMax.ButtonSizeRatio = 0.9R
         Me.tnud_Out_FlowMax.DecimalPlaces = 2
-        Me.tnud_Out_FlowMax.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Out_FlowMax.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Out_FlowMax.HelperTitle = "Scale Max"
         Me.tnud_Out_FlowMax.LabelCaption = "Scale Max"
         Me.tnud_Out_FlowMax.LabelSizePercentage = 50.0R
@@ -2222,7 +2230,7 @@ Partial Class ScreenForm
         '
         Me.tchk_IO_TestOut.BackColor = System.Drawing.Color.Transparent
         Me.tchk_IO_TestOut.Checked = CType(0, UShort)
-        Me.tchk_IO_TestOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_IO_TestOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_IO_TestOut.ForeColor = System.Drawing.Color.Black
         Me.tchk_IO_TestOut.LabelText = "Test Outputs"
         Me.tchk_IO_TestOut.Location = New System.Drawing.Point(6, 6)
@@ -2235,7 +2243,7 @@ Partial Class ScreenForm
         '
         Me.tnud_IO_Test_VOut.ButtonSizeRatio = 0.9R
         Me.tnud_IO_Test_VOut.DecimalPlaces = 3
-        Me.tnud_IO_Test_VOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_IO_Test_VOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_IO_Test_VOut.HelperTitle = "Test Voltage"
         Me.tnud_IO_Test_VOut.LabelCaption = "Test Voltage"
         Me.tnud_IO_Test_VOut.LabelSizePercentage = 50.0R
@@ -2250,7 +2258,7 @@ Partial Class ScreenForm
         '
         Me.tnud_IO_Test_IOut.ButtonSizeRatio = 0.9R
         Me.tnud_IO_Test_IOut.DecimalPlaces = 3
-        Me.tnud_IO_Test_IOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_IO_Test_IOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_IO_Test_IOut.HelperTitle = "Test Current"
         Me.tnud_IO_Test_IOut.LabelCaption = "Test Current"
         Me.tnud_IO_Test_IOut.LabelSizePercentage = 50.0R
@@ -2265,7 +2273,7 @@ Partial Class ScreenForm
         '
         Me.tnud_IO_Test_FOut.ButtonSizeRatio = 0.9R
         Me.tnud_IO_Test_FOut.DecimalPlaces = 0
-        Me.tnud_IO_Test_FOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_IO_Test_FOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_IO_Test_FOut.HelperTitle = "Test Frequency"
         Me.tnud_IO_Test_FOut.LabelCaption = "Test Frequency"
         Me.tnud_IO_Test_FOut.LabelSizePercentage = 50.0R
@@ -2401,7 +2409,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_AnalysisDuration.ButtonSizeRatio = 0.9R
         Me.tnud_TT_AnalysisDuration.DecimalPlaces = 0
-        Me.tnud_TT_AnalysisDuration.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_AnalysisDuration.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_AnalysisDuration.HelperTitle = "Analysis Duration"
         Me.tnud_TT_AnalysisDuration.LabelCaption = "Analysis Duration"
         Me.tnud_TT_AnalysisDuration.LabelSizePercentage = 50.0R
@@ -2416,7 +2424,7 @@ Partial Class ScreenForm
         '
         Me.tchk_TT_AutoTx_Enable.BackColor = System.Drawing.Color.Transparent
         Me.tchk_TT_AutoTx_Enable.Checked = CType(0, UShort)
-        Me.tchk_TT_AutoTx_Enable.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_TT_AutoTx_Enable.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_TT_AutoTx_Enable.ForeColor = System.Drawing.Color.Black
         Me.tchk_TT_AutoTx_Enable.LabelText = "Auto Tx Amplitude"
         Me.tchk_TT_AutoTx_Enable.Location = New System.Drawing.Point(6, 110)
@@ -2429,7 +2437,7 @@ Partial Class ScreenForm
         '
         Me.tchk_TT_AGCEnable.BackColor = System.Drawing.Color.Transparent
         Me.tchk_TT_AGCEnable.Checked = CType(0, UShort)
-        Me.tchk_TT_AGCEnable.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_TT_AGCEnable.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_TT_AGCEnable.ForeColor = System.Drawing.Color.Black
         Me.tchk_TT_AGCEnable.LabelText = "Rx AGC"
         Me.tchk_TT_AGCEnable.Location = New System.Drawing.Point(310, 110)
@@ -2442,7 +2450,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_TxAmp.ButtonSizeRatio = 0.9R
         Me.tnud_TT_TxAmp.DecimalPlaces = 0
-        Me.tnud_TT_TxAmp.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_TxAmp.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_TxAmp.HelperTitle = "Tx Amplitude Divider"
         Me.tnud_TT_TxAmp.LabelCaption = "Tx Amplitude Divider"
         Me.tnud_TT_TxAmp.LabelSizePercentage = 50.0R
@@ -2457,7 +2465,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_RxGain.ButtonSizeRatio = 0.9R
         Me.tnud_TT_RxGain.DecimalPlaces = 0
-        Me.tnud_TT_RxGain.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_RxGain.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_RxGain.HelperTitle = "Rx Gain Divider"
         Me.tnud_TT_RxGain.LabelCaption = "Rx Gain Divider"
         Me.tnud_TT_RxGain.LabelSizePercentage = 50.0R
@@ -2499,7 +2507,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_TxDuration.ButtonSizeRatio = 0.9R
         Me.tnud_TT_TxDuration.DecimalPlaces = 0
-        Me.tnud_TT_TxDuration.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_TxDuration.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_TxDuration.HelperTitle = "Tx Duration"
         Me.tnud_TT_TxDuration.LabelCaption = "Tx Duration"
         Me.tnud_TT_TxDuration.LabelSizePercentage = 50.0R
@@ -2514,7 +2522,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_TxFreqCenter.ButtonSizeRatio = 0.9R
         Me.tnud_TT_TxFreqCenter.DecimalPlaces = 0
-        Me.tnud_TT_TxFreqCenter.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_TxFreqCenter.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_TxFreqCenter.HelperTitle = "Tx Frequency kHz"
         Me.tnud_TT_TxFreqCenter.LabelCaption = "Tx Frequency kHz"
         Me.tnud_TT_TxFreqCenter.LabelSizePercentage = 50.0R
@@ -2529,7 +2537,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_TxFreqVary.ButtonSizeRatio = 0.9R
         Me.tnud_TT_TxFreqVary.DecimalPlaces = 0
-        Me.tnud_TT_TxFreqVary.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_TxFreqVary.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_TxFreqVary.HelperTitle = "Tx Frequency Vary kHz"
         Me.tnud_TT_TxFreqVary.LabelCaption = "Tx Frequency Vary kHz"
         Me.tnud_TT_TxFreqVary.LabelSizePercentage = 50.0R
@@ -2560,7 +2568,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Doppler_TxFreq.ButtonSizeRatio = 0.9R
         Me.tnud_Doppler_TxFreq.DecimalPlaces = 0
-        Me.tnud_Doppler_TxFreq.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Doppler_TxFreq.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Doppler_TxFreq.HelperTitle = "Tx Frequency kHz"
         Me.tnud_Doppler_TxFreq.LabelCaption = "Tx Frequency kHz"
         Me.tnud_Doppler_TxFreq.LabelSizePercentage = 50.0R
@@ -2575,7 +2583,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Doppler_Angle.ButtonSizeRatio = 0.9R
         Me.tnud_Doppler_Angle.DecimalPlaces = 2
-        Me.tnud_Doppler_Angle.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Doppler_Angle.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Doppler_Angle.HelperTitle = "Angle"
         Me.tnud_Doppler_Angle.LabelCaption = "Angle"
         Me.tnud_Doppler_Angle.LabelSizePercentage = 50.0R
@@ -2602,7 +2610,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Doppler_RxGain.ButtonSizeRatio = 0.9R
         Me.tnud_Doppler_RxGain.DecimalPlaces = 0
-        Me.tnud_Doppler_RxGain.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Doppler_RxGain.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Doppler_RxGain.HelperTitle = "Rx Gain Divider"
         Me.tnud_Doppler_RxGain.LabelCaption = "Rx Gain Divider"
         Me.tnud_Doppler_RxGain.LabelSizePercentage = 50.0R
@@ -2617,7 +2625,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Doppler_AGCEnable.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Doppler_AGCEnable.Checked = CType(0, UShort)
-        Me.tchk_Doppler_AGCEnable.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Doppler_AGCEnable.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Doppler_AGCEnable.ForeColor = System.Drawing.Color.Black
         Me.tchk_Doppler_AGCEnable.LabelText = "Rx AGC"
         Me.tchk_Doppler_AGCEnable.Location = New System.Drawing.Point(6, 214)
@@ -2645,7 +2653,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Monitor_SnapshotRate.ButtonSizeRatio = 0.9R
         Me.tnud_Monitor_SnapshotRate.DecimalPlaces = 1
-        Me.tnud_Monitor_SnapshotRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Monitor_SnapshotRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Monitor_SnapshotRate.HelperTitle = "Snapshot Rate (s)"
         Me.tnud_Monitor_SnapshotRate.LabelCaption = "Snapshot Rate (s)"
         Me.tnud_Monitor_SnapshotRate.LabelSizePercentage = 50.0R
@@ -2663,7 +2671,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Monitor_WaveUpdateRate.ButtonSizeRatio = 0.9R
         Me.tnud_Monitor_WaveUpdateRate.DecimalPlaces = 1
-        Me.tnud_Monitor_WaveUpdateRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Monitor_WaveUpdateRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Monitor_WaveUpdateRate.HelperTitle = "Waveform Rate (s)"
         Me.tnud_Monitor_WaveUpdateRate.LabelCaption = "Waveform Rate (s)"
         Me.tnud_Monitor_WaveUpdateRate.LabelSizePercentage = 50.0R
@@ -2681,7 +2689,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Monitor_SystemInfoRate.ButtonSizeRatio = 0.9R
         Me.tnud_Monitor_SystemInfoRate.DecimalPlaces = 0
-        Me.tnud_Monitor_SystemInfoRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Monitor_SystemInfoRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Monitor_SystemInfoRate.HelperTitle = "System Info Rate (s)"
         Me.tnud_Monitor_SystemInfoRate.LabelCaption = "System Info Rate (s)"
         Me.tnud_Monitor_SystemInfoRate.LabelSizePercentage = 50.0R
@@ -2757,7 +2765,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_Null.ButtonSizeRatio = 0.9R
         Me.tnud_TT_Null.DecimalPlaces = 3
-        Me.tnud_TT_Null.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_Null.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_Null.HelperTitle = "Transit Null (ns)"
         Me.tnud_TT_Null.LabelCaption = "Transit Null (ns)"
         Me.tnud_TT_Null.LabelSizePercentage = 50.0R
@@ -2793,7 +2801,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_Offset.ButtonSizeRatio = 0.9R
         Me.tnud_TT_Offset.DecimalPlaces = 3
-        Me.tnud_TT_Offset.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_Offset.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_Offset.HelperTitle = "SOS Offset (ns)"
         Me.tnud_TT_Offset.LabelCaption = "SOS Offset (ns)"
         Me.tnud_TT_Offset.LabelSizePercentage = 50.0R
@@ -2829,7 +2837,7 @@ Partial Class ScreenForm
         '
         Me.tnud_TT_FudgeFactor.ButtonSizeRatio = 0.9R
         Me.tnud_TT_FudgeFactor.DecimalPlaces = 3
-        Me.tnud_TT_FudgeFactor.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_TT_FudgeFactor.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_TT_FudgeFactor.HelperTitle = "Transit Cal Factor"
         Me.tnud_TT_FudgeFactor.LabelCaption = "Transit Cal Factor"
         Me.tnud_TT_FudgeFactor.LabelSizePercentage = 50.0R
@@ -2844,7 +2852,7 @@ Partial Class ScreenForm
         '
         Me.tchk_TT_PositiveFlow.BackColor = System.Drawing.Color.Transparent
         Me.tchk_TT_PositiveFlow.Checked = CType(0, UShort)
-        Me.tchk_TT_PositiveFlow.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_TT_PositiveFlow.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_TT_PositiveFlow.ForeColor = System.Drawing.Color.Black
         Me.tchk_TT_PositiveFlow.LabelText = "Positive Flow L-R"
         Me.tchk_TT_PositiveFlow.Location = New System.Drawing.Point(6, 162)
@@ -2857,7 +2865,7 @@ Partial Class ScreenForm
         '
         Me.tchk_TT_Reynolds.BackColor = System.Drawing.Color.Transparent
         Me.tchk_TT_Reynolds.Checked = CType(0, UShort)
-        Me.tchk_TT_Reynolds.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_TT_Reynolds.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_TT_Reynolds.ForeColor = System.Drawing.Color.Black
         Me.tchk_TT_Reynolds.LabelText = "Reynolds Correction"
         Me.tchk_TT_Reynolds.Location = New System.Drawing.Point(310, 162)
@@ -2870,7 +2878,7 @@ Partial Class ScreenForm
         '
         Me.tchk_TT_SOSCompensation.BackColor = System.Drawing.Color.Transparent
         Me.tchk_TT_SOSCompensation.Checked = CType(0, UShort)
-        Me.tchk_TT_SOSCompensation.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_TT_SOSCompensation.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_TT_SOSCompensation.ForeColor = System.Drawing.Color.Black
         Me.tchk_TT_SOSCompensation.LabelText = "SOS Correction"
         Me.tchk_TT_SOSCompensation.Location = New System.Drawing.Point(6, 214)
@@ -2897,7 +2905,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Doppler_FudgeFactor.ButtonSizeRatio = 0.9R
         Me.tnud_Doppler_FudgeFactor.DecimalPlaces = 3
-        Me.tnud_Doppler_FudgeFactor.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Doppler_FudgeFactor.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Doppler_FudgeFactor.HelperTitle = "Doppler Cal Factor"
         Me.tnud_Doppler_FudgeFactor.LabelCaption = "Doppler Cal Factor"
         Me.tnud_Doppler_FudgeFactor.LabelSizePercentage = 50.0R
@@ -2912,7 +2920,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Doppler_PositiveFlow.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Doppler_PositiveFlow.Checked = CType(0, UShort)
-        Me.tchk_Doppler_PositiveFlow.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Doppler_PositiveFlow.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Doppler_PositiveFlow.ForeColor = System.Drawing.Color.Black
         Me.tchk_Doppler_PositiveFlow.LabelText = "Positive Flow Up"
         Me.tchk_Doppler_PositiveFlow.Location = New System.Drawing.Point(6, 58)
@@ -2925,7 +2933,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Doppler_Reynolds.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Doppler_Reynolds.Checked = CType(0, UShort)
-        Me.tchk_Doppler_Reynolds.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Doppler_Reynolds.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Doppler_Reynolds.ForeColor = System.Drawing.Color.Black
         Me.tchk_Doppler_Reynolds.LabelText = "Reynolds Correction"
         Me.tchk_Doppler_Reynolds.Location = New System.Drawing.Point(310, 58)
@@ -3195,7 +3203,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_DTTL_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_DTTL_GPM.DecimalPlaces = 3
         Me.tnud_CAL_DTTL_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_DTTL_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_DTTL_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_DTTL_GPM.HelperTitle = "DTT Loop-Loop GPM"
         Me.tnud_CAL_DTTL_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_DTTL_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3209,7 +3217,7 @@ Partial Class ScreenForm
         Me.tnud_DTTL_Master_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_DTTL_Master_GPM.DecimalPlaces = 3
         Me.tnud_DTTL_Master_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_DTTL_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_DTTL_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_DTTL_Master_GPM.HelperTitle = "DTT Loop-Loop GPM Reference"
         Me.tnud_DTTL_Master_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_DTTL_Master_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3262,7 +3270,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_DTTN_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_DTTN_GPM.DecimalPlaces = 3
         Me.tnud_CAL_DTTN_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_DTTN_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_DTTN_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_DTTN_GPM.HelperTitle = "DTT No Loop GPM"
         Me.tnud_CAL_DTTN_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_DTTN_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3276,7 +3284,7 @@ Partial Class ScreenForm
         Me.tnud_DTTN_Master_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_DTTN_Master_GPM.DecimalPlaces = 3
         Me.tnud_DTTN_Master_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_DTTN_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_DTTN_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_DTTN_Master_GPM.HelperTitle = "DTT No Loop GPM Reference"
         Me.tnud_DTTN_Master_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_DTTN_Master_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3329,7 +3337,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_DTTH_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_DTTH_GPM.DecimalPlaces = 3
         Me.tnud_CAL_DTTH_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_DTTH_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_DTTH_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_DTTH_GPM.HelperTitle = "DTT Hard Tube GPM"
         Me.tnud_CAL_DTTH_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_DTTH_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3343,7 +3351,7 @@ Partial Class ScreenForm
         Me.tnud_DTTH_Master_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_DTTH_Master_GPM.DecimalPlaces = 3
         Me.tnud_DTTH_Master_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_DTTH_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_DTTH_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_DTTH_Master_GPM.HelperTitle = "DTT Hard Tube GPM Reference"
         Me.tnud_DTTH_Master_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_DTTH_Master_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3396,7 +3404,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_DTTSU_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_DTTSU_GPM.DecimalPlaces = 3
         Me.tnud_CAL_DTTSU_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_DTTSU_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_DTTSU_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_DTTSU_GPM.HelperTitle = "DTT Spool Up GPM"
         Me.tnud_CAL_DTTSU_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_DTTSU_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3410,7 +3418,7 @@ Partial Class ScreenForm
         Me.tnud_DTTSU_Master_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_DTTSU_Master_GPM.DecimalPlaces = 3
         Me.tnud_DTTSU_Master_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_DTTSU_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_DTTSU_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_DTTSU_Master_GPM.HelperTitle = "DTT Spool Up GPM Reference"
         Me.tnud_DTTSU_Master_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_DTTSU_Master_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3463,7 +3471,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_DOP_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_DOP_GPM.DecimalPlaces = 3
         Me.tnud_CAL_DOP_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_DOP_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_DOP_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_DOP_GPM.HelperTitle = "Doppler GPM"
         Me.tnud_CAL_DOP_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_DOP_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3477,7 +3485,7 @@ Partial Class ScreenForm
         Me.tnud_DOP_Master_GPM.ButtonSizeRatio = 0.9R
         Me.tnud_DOP_Master_GPM.DecimalPlaces = 3
         Me.tnud_DOP_Master_GPM.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_DOP_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_DOP_Master_GPM.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_DOP_Master_GPM.HelperTitle = "Doppler GPM Reference"
         Me.tnud_DOP_Master_GPM.Location = New System.Drawing.Point(0, 0)
         Me.tnud_DOP_Master_GPM.Margin = New System.Windows.Forms.Padding(4)
@@ -3530,7 +3538,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_RTD_IOUT.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_RTD_IOUT.DecimalPlaces = 3
         Me.tnud_CAL_RTD_IOUT.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_RTD_IOUT.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_RTD_IOUT.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_RTD_IOUT.HelperTitle = "RTD Source"
         Me.tnud_CAL_RTD_IOUT.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_RTD_IOUT.Margin = New System.Windows.Forms.Padding(4)
@@ -3580,7 +3588,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_RTDA_LO.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_RTDA_LO.DecimalPlaces = 3
         Me.tnud_CAL_RTDA_LO.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_RTDA_LO.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_RTDA_LO.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_RTDA_LO.HelperTitle = "RTD A Low"
         Me.tnud_CAL_RTDA_LO.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_RTDA_LO.Margin = New System.Windows.Forms.Padding(4)
@@ -3643,7 +3651,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_RTDA_HI.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_RTDA_HI.DecimalPlaces = 3
         Me.tnud_CAL_RTDA_HI.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_RTDA_HI.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_RTDA_HI.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_RTDA_HI.HelperTitle = "RTD A High"
         Me.tnud_CAL_RTDA_HI.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_RTDA_HI.Margin = New System.Windows.Forms.Padding(4)
@@ -3706,7 +3714,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_RTDB_LO.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_RTDB_LO.DecimalPlaces = 3
         Me.tnud_CAL_RTDB_LO.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_RTDB_LO.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_RTDB_LO.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_RTDB_LO.HelperTitle = "RTD B Low"
         Me.tnud_CAL_RTDB_LO.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_RTDB_LO.Margin = New System.Windows.Forms.Padding(4)
@@ -3769,7 +3777,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_RTDB_HI.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_RTDB_HI.DecimalPlaces = 3
         Me.tnud_CAL_RTDB_HI.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_RTDB_HI.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_RTDB_HI.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_RTDB_HI.HelperTitle = "RTD B High"
         Me.tnud_CAL_RTDB_HI.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_RTDB_HI.Margin = New System.Windows.Forms.Padding(4)
@@ -3832,7 +3840,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_420_4.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_420_4.DecimalPlaces = 3
         Me.tnud_CAL_420_4.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_420_4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_420_4.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_420_4.HelperTitle = "4-20 mA Low"
         Me.tnud_CAL_420_4.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_420_4.Margin = New System.Windows.Forms.Padding(4)
@@ -3895,7 +3903,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_420_20.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_420_20.DecimalPlaces = 3
         Me.tnud_CAL_420_20.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_420_20.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_420_20.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_420_20.HelperTitle = "4-20 mA High"
         Me.tnud_CAL_420_20.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_420_20.Margin = New System.Windows.Forms.Padding(4)
@@ -3958,7 +3966,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_THX.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_THX.DecimalPlaces = 3
         Me.tnud_CAL_THX.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_THX.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_THX.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_THX.HelperTitle = "Thickness Inches"
         Me.tnud_CAL_THX.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_THX.Margin = New System.Windows.Forms.Padding(4)
@@ -3972,7 +3980,7 @@ Partial Class ScreenForm
         Me.tnud_THX_Master_Inches.ButtonSizeRatio = 0.9R
         Me.tnud_THX_Master_Inches.DecimalPlaces = 3
         Me.tnud_THX_Master_Inches.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_THX_Master_Inches.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_THX_Master_Inches.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_THX_Master_Inches.HelperTitle = "Thickness Inches Reference"
         Me.tnud_THX_Master_Inches.Location = New System.Drawing.Point(0, 0)
         Me.tnud_THX_Master_Inches.Margin = New System.Windows.Forms.Padding(4)
@@ -4025,7 +4033,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_SerialNumber.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_SerialNumber.DecimalPlaces = 0
         Me.tnud_CAL_SerialNumber.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_SerialNumber.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_SerialNumber.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_SerialNumber.HelperTitle = "Serial Number"
         Me.tnud_CAL_SerialNumber.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_SerialNumber.Margin = New System.Windows.Forms.Padding(4)
@@ -4052,7 +4060,7 @@ Partial Class ScreenForm
         Me.tnud_CAL_CalVer.ButtonSizeRatio = 0.9R
         Me.tnud_CAL_CalVer.DecimalPlaces = 0
         Me.tnud_CAL_CalVer.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tnud_CAL_CalVer.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_CAL_CalVer.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_CAL_CalVer.HelperTitle = "Last Cal Date"
         Me.tnud_CAL_CalVer.Location = New System.Drawing.Point(0, 0)
         Me.tnud_CAL_CalVer.Margin = New System.Windows.Forms.Padding(4)
@@ -4232,7 +4240,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Display_Brightness.ButtonSizeRatio = 0.9R
         Me.tnud_Display_Brightness.DecimalPlaces = 0
-        Me.tnud_Display_Brightness.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Display_Brightness.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Display_Brightness.HelperTitle = "Brightness"
         Me.tnud_Display_Brightness.LabelCaption = "Brightness"
         Me.tnud_Display_Brightness.LabelSizePercentage = 50.0R
@@ -4247,7 +4255,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Display_UsePowerOffTimer.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Display_UsePowerOffTimer.Checked = CType(0, UShort)
-        Me.tchk_Display_UsePowerOffTimer.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Display_UsePowerOffTimer.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Display_UsePowerOffTimer.ForeColor = System.Drawing.Color.Black
         Me.tchk_Display_UsePowerOffTimer.LabelText = "Backlight Off Timer"
         Me.tchk_Display_UsePowerOffTimer.Location = New System.Drawing.Point(310, 92)
@@ -4260,7 +4268,7 @@ Partial Class ScreenForm
         '
         Me.tnud_Display_OffMinutes.ButtonSizeRatio = 0.9R
         Me.tnud_Display_OffMinutes.DecimalPlaces = 0
-        Me.tnud_Display_OffMinutes.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tnud_Display_OffMinutes.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tnud_Display_OffMinutes.HelperTitle = "Minutes"
         Me.tnud_Display_OffMinutes.LabelCaption = "Minutes"
         Me.tnud_Display_OffMinutes.LabelSizePercentage = 50.0R
@@ -4416,7 +4424,7 @@ Partial Class ScreenForm
         '
         Me.tchk_DisableCharging.BackColor = System.Drawing.Color.Transparent
         Me.tchk_DisableCharging.Checked = CType(0, UShort)
-        Me.tchk_DisableCharging.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_DisableCharging.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_DisableCharging.ForeColor = System.Drawing.Color.Black
         Me.tchk_DisableCharging.LabelText = "Disable Charging"
         Me.tchk_DisableCharging.Location = New System.Drawing.Point(236, 248)
@@ -4644,7 +4652,7 @@ Partial Class ScreenForm
         '
         Me.System_SiteManager_VerifyDeleteSiteLogs.BackColor = System.Drawing.Color.Transparent
         Me.System_SiteManager_VerifyDeleteSiteLogs.Checked = CType(0, UShort)
-        Me.System_SiteManager_VerifyDeleteSiteLogs.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.System_SiteManager_VerifyDeleteSiteLogs.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.System_SiteManager_VerifyDeleteSiteLogs.ForeColor = System.Drawing.Color.Black
         Me.System_SiteManager_VerifyDeleteSiteLogs.LabelText = "Unlock"
         Me.System_SiteManager_VerifyDeleteSiteLogs.Location = New System.Drawing.Point(6, 110)
@@ -4679,7 +4687,7 @@ Partial Class ScreenForm
         '
         Me.System_SiteManager_VerifyDeleteSite.BackColor = System.Drawing.Color.Transparent
         Me.System_SiteManager_VerifyDeleteSite.Checked = CType(0, UShort)
-        Me.System_SiteManager_VerifyDeleteSite.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.System_SiteManager_VerifyDeleteSite.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.System_SiteManager_VerifyDeleteSite.ForeColor = System.Drawing.Color.Black
         Me.System_SiteManager_VerifyDeleteSite.LabelText = "Unlock"
         Me.System_SiteManager_VerifyDeleteSite.Location = New System.Drawing.Point(6, 162)
@@ -4756,7 +4764,7 @@ Partial Class ScreenForm
         '
         Me.System_SiteManager_VerifyDeleteAllLogs.BackColor = System.Drawing.Color.Transparent
         Me.System_SiteManager_VerifyDeleteAllLogs.Checked = CType(0, UShort)
-        Me.System_SiteManager_VerifyDeleteAllLogs.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.System_SiteManager_VerifyDeleteAllLogs.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.System_SiteManager_VerifyDeleteAllLogs.ForeColor = System.Drawing.Color.Black
         Me.System_SiteManager_VerifyDeleteAllLogs.LabelText = "Unlock"
         Me.System_SiteManager_VerifyDeleteAllLogs.Location = New System.Drawing.Point(6, 266)
@@ -4791,7 +4799,7 @@ Partial Class ScreenForm
         '
         Me.System_SiteManager_VerifyDeleteAll.BackColor = System.Drawing.Color.Transparent
         Me.System_SiteManager_VerifyDeleteAll.Checked = CType(0, UShort)
-        Me.System_SiteManager_VerifyDeleteAll.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.System_SiteManager_VerifyDeleteAll.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.System_SiteManager_VerifyDeleteAll.ForeColor = System.Drawing.Color.Black
         Me.System_SiteManager_VerifyDeleteAll.LabelText = "Unlock"
         Me.System_SiteManager_VerifyDeleteAll.Location = New System.Drawing.Point(6, 318)
@@ -5020,7 +5028,7 @@ Partial Class ScreenForm
         Me.tchk_Ethernet_Modbus_AutoConnect.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Ethernet_Modbus_AutoConnect.Checked = CType(0, UShort)
         Me.tchk_Ethernet_Modbus_AutoConnect.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.tchk_Ethernet_Modbus_AutoConnect.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Ethernet_Modbus_AutoConnect.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Ethernet_Modbus_AutoConnect.ForeColor = System.Drawing.Color.Black
         Me.tchk_Ethernet_Modbus_AutoConnect.LabelText = "Enable"
         Me.tchk_Ethernet_Modbus_AutoConnect.Location = New System.Drawing.Point(0, 0)
@@ -5104,7 +5112,7 @@ Partial Class ScreenForm
         '
         Me.tchk_Time_24Hr.BackColor = System.Drawing.Color.Transparent
         Me.tchk_Time_24Hr.Checked = CType(0, UShort)
-        Me.tchk_Time_24Hr.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tchk_Time_24Hr.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tchk_Time_24Hr.ForeColor = System.Drawing.Color.Black
         Me.tchk_Time_24Hr.LabelText = "24 Hour Time"
         Me.tchk_Time_24Hr.Location = New System.Drawing.Point(6, 172)
@@ -5142,7 +5150,7 @@ Partial Class ScreenForm
         Me.tcmbo_Time_Year.ButtonSizeRatio = 0.9R
         Me.tcmbo_Time_Year.DecimalPlaces = 0
         Me.tcmbo_Time_Year.Enabled = False
-        Me.tcmbo_Time_Year.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_Time_Year.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tcmbo_Time_Year.HelperTitle = "Year"
         Me.tcmbo_Time_Year.LabelCaption = "Year"
         Me.tcmbo_Time_Year.LabelSizePercentage = 50.0R
@@ -5160,7 +5168,7 @@ Partial Class ScreenForm
         Me.tcmbo_Time_Month.ButtonSizeRatio = 0.9R
         Me.tcmbo_Time_Month.DecimalPlaces = 0
         Me.tcmbo_Time_Month.Enabled = False
-        Me.tcmbo_Time_Month.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_Time_Month.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tcmbo_Time_Month.HelperTitle = "Month"
         Me.tcmbo_Time_Month.LabelCaption = "Month"
         Me.tcmbo_Time_Month.LabelSizePercentage = 50.0R
@@ -5178,7 +5186,7 @@ Partial Class ScreenForm
         Me.tcmbo_Time_Day.ButtonSizeRatio = 0.9R
         Me.tcmbo_Time_Day.DecimalPlaces = 0
         Me.tcmbo_Time_Day.Enabled = False
-        Me.tcmbo_Time_Day.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_Time_Day.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tcmbo_Time_Day.HelperTitle = "Day"
         Me.tcmbo_Time_Day.LabelCaption = "Day"
         Me.tcmbo_Time_Day.LabelSizePercentage = 50.0R
@@ -5196,7 +5204,7 @@ Partial Class ScreenForm
         Me.tcmbo_Time_Hour.ButtonSizeRatio = 0.9R
         Me.tcmbo_Time_Hour.DecimalPlaces = 0
         Me.tcmbo_Time_Hour.Enabled = False
-        Me.tcmbo_Time_Hour.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_Time_Hour.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tcmbo_Time_Hour.HelperTitle = "Hour"
         Me.tcmbo_Time_Hour.LabelCaption = "Hour"
         Me.tcmbo_Time_Hour.LabelSizePercentage = 50.0R
@@ -5214,7 +5222,7 @@ Partial Class ScreenForm
         Me.tcmbo_Time_Minute.ButtonSizeRatio = 0.9R
         Me.tcmbo_Time_Minute.DecimalPlaces = 0
         Me.tcmbo_Time_Minute.Enabled = False
-        Me.tcmbo_Time_Minute.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_Time_Minute.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tcmbo_Time_Minute.HelperTitle = "Minute"
         Me.tcmbo_Time_Minute.LabelCaption = "Minute"
         Me.tcmbo_Time_Minute.LabelSizePercentage = 50.0R
@@ -5232,7 +5240,7 @@ Partial Class ScreenForm
         Me.tcmbo_Time_Second.ButtonSizeRatio = 0.9R
         Me.tcmbo_Time_Second.DecimalPlaces = 0
         Me.tcmbo_Time_Second.Enabled = False
-        Me.tcmbo_Time_Second.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tcmbo_Time_Second.Font = New System.Drawing.Font("Microsoft Sans Serif", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tcmbo_Time_Second.HelperTitle = "Second"
         Me.tcmbo_Time_Second.LabelCaption = "Second"
         Me.tcmbo_Time_Second.LabelSizePercentage = 50.0R
