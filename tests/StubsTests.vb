@@ -8,7 +8,7 @@ Public Class StubsTests
     ''' <summary>
     ''' Presses and releases the left mouse button at a point of the control, as a tap does.
     ''' </summary>
-    Private Shared Sub Tap(ByVal target As Control, ByVal at As Point)
+    Friend Shared Sub Tap(ByVal target As Control, ByVal at As Point)
         Dim args As New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0)
         For Each handler As String In {"OnMouseDown", "OnMouseUp"}
             GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {args})

@@ -507,9 +507,9 @@ Partial Public Class FlowmeterSettings
             Case UserLanguage.Dutch
                 Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Stap " + (mWizardCurrentShow + 1).ToString + " van " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Du
             Case UserLanguage.Norwegian
-                Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Trinn " + (mWizardCurrentShow + 1).ToString + " av " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Sw
+                Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Trinn " + (mWizardCurrentShow + 1).ToString + " av " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Nw
             Case UserLanguage.Swedish
-                Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Steg " + (mWizardCurrentShow + 1).ToString + " av " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Nw
+                Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Steg " + (mWizardCurrentShow + 1).ToString + " av " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Sw
             Case UserLanguage.Polish
                 Me.PortableScreen.StatusBar1.StatusBar_WizardText.Text = "Krok " + (mWizardCurrentShow + 1).ToString + " z " + mWizardTotalCount.ToString + ": " + mWizardHelpMLString(mWizardCurrentShow).Pl
 

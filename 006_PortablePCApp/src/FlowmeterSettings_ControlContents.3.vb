@@ -41,14 +41,14 @@ Partial Public Class FlowmeterSettings_ControlContents
         mlCap_Language.Sp = "Idioma"
         mlCap_Language.Jp = "言語"
         mlCap_Language.Ru = "Язык"
-        mlCap_Language.Cs = "保存"
-        mlCap_Language.Kr = "저장"
+        mlCap_Language.Cs = "语言"
+        mlCap_Language.Kr = "언어"
         mlCap_Language.Pg = "Idioma"
         mlCap_Language.It = "Lingua"
         mlCap_Language.Du = "Taal"
         mlCap_Language.Sw = "Språk"
         mlCap_Language.Nw = "Språk"
-        mlCap_Language.Pl = "Zapisz"
+        mlCap_Language.Pl = "Język"
         'Language Combo
         mlccc_Language.En = New String() {"English", "Deutsch", "Français", "Español", "日本語", "Русский", "中国", "한국의", "Português", "Italiano", "Nederlands", "Svenska", "Norsk", "Polski"}
         ' Every language gets the same fourteen names in the same order. Adding a language means
