@@ -36,6 +36,7 @@ Partial Public Class FlowmeterSettings_ControlContents
         mlccc_Meter_HybridMode.Cs = New String() {"混合", "固定传送时间", "固定多普勒"}
         mlccc_Meter_HybridMode.Kr = New String() {"하이브리드", "고정 통과 시간", "고정 도플러"}
         mlccc_Meter_HybridMode.Pg = New String() {"Hybrid", "Transit Time", "Doppler"}
+        mlccc_Meter_HybridMode.It = New String() {"Hybrid", "Transit Time", "Doppler"}
         mlccc_Meter_HybridMode.Du = New String() {"Hybrid", "Transit Time", "Doppler"}
         mlccc_Meter_HybridMode.Sw = New String() {"Hybrid", "Transit Time", "Doppler"}
         mlccc_Meter_HybridMode.Nw = New String() {"Hybrid", "Transit Time", "Doppler"}

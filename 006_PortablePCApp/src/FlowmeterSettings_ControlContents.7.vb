@@ -16,8 +16,8 @@ Partial Public Class FlowmeterSettings_ControlContents
     ''' </summary>
     Private Sub Set_Strings_TT()
 
-        ' Only the En, Jp, Ru, Cs, Kr and Pl arrays are assigned for this list in this method.
-        ' Each holds seven entries to match the seven codes and flags below.
+        ' The En, Jp, Ru, Cs, Kr and Pl arrays are translated; the other languages carry the English
+        ' list. Each holds seven entries to match the seven codes and flags below.
         mlccc_TT_AnalysisMethod.En = {"Automatic", "Harmonic 2SinPH", "Harmonic EnvPH", "Harmonic NoPH", _
                                             "Correlation MaxPH", "Correlation EnvPH", "Correlation NoPH"}
         mlccc_TT_AnalysisMethod.Jp = {"自動", "高調波 2SinPH", "高調波 EnvPH", "高調波 NoPH", _
@@ -30,6 +30,14 @@ Partial Public Class FlowmeterSettings_ControlContents
                                             "상호 MaxPH", "상호 EnvPH", "상호 NoPH"}
         mlccc_TT_AnalysisMethod.Pl = {"Automatyczne", "Harmoniczne 2SinPH", "Harmoniczne EnvPH", "Harmoniczne NoPH", _
                                             "Korelacja MaxPH", "Korelacja EnvPH", "Korelacja NoPH"}
+        mlccc_TT_AnalysisMethod.De = mlccc_TT_AnalysisMethod.En
+        mlccc_TT_AnalysisMethod.Fr = mlccc_TT_AnalysisMethod.En
+        mlccc_TT_AnalysisMethod.Sp = mlccc_TT_AnalysisMethod.En
+        mlccc_TT_AnalysisMethod.Pg = mlccc_TT_AnalysisMethod.En
+        mlccc_TT_AnalysisMethod.It = mlccc_TT_AnalysisMethod.En
+        mlccc_TT_AnalysisMethod.Du = mlccc_TT_AnalysisMethod.En
+        mlccc_TT_AnalysisMethod.Sw = mlccc_TT_AnalysisMethod.En
+        mlccc_TT_AnalysisMethod.Nw = mlccc_TT_AnalysisMethod.En
         ' SYMEDORVals gives the value code for each position, and here each code equals its position.
         ' For example, "Correlation MaxPH" sits at position 4 and carries code 4. Adding a choice
         ' means appending to every language array and to both integer arrays.
