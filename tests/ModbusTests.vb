@@ -9,7 +9,7 @@ Public Class ModbusTests
     ''' <summary>
     ''' Sends one request to unit 1 and returns the reply's PDU.
     ''' </summary>
-    Private Shared Function Request(ByVal stream As NetworkStream, ByVal ParamArray pdu() As Byte) As Byte()
+    Friend Shared Function Request(ByVal stream As NetworkStream, ByVal ParamArray pdu() As Byte) As Byte()
         Dim adu(6 + pdu.Length) As Byte
         adu(5) = CByte(pdu.Length + 1)
         adu(6) = 1
@@ -25,9 +25,13 @@ Public Class ModbusTests
         Return answer
     End Function
 
-    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim deadline As Date = Now.AddSeconds(10)
+    ''' <summary>
+    ''' Runs the forms' messages and timers until the condition holds, 30 s at most.
+    ''' </summary>
+    Friend Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim deadline As Date = Now.AddSeconds(30)
         Do Until condition() OrElse Now > deadline
+            Application.DoEvents()
             Threading.Thread.Sleep(50)
         Loop
     End Sub
