@@ -22,7 +22,7 @@ Public Class FlashinatorTests
         Tap(f.cbtnQuit)
         Global.Flashinator.My.MyProject.Forms.UpdaterForm = Nothing
         If Meter IsNot Nothing Then
-            Meter.Kill()
+            Process.Start("kill", Meter.Id.ToString).WaitForExit()
             Meter.WaitForExit()
         End If
         Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)

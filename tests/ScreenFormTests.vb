@@ -18,6 +18,10 @@ Public Class ScreenFormTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' the comm's settings timer (automatic connection, exchange) stopped and its port closed:
+        ' they outlive the form
+        Dim comm = PortablePCApp.My.MyProject.Forms.ScreenForm.commInternalComm
+        If comm IsNot Nothing Then comm.tmrSettingsMain.Enabled = False : comm.closeport()
         PortablePCApp.My.MyProject.Forms.ScreenForm = Nothing
         Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)
         Directory.Delete(Root, True)
