@@ -43,7 +43,7 @@ Public Class Capture
         End If
 
         ' Creation can fail, so the folder is checked again and no capture is taken without it.
-        If GraphicDirectory.Exists = False Then Exit Sub
+        If Directory.Exists(GraphicDirectory.FullName) = False Then Exit Sub
 
         Dim ctr As Integer = 1
         fiCaptureName = New FileInfo(Path.Combine(GraphicDirectory.FullName, "ssnap.bmp"))

@@ -100,9 +100,8 @@ Partial Public Class FlowmeterSettings
 		SettingFile.WriteLine()
 		For lIndex = 0 To m_clsSettingArray.Length - 1
 			m_clsSettingArray(lIndex).GUISettings_CheckSet()
-			' A setting is skipped only when it is both a CAL and a units-entry setting. A
-			' CAL-only setting is still written.
-			If m_clsSettingArray(lIndex).mIsCALSetting = False Or m_clsSettingArray(lIndex).mIsUnitsEntrySetting = False Then
+			' CAL and units-entry settings are left out: the cal file holds the calibration.
+			If m_clsSettingArray(lIndex).mIsCALSetting = False And m_clsSettingArray(lIndex).mIsUnitsEntrySetting = False Then
 				SettingFile.WriteLine(m_clsSettingArray(lIndex).SettingToFileLineString())
 			End If
 		Next

@@ -357,6 +357,9 @@ Partial Public Class ScreenForm
         ' An empty name creates nothing.
         If NewSiteName = "" Then
         Else
+            ' The current site is left first, so the new one is applied even where it takes the
+            ' current one's place in the list.
+            tcmboSiteSelector.TSelectedIndex = 0
             If (Not System.IO.Directory.Exists(Sites_BasePath)) Then
                 System.IO.Directory.CreateDirectory(Sites_BasePath)
             End If
@@ -555,7 +558,7 @@ Partial Public Class ScreenForm
             If (Not ExternalDriveInfo.Exists) Then
                 ExternalDriveInfo.Create()
             End If
-            If (ExternalDriveInfo.Exists) Then
+            If (Directory.Exists(Sites_ExternalStorage_BasePath)) Then
 
                 ' The copy goes to a folder named after the site under
                 ' Sites_ExternalStorage_BasePath.

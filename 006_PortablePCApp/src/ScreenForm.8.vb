@@ -32,7 +32,7 @@ Partial Public Class ScreenForm
         BasePump = tnud_DTTL_Master_GPM.Value / MeterFlow
         ' The text keeps only the first five characters of the ratio, so it truncates rather than
         ' rounds.
-        cbtn_DTTL_GRAB_GPM.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_DTTL_GRAB_GPM.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_DTTL_GRAB_GPM.Enabled = True
         Else
@@ -40,7 +40,7 @@ Partial Public Class ScreenForm
         End If
 
         BasePump = tnud_DTTN_Master_GPM.Value / MeterFlow
-        cbtn_DTTN_GRAB_GPM.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_DTTN_GRAB_GPM.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_DTTN_GRAB_GPM.Enabled = True
         Else
@@ -48,7 +48,7 @@ Partial Public Class ScreenForm
         End If
 
         BasePump = tnud_DTTSU_Master_GPM.Value / MeterFlow
-        cbtn_DTTSU_GRAB_GPM.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_DTTSU_GRAB_GPM.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_DTTSU_GRAB_GPM.Enabled = True
         Else
@@ -56,7 +56,7 @@ Partial Public Class ScreenForm
         End If
 
         BasePump = tnud_DTTH_Master_GPM.Value / MeterFlow
-        cbtn_DTTH_GRAB_GPM.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_DTTH_GRAB_GPM.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_DTTH_GRAB_GPM.Enabled = True
         Else
@@ -64,7 +64,7 @@ Partial Public Class ScreenForm
         End If
 
         BasePump = tnud_DOP_Master_GPM.Value / MeterFlow
-        cbtn_DOP_GRAB_GPM.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_DOP_GRAB_GPM.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_DOP_GRAB_GPM.Enabled = True
         Else
@@ -80,7 +80,7 @@ Partial Public Class ScreenForm
         ' 100 gives 1.396605. This button tests that value itself against the window, which passes
         ' for readings of roughly -51.5 to 50.8.
         BasePump = 1 + (RTDCorrect * 0.0039083) + (RTDCorrect * RTDCorrect * 0.0000005775)
-        cbtn_RTDI_GRAB.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_RTDI_GRAB.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_RTDI_GRAB.Enabled = True
         Else
@@ -97,7 +97,7 @@ Partial Public Class ScreenForm
         ' Reference over live: a reference of 100 against a reading of 98 gives 1.396605 /
         ' 1.388559, about 1.0058, shown as "1.005".
         BasePump = BaseRTD / RTDValue
-        cbtn_RTDA_LO_GRAB.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_RTDA_LO_GRAB.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_RTDA_LO_GRAB.Enabled = True
         Else
@@ -109,7 +109,7 @@ Partial Public Class ScreenForm
         BaseRTD = 1 + (lbl_CAL_RTDA_hi.Text * 0.0039083) + (lbl_CAL_RTDA_hi.Text * lbl_CAL_RTDA_hi.Text * 0.0000005775)
 
         BasePump = BaseRTD / RTDValue
-        cbtn_RTDA_HI_GRAB.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_RTDA_HI_GRAB.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_RTDA_HI_GRAB.Enabled = True
         Else
@@ -121,7 +121,7 @@ Partial Public Class ScreenForm
         BaseRTD = 1 + (lbl_CAL_RTDB_lo.Text * 0.0039083) + (lbl_CAL_RTDB_lo.Text * lbl_CAL_RTDB_lo.Text * 0.0000005775)
 
         BasePump = BaseRTD / RTDValue
-        cbtn_RTDB_LO_GRAB.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_RTDB_LO_GRAB.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_RTDB_LO_GRAB.Enabled = True
         Else
@@ -134,7 +134,7 @@ Partial Public Class ScreenForm
 
 
         BasePump = BaseRTD / RTDValue
-        cbtn_RTDB_HI_GRAB.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_RTDB_HI_GRAB.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_RTDB_HI_GRAB.Enabled = True
         Else
@@ -147,7 +147,7 @@ Partial Public Class ScreenForm
 
         ' Reference label over the IOUT1 reading: 4 against 4.1 gives 0.9756, shown as "0.975".
         BasePump = CDbl(lbl_CAL_420_lo.Text) / SetFlow
-        cbtn_420_LO_GRAB.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_420_LO_GRAB.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_420_LO_GRAB.Enabled = True
         Else
@@ -155,7 +155,7 @@ Partial Public Class ScreenForm
         End If
 
         BasePump = CDbl(lbl_CAL_420_hi.Text) / SetFlow
-        cbtn_420_HI_GRAB.Text = BasePump.ToString.Substring(0, 5)
+        cbtn_420_HI_GRAB.Text = Mid(BasePump.ToString, 1, 5)
         If (BasePump < 1.2) And (0.8 < BasePump) Then
             cbtn_420_HI_GRAB.Enabled = True
         Else
