@@ -381,13 +381,12 @@ Partial Public Class ScreenForm
 
             ' Cycle Counts
             If 300 > PowerData.CycleCounts_N Then
-                ' Under 300 cycles is green. From 300 to 400 inclusive, the replace text shows in
-                ' red.
+                ' Under 300 cycles is green. From 400 cycles on, the replace text shows in red.
                 tledBatteryCycles.LabelText = Format(PowerData.CycleCounts_N, commInternalComm.Settings.ComboInits.p_mlCap_Battery_Cycles & " = ###0")
                 tledBatteryCycles.LEDColor = LedColor.Green
                 tledBatteryCycles.Value = True
 
-            ElseIf 400 < PowerData.CycleCounts_N Then
+            ElseIf 400 > PowerData.CycleCounts_N Then
                 tledBatteryCycles.LabelText = Format(PowerData.CycleCounts_N, commInternalComm.Settings.ComboInits.p_mlCap_Battery_Cycles & " = ###0")
                 tledBatteryCycles.Value = True
 
