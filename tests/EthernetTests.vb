@@ -22,7 +22,7 @@ Public Class EthernetTests
         ' SIGTERM: the meter removes its port's link as it ends
         If Meter IsNot Nothing Then Process.Start("kill", Meter.Id.ToString).WaitForExit()
         PortablePCApp.ScreenForm.ModbusTCPControl.Stop_ModbusTCP_Server()
-        PortablePCApp.My.MyProject.Forms.ScreenForm = Nothing
+        ScreenFormTests.EndApp()
         PortablePCApp.My.MyProject.Forms.dlgStartupSetup = Nothing
         Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("SYSTEM\CurrentControlSet", False)
         If File.Exists("/run/netns/" & Namespace_) Then Diagnostics.Process.Start("ip", "netns del " & Namespace_).WaitForExit()

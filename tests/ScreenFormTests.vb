@@ -17,8 +17,19 @@ Public Class ScreenFormTests
         Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    ''' <summary>Ends the app a test started: its settings timer stops, the port closes, the form goes.</summary>
+    Friend Shared Sub EndApp()
+        Dim f = PortablePCApp.My.MyProject.Forms.ScreenForm
+        If f.commInternalComm IsNot Nothing Then
+            f.commInternalComm.tmrSettingsMain.Stop()
+            f.commInternalComm.closeport()
+        End If
+        f.Dispose()
         PortablePCApp.My.MyProject.Forms.ScreenForm = Nothing
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ScreenFormTests.EndApp()
         Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)
         Directory.Delete(Root, True)
     End Sub

@@ -23,7 +23,7 @@ Public Class SettingsTests
     Public Sub Dispose() Implements IDisposable.Dispose
         FlowmeterSetting.mLanguage = UserLanguage.English
         FlowmeterSetting.mUnitsEntryType = SettingsUnits_EntryType.English
-        PortablePCApp.My.MyProject.Forms.ScreenForm = Nothing
+        ScreenFormTests.EndApp()
         Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)
         Directory.Delete(Root, True)
     End Sub
