@@ -5,7 +5,8 @@
  *    has put the working folder in front of it) names a folder under the drive root
  *    $WINHOST_ROOT (drive C: is $WINHOST_ROOT/C), "\" is a folder separator, and names are found
  *    without regard to case, as on Windows. Folders are made with their parents on the drive, as
- *    .NET on Windows makes each folder of a path.
+ *    .NET on Windows makes each folder of a path. Mono's own path functions (Path, FileInfo's
+ *    Directory and Name) take "\" as a separator too, so they split a drive path as Windows does.
  *  - serial ports: a pseudo-terminal takes the modem-line requests (TIOCMGET/TIOCMSET/TIOCMBIS/
  *    TIOCMBIC) that only a real port knows, so SerialPort.Open works on it; each fd keeps the DTR
  *    and RTS bits set on it until it is closed, and each change is sent to the meter stand-in
@@ -89,6 +90,33 @@ static size_t add_component(char *dir, size_t n, const char *name, size_t len, i
 }
 
 /*
+ * Mono's path functions (Path, FileInfo.Directory, DirectoryName, Name ...) split a path at the
+ * separators that its Path class asks the runtime for once: answered as on Windows, "\" as well
+ * as "/", they split a drive path such as "E:\FlowMeter\x.inf" at its folders as Windows does.
+ * The answer is set once the runtime has its root domain (its internal calls are set up), which
+ * is before it opens its class library and runs any managed code.
+ */
+static unsigned short alt_separator(void)
+{
+	return '\\';
+}
+
+static void windows_separators(void)
+{
+	static int done;
+	static void *(*root_domain)(void);
+	static void (*add_internal_call)(const char *, const void *);
+	if (done) return;
+	if (!root_domain && (!(root_domain = dlsym(RTLD_DEFAULT, "mono_get_root_domain")) ||
+	    !(add_internal_call = dlsym(RTLD_DEFAULT, "mono_add_internal_call"))))
+		done = 1;
+	else if (root_domain()) {
+		add_internal_call("System.IO.MonoIO::get_AltDirectorySeparatorChar", (const void *)alt_separator);
+		done = 1;
+	}
+}
+
+/*
  * Maps path to out. Returns path itself when nothing is to change, else out. *drive_len (if
  * given) is set to the length of the drive folder in out when the path named a drive.
  */
@@ -99,6 +127,7 @@ static const char *map_path(const char *path, char *out, size_t *drive_len)
 	size_t n, len, root_len;
 	int found = 1;
 
+	windows_separators();
 	if (drive_len) *drive_len = 0;
 	if (!path || !root || !*root) return path;
 	for (p = path; *p; p++)
