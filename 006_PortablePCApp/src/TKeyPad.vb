@@ -28,9 +28,10 @@ Public Class TKeyPad
     '=============================================================
     Private Sub TCancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TCancel_Button.Click
         ' The previous value goes back into the label before hiding, so a caller reading the label
-        ' afterwards gets the value it started with.
+        ' afterwards gets the value it started with. The dialog ends through its DialogResult, which
+        ' hides it as Hide does (under Mono, Hide leaves the form below disabled).
         lblTouchKeyPad_Value.Text = DisplayValueString(Val(mCurrentValue))
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub TOK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TOK_Button.Click
@@ -38,7 +39,7 @@ Public Class TKeyPad
         ' as 0 under Val.
         lblTouchKeyPad_Value.Text = DisplayValueString(Val(lblTouchKeyPad_Value.Text))
         If IsTextValueValid() Then
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
         Else
             ' OK stays disabled until Clear calls TKeyPadStartOver.
             TOK_Button.Enabled = False
