@@ -23,6 +23,7 @@ Public Class SettingsTests
     Public Sub Dispose() Implements IDisposable.Dispose
         FlowmeterSetting.mLanguage = UserLanguage.English
         FlowmeterSetting.mUnitsEntryType = SettingsUnits_EntryType.English
+        RemoveHandler TouchControlUpDown.KeyPad.VisibleChanged, AddressOf TypeOnKeypad
         ScreenFormTests.EndApp()
         Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)
         Directory.Delete(Root, True)
@@ -146,6 +147,27 @@ Public Class SettingsTests
         s.Exchange()
         Assert.True(File.Exists(Marker("rememberstartup_wizard.inf")))
         Assert.False(File.Exists(Marker("rememberstartup_lastflow.inf")))
+    End Sub
+
+    ''' <summary>25 and OK on the steppers' keypad once it shows.</summary>
+    Private Sub TypeOnKeypad(ByVal sender As Object, ByVal e As EventArgs)
+        Dim keypad = TouchControlUpDown.KeyPad
+        If Not keypad.Visible Then Return
+        keypad.BeginInvoke(Sub()
+                               Tap(keypad.CButton2)
+                               Tap(keypad.CButton5)
+                               keypad.TOK_Button.PerformClick()
+                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StepperTakesTheValueTypedOnItsKeypadAndTheFormTakesTapsAgain()
+        Bind()
+        f.Show()
+        AddHandler TouchControlUpDown.KeyPad.VisibleChanged, AddressOf TypeOnKeypad
+        GetType(Control).GetMethod("OnMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.tnud_Display_OffMinutes.tudLabel, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        Assert.Equal(25.0, f.tnud_Display_OffMinutes.Value)
+        Assert.True(f.Enabled)
     End Sub
 
     <Fact>

@@ -152,6 +152,8 @@ Public Class SitesTests
         Assert.Equal(1.1, f.tnud_CAL_DTTSU_GPM.Value)
         Tap(f.cbtn_Cal_ReloadTables)
         Assert.Contains(File.ReadAllLines(OnDrive("C:\Program Files\PortableFlowmeter\state\MeterCal.inf")), Function(l) l.StartsWith(" 9103 = ") And l.Contains(" = 1100 "))
+        Tap(f.cbtn_StoreCalTableUSB)
+        Assert.Equal(File.ReadAllLines(OnDrive("C:\Program Files\PortableFlowmeter\state\MeterCal.inf")), File.ReadAllLines(OnDrive("E:\FlowMeter\CalBackup\MeterCal_" & CInt(f.tnud_CAL_SerialNumber.Value) & ".inf")))
         Tap(f.cbtn_ResetCalValues)
         Assert.Equal(1.0, f.tnud_CAL_DTTSU_GPM.Value)
         Tap(f.cbtn_Cal_FactoryTable)
