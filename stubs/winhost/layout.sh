@@ -1,8 +1,8 @@
 #!/bin/bash
 # Lays out the drive root ($WINHOST_ROOT) as the product's install does: drives C: and D: (the
 # PC's disks) and E: (the USB stick with the updater), the state folders, the dash folder's tools
-# (dash/: EnableHORM.bat, UpdateBIOS.bat, TouchCal.exe), and each built program (its output folder
-# with its dlls) where QuickStart starts it. A program that is not built yet is left out; files
+# (dash/: EnableHORM.bat, UpdateBIOS.bat, TouchCal.exe), devcon.exe beside the app, and each built
+# program (its output folder with its dlls) where QuickStart starts it. A program that is not built yet is left out; files
 # already on the drives stay.
 set -e
 repo=$(cd "$(dirname "$0")/../.." && pwd)
