@@ -622,7 +622,7 @@ Public Class DeviceIOControl
 
         Dim errres As Integer = GetLastError()
 
-        hrive = CreateFile(".PHYSICALDRIVE1", GENERIC_READ Or GENERIC_WRITE, FILE_SHARE_READ Or FILE_SHARE_WRITE, System.IntPtr.Zero, OPEN_EXISTING, 0, System.IntPtr.Zero)
+        hrive = CreateFile("\\.\PHYSICALDRIVE1", GENERIC_READ Or GENERIC_WRITE, FILE_SHARE_READ Or FILE_SHARE_WRITE, System.IntPtr.Zero, OPEN_EXISTING, 0, System.IntPtr.Zero)
         If 0 < GetLastError() Then err = True
 
         Result = DeviceIoControl(hrive, EIOControlCode.FsctlUnlockVolume, System.IntPtr.Zero, 0, System.IntPtr.Zero, 0, bytesret, System.IntPtr.Zero)

@@ -305,7 +305,6 @@ Public Class SystemControl
         Else
 
         End If
-        PowerControl.SetTime(dt)
         Return True
     End Function
 
