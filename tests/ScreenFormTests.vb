@@ -61,7 +61,7 @@ Public Class ScreenFormTests
     End Sub
 
     ''' <summary>Runs the forms' messages and timers until the condition holds.</summary>
-    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Integer)
+    Friend Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Integer)
         Dim until = DateTime.Now.AddSeconds(seconds)
         While Not condition() And DateTime.Now < until
             Application.DoEvents()

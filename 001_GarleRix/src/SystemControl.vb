@@ -547,7 +547,7 @@ Public Class XpePMDotNet
             Marshal.Copy(bSector, 0, nOffset, 1)
             spinbuf = Marshal.AllocHGlobal(1)
             Marshal.Copy(bsect, 0, spinbuf, 1)
-            Dim drivename As String = ".PHYSICALDRIVE1"
+            Dim drivename As String = "\\.\PHYSICALDRIVE1"
             Dim Hndle As Integer = CreateFile(drivename, -1073741824, &H3, IntPtr.Zero, &H3, 0, IntPtr.Zero)
             test = CBool(DeviceIoControl(Hndle, FSCTL_UNLOCK_VOLUME, nOffset, 0, spinbuf, 0, pBytesReadWritten, pOverlapped))
             CloseHandle(Hndle)
