@@ -27,6 +27,7 @@ Public Class SystemTests
         PortablePCApp.My.MyProject.Forms.dlgStartupSetup = Nothing
         If Meter IsNot Nothing Then Process.Start("kill", Meter.Id.ToString).WaitForExit() : Meter.WaitForExit()
         Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)
+        Environment.SetEnvironmentVariable("WINHOST_OS", Nothing)
         Directory.Delete(Root, True)
     End Sub
 
@@ -41,6 +42,11 @@ Public Class SystemTests
         F.Show()
         Return F
     End Function
+
+    ''' <summary>The status bar's slider released at its end.</summary>
+    Private Sub SlideToShutDown()
+        F.StatusBar1.GetType().GetMethod("DoShutDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(F.StatusBar1, Nothing)
+    End Sub
 
     <Fact>
     Public Sub CpuPage_ChartsTheBoardsTemperatures_StatusBarTheCpus()
@@ -105,14 +111,22 @@ Public Class SystemTests
         F.tcmbo_Log_Status.TSelectedIndex = 1
         ScreenFormTests.WaitFor(Function() F.commInternalComm.LiveDataLog.LiveLogState_File = DataLogHandlerClass.DataLogState.Recording, 20)
 
-        ' the slider released at its end
-        F.StatusBar1.GetType().GetMethod("DoShutDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(F.StatusBar1, Nothing)
+        SlideToShutDown()
         Assert.False(F.Enabled)
         ScreenFormTests.WaitFor(Function() heard.Contains("<- L4000i0"), 20)
         ScreenFormTests.WaitFor(Function() HostLog().Contains("xpepm.exe -shutdown"), 20)
         Assert.Equal({"DeviceIoControl \\?\d: FSCTL_LOCK_VOLUME", "DeviceIoControl \\?\d: FSCTL_DISMOUNT_VOLUME", "xpepm.exe -shutdown"},
                      HostLog().Where(Function(l) l.Contains("DeviceIoControl") Or l.Contains("xpepm")).Take(3))
         Assert.Equal(DataLogHandlerClass.DataLogState.Stopped, F.commInternalComm.LiveDataLog.LiveLogState_File)
+    End Sub
+
+    <Fact>
+    Public Sub ShutdownSlider_OnADesktop_ClosesTheProgram()
+        Environment.SetEnvironmentVariable("WINHOST_OS", "desktop")
+        ShowForm().commInternalComm = New clsSYMEDORBusComm_Portable
+        SlideToShutDown()
+        ScreenFormTests.WaitFor(Function() F.IsDisposed, 10)
+        Assert.DoesNotContain(HostLog(), Function(l) l.Contains("DeviceIoControl") Or l.Contains("xpepm"))
     End Sub
 
     <Fact>

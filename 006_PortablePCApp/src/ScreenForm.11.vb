@@ -210,6 +210,8 @@ Partial Public Class ScreenForm
                 pDeviceIOControl.DismountD()
                 PCSystemControl.DoShutdown()
             Else
+                ' Mono ignores Close on a disabled form (Windows closes it).
+                Me.Enabled = True
                 Me.Close()
             End If
 
