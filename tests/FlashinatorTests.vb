@@ -74,16 +74,6 @@ Public Class FlashinatorTests
         Next
     End Sub
 
-    ''' <summary>Runs the form's messages (and the communication timers) until the condition holds.</summary>
-    Private Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Integer)
-        Dim until = DateTime.Now.AddSeconds(seconds)
-        While Not condition() And DateTime.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Assert.True(condition())
-    End Sub
-
     ''' <summary>Connect, then Update Flow Meter, until the form gives its buttons back.</summary>
     Private Function UpdateFlowMeter(ByVal meterOptions As String) As Global.Flashinator.UpdaterForm
         RunMeter("--write-loader """ & OnDrive("C:\Program Files\PortableFlowmeter\dsp\FlowBlaster.bin") & """ --write-firmware """ & OnDrive("C:\Program Files\PortableFlowmeter\dsp\flowdsp.hex") & """")
@@ -92,7 +82,7 @@ Public Class FlashinatorTests
         Tap(f.cbtnCommConnect)
         Tap(f.cbtn_DSP_StartReprogram)
         Assert.False(f.cbtnQuit.Enabled)
-        WaitFor(Function() f.cbtn_DSP_StartReprogram.Enabled, 120)
+        ScreenFormTests.WaitFor(Function() f.cbtn_DSP_StartReprogram.Enabled, 120)
         Return f
     End Function
 
