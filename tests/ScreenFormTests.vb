@@ -17,12 +17,19 @@ Public Class ScreenFormTests
         Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ' the comm's settings timer (automatic connection, exchange) stopped and its port closed:
-        ' they outlive the form
-        Dim comm = PortablePCApp.My.MyProject.Forms.ScreenForm.commInternalComm
-        If comm IsNot Nothing Then comm.tmrSettingsMain.Enabled = False : comm.closeport()
+    ''' <summary>Ends the app a test started: its settings timer stops, the port closes, the form goes.</summary>
+    Friend Shared Sub EndApp()
+        Dim f = PortablePCApp.My.MyProject.Forms.ScreenForm
+        If f.commInternalComm IsNot Nothing Then
+            f.commInternalComm.tmrSettingsMain.Stop()
+            f.commInternalComm.closeport()
+        End If
+        f.Dispose()
         PortablePCApp.My.MyProject.Forms.ScreenForm = Nothing
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ScreenFormTests.EndApp()
         Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)
         Directory.Delete(Root, True)
     End Sub
@@ -65,7 +72,7 @@ Public Class ScreenFormTests
     End Sub
 
     ''' <summary>Runs the forms' messages and timers until the condition holds.</summary>
-    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Integer)
+    Friend Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Integer)
         Dim until = DateTime.Now.AddSeconds(seconds)
         While Not condition() And DateTime.Now < until
             Application.DoEvents()
