@@ -19,8 +19,7 @@ Public Class EthernetTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        ' the app's port closed (its comm's timers run on), then SIGTERM: the meter removes its link
-        If Meter IsNot Nothing Then PortablePCApp.My.MyProject.Forms.ScreenForm.commInternalComm?.closeport()
+        ' SIGTERM: the meter removes its port's link as it ends
         If Meter IsNot Nothing Then Process.Start("kill", Meter.Id.ToString).WaitForExit()
         PortablePCApp.ScreenForm.ModbusTCPControl.Stop_ModbusTCP_Server()
         ScreenFormTests.EndApp()

@@ -47,8 +47,7 @@ Public Class LiveTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        F.commInternalComm?.closeport()
-        PortablePCApp.My.MyProject.Forms.ScreenForm = Nothing
+        ScreenFormTests.EndApp()
         Process.Start("kill", Meter.Id.ToString).WaitForExit()
         Meter.WaitForExit()
         Environment.SetEnvironmentVariable("WINHOST_ROOT", Nothing)
