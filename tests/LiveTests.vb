@@ -91,7 +91,7 @@ Public Class LiveTests
             QuickStartTests.WaitFor(Function() F.commInternalComm.LiveDataLog.LiveLogState_File = DataLogHandlerClass.DataLogState.Stopped)
             Dim lines = File.ReadAllLines(log)
             Assert.Equal("Time (YY:MM:DD hh:mm:ss.s),Flow (US GPM)", lines(0))
-            Assert.Equal(5, lines(1).Split(","c).Length)
+            Assert.Equal(2, lines(1).Split(","c).Length)
             Assert.InRange(DateTime.Parse(lines(2).Split(","c)(0)) - DateTime.Parse(lines(1).Split(","c)(0)), TimeSpan.FromSeconds(0.9), TimeSpan.FromSeconds(1.1))
         Next
     End Sub

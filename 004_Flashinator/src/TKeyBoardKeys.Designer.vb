@@ -1575,7 +1575,7 @@ Partial Class TKeyBoardKeys
     'TKeyBoardKeys
     '
     Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
     Me.BackColor = System.Drawing.Color.DimGray
     Me.Controls.Add(Me.TableLayoutPanel1)
     Me.Controls.Add(Me.TableLayoutPanel2)

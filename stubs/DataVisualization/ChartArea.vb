@@ -11,7 +11,17 @@ Public Class ChartArea
     Public Property BackColor As Color = Color.Transparent
     Public Property BackSecondaryColor As Color = Color.Empty
     Public Property Position As New ElementPosition
-    Public Property Visible As Boolean = True
+    Private mVisible As Boolean = True
+
+    Public Property Visible As Boolean
+        Get
+            Return mVisible
+        End Get
+        Set(ByVal value As Boolean)
+            mVisible = value
+            Changed()
+        End Set
+    End Property
 
     Public Sub New()
         AxisX = New Axis(Me, Axis.KindX)

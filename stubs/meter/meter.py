@@ -456,7 +456,9 @@ class Meter:
         kind = int(self.num(2952))
         oa = self.clock[0] + (when - self.clock[1]) / 86400.0
         stamp = {1: "%.9f" % oa, 2: "%.9f" % oa, 3: str(self.log_count)}.get(kind, "%.1f" % (when - self.log_start))
-        return ",".join([stamp] + ["%.3f" % self.m.get(int(self.num(p)), 0.0) for p in (2955, 2957, 2959, 2961)])
+        # a column set to 32766 ("Nothing") logs no data, as the app's header leaves it out
+        columns = [int(self.num(p)) for p in (2955, 2957, 2959, 2961)]
+        return ",".join([stamp] + ["%.3f" % self.m.get(c, 0.0) for c in columns if c != 32766])
 
     def monitor(self, param):
         """Data of an M reply, or None for a monitor the meter doesn't have."""
