@@ -8,6 +8,8 @@ apt-get install -y -qq mono-runtime libmono-system-windows-forms4.0-cil xvfb xau
 apt-get install -y -qq iputils-ping > /dev/null
 # ip (network namespaces, veth), which the network card's stand-in (stubs/netcard) uses
 apt-get install -y -qq iproute2 > /dev/null
+# mbpoll, the Modbus client that the README points at the app's Modbus server
+apt-get install -y -qq mbpoll > /dev/null
 # python3, which runs the meter stand-in (stubs/meter/meter.py)
 apt-get install -y -qq python3 > /dev/null
 # Native stand-ins (stubs/), built into git-ignored folders; the builds copy them beside the
