@@ -4146,6 +4146,7 @@ Partial Class ScreenForm
         '
         'tcmbo_Language
         '
+        Me.tcmbo_Language.ExtraDropDownSizePct = 120.0R
         Me.tcmbo_Language.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tcmbo_Language.LabelCaption = "Language"
         Me.tcmbo_Language.LabelSizePercentage = 50.0R
