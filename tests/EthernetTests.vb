@@ -13,9 +13,7 @@ Public Class EthernetTests
     Private Const ClassKey As String = "HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Class\{4D36E972-E325-11CE-BFC1-08002BE10318}\"
 
     Public Sub New()
-        Directory.CreateDirectory(Path.Combine(Root, "D/Flowmeter/state"))
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+        QuickStartTests.LayOutDriveRoot(Root, "D/Flowmeter/state")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -11,10 +11,7 @@ Public Class FlashinatorTests
     Private Meter As Diagnostics.Process
 
     Public Sub New()
-        Directory.CreateDirectory(Path.Combine(Root, "C"))
-        Directory.CreateDirectory(Path.Combine(Root, "D"))
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+        QuickStartTests.LayOutDriveRoot(Root, "C", "D")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

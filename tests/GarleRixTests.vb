@@ -9,12 +9,8 @@ Public Class GarleRixTests
     Private ReadOnly HostLog As String = Path.Combine(Root, "host.log")
 
     Public Sub New()
-        For Each folder In {"C/Program Files/PortableFlowmeter/state", "C/Program Files/PortableFlowmeter/dash", "D/Program Files/PortableFlowmeter/state", "D/Flowmeter/state"}
-            Directory.CreateDirectory(Path.Combine(Root, folder))
-        Next
+        QuickStartTests.LayOutDriveRoot(Root, "C/Program Files/PortableFlowmeter/state", "C/Program Files/PortableFlowmeter/dash", "D/Program Files/PortableFlowmeter/state", "D/Flowmeter/state")
         File.WriteAllText(HostLog, "")
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", HostLog)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

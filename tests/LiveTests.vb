@@ -14,10 +14,7 @@ Public Class LiveTests
     Private ReadOnly F As ScreenForm
 
     Public Sub New()
-        Directory.CreateDirectory(Path.Combine(Root, "C"))
-        Directory.CreateDirectory(Path.Combine(Root, "D/Flowmeter/Sites/Pump1"))
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+        QuickStartTests.LayOutDriveRoot(Root, "C", "D/Flowmeter/Sites/Pump1")
         Meter = Process.Start(New ProcessStartInfo("python3", Path.Combine(AppContext.BaseDirectory, "../../../stubs/meter/meter.py") & " --port /dev/ttyACM") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Assert.StartsWith("meter: /dev/ttyACM ->", Meter.StandardOutput.ReadLine())
         F = PortablePCApp.My.MyProject.Forms.ScreenForm

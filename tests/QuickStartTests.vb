@@ -12,10 +12,16 @@ Public Class QuickStartTests
     Private ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "qs" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
-        Directory.CreateDirectory(Path.Combine(Root, "C"))
-        Directory.CreateDirectory(Path.Combine(Root, "D"))
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+        QuickStartTests.LayOutDriveRoot(Root, "C", "D")
+    End Sub
+
+    ''' <summary>Makes these folders of a drive root and points the stand-in at it and at its host log.</summary>
+    Friend Shared Sub LayOutDriveRoot(root As String, ParamArray folders As String())
+        For Each folder In folders
+            Directory.CreateDirectory(Path.Combine(root, folder))
+        Next
+        Environment.SetEnvironmentVariable("WINHOST_ROOT", root)
+        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(root, "host.log"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -11,10 +11,7 @@ Public Class ScreenFormTests
     Private ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "sf" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
-        Directory.CreateDirectory(Path.Combine(Root, "C"))
-        Directory.CreateDirectory(Path.Combine(Root, "D"))
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+        QuickStartTests.LayOutDriveRoot(Root, "C", "D")
     End Sub
 
     ''' <summary>Ends the app a test started: its settings timer stops, the port closes, the form goes.</summary>

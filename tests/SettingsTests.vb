@@ -14,10 +14,7 @@ Public Class SettingsTests
     Private s As FlowmeterSettings
 
     Public Sub New()
-        Directory.CreateDirectory(Path.Combine(Root, "C"))
-        Directory.CreateDirectory(Path.Combine(Root, "D/Flowmeter/state"))
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+        QuickStartTests.LayOutDriveRoot(Root, "C", "D/Flowmeter/state")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -15,11 +15,7 @@ Public Class SitesTests
     Private ReadOnly s As FlowmeterSettings
 
     Public Sub New()
-        For Each d In {"C/Program Files/PortableFlowmeter/state", "D/Flowmeter/state", "E"}
-            Directory.CreateDirectory(Path.Combine(Root, d))
-        Next
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+        QuickStartTests.LayOutDriveRoot(Root, "C/Program Files/PortableFlowmeter/state", "D/Flowmeter/state", "E")
         File.WriteAllText(OnDrive("C:\Program Files\PortableFlowmeter\state\CalMode.inf"), "")
         f = PortablePCApp.My.MyProject.Forms.ScreenForm
         f.commInternalComm = New clsSYMEDORBusComm_Portable

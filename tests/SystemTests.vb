@@ -13,11 +13,7 @@ Public Class SystemTests
     Private F As ScreenForm
 
     Public Sub New()
-        For Each folder In {"C/Program Files/PortableFlowmeter/dash", "D/Program Files/PortableFlowmeter/state", "D/Flowmeter/state", "D/Flowmeter/Sites/Pump1", "E"}
-            Directory.CreateDirectory(Path.Combine(Root, folder))
-        Next
-        Environment.SetEnvironmentVariable("WINHOST_ROOT", Root)
-        Environment.SetEnvironmentVariable("WINHOST_LOG", Path.Combine(Root, "host.log"))
+        QuickStartTests.LayOutDriveRoot(Root, "C/Program Files/PortableFlowmeter/dash", "D/Program Files/PortableFlowmeter/state", "D/Flowmeter/state", "D/Flowmeter/Sites/Pump1", "E")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
