@@ -22,8 +22,9 @@ Public Class LiveTests
             F.Show()
             FlashinatorTests.Tap(PortablePCApp.My.MyProject.Forms.dlgStartupSetup.cbtnStartFlowMeter)
             ' connected: the version came, the settings went out again and the snapshots polled
-            ' after them come in
-            QuickStartTests.WaitFor(Function() F.commInternalComm IsNot Nothing AndAlso F.commInternalComm.EMBVersionReceived AndAlso F.StatusBar1.StatusBar_SignalStrength1.Text = "T")
+            ' after them come in (a version request lost on the way costs the app's reset of the
+            ' meter after four unanswered ones, so this may take longer than the usual 3 s)
+            QuickStartTests.WaitFor(Function() F.commInternalComm IsNot Nothing AndAlso F.commInternalComm.EMBVersionReceived AndAlso F.StatusBar1.StatusBar_SignalStrength1.Text = "T", 45)
             Settle()
         Catch
             Dispose()

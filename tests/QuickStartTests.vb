@@ -64,8 +64,8 @@ Public Class QuickStartTests
     End Function
 
     ''' <summary>Runs the form's messages (and its 1 s timer) until the condition holds.</summary>
-    Friend Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim until = DateTime.Now.AddSeconds(15)
+    Friend Shared Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 15)
+        Dim until = DateTime.Now.AddSeconds(seconds)
         While Not condition() And DateTime.Now < until
             Application.DoEvents()
             Threading.Thread.Sleep(1)
