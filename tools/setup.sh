@@ -3,18 +3,15 @@
 set -e
 export DEBIAN_FRONTEND=noninteractive
 apt-get update -qq
-apt-get install -y -qq mono-runtime libmono-system-windows-forms4.0-cil xvfb xauth > /dev/null
-# Linux's ping, which the Windows-host stand-in's ping hands its echo requests to
-apt-get install -y -qq iputils-ping > /dev/null
-# ip (network namespaces, veth), which the network card's stand-in (stubs/netcard) uses
-apt-get install -y -qq iproute2 > /dev/null
-# mbpoll, the Modbus client that the README points at the app's Modbus server
-apt-get install -y -qq mbpoll > /dev/null
-# python3, which runs the meter stand-in (stubs/meter/meter.py)
-apt-get install -y -qq python3 > /dev/null
-# Native stand-ins (stubs/), built into git-ignored folders; the builds copy them beside the
-# assemblies that load them. Modbus engine over libmodbus; board driver.
-apt-get install -y -qq gcc libc6-dev libmodbus-dev > /dev/null
+# Mono with WinForms and Xvfb, to run the programs; iputils-ping, Linux's ping, which the
+# Windows-host stand-in's ping hands its echo requests to; iproute2, ip (network namespaces, veth),
+# which the network card's stand-in (stubs/netcard) uses; mbpoll, the Modbus client that the
+# README points at the app's Modbus server; python3, which runs the meter stand-in
+# (stubs/meter/meter.py); gcc and libmodbus-dev for the native stand-ins (stubs/), built into
+# git-ignored folders (the builds copy them beside the assemblies that load them): the Modbus
+# engine over libmodbus, the board driver and the Windows host.
+apt-get install -y -qq mono-runtime libmono-system-windows-forms4.0-cil xvfb xauth iputils-ping \
+	iproute2 mbpoll python3 gcc libc6-dev libmodbus-dev > /dev/null
 cd "$(dirname "$0")/.."
 mkdir -p stubs/mbusslave/build stubs/cgos/build
 gcc -shared -fPIC -O2 -o stubs/mbusslave/build/libmbusslave.net.so stubs/mbusslave/mbusslave.c -lmodbus

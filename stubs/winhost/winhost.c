@@ -342,6 +342,13 @@ static int same_host(long pid)
 	return memmem(env, n + 1, want, want_len) != NULL;
 }
 
+/* a path or name of the Mono runtime (mono, mono-sgen) */
+static int is_mono(const char *path)
+{
+	const char *base = strrchr(path, '/');
+	return strncmp(base ? base + 1 : path, "mono", 4) == 0;
+}
+
 /*
  * Mono names a process after the module in /proc/<pid>/maps that is the process's executable
  * (it follows symbolic links to compare them). For another Mono process this gives a copy of its
@@ -365,8 +372,7 @@ static int proc_maps(const char *path)
 	snprintf(link_path, sizeof link_path, "/proc/%ld/exe", pid);
 	if ((n = readlink(link_path, exe, sizeof exe - 1)) <= 0) return -1;
 	exe[n] = 0;
-	base = strrchr(exe, '/');
-	if (strncmp(base ? base + 1 : exe, "mono", 4) != 0 || !assembly_of(pid, asm_path)) return -1;
+	if (!is_mono(exe) || !assembly_of(pid, asm_path)) return -1;
 	base = strrchr(asm_path, '/');
 	snprintf(link_path, sizeof link_path, "%s/winhost-%d", tmp && *tmp ? tmp : "/tmp", (int)getuid());
 	mkdir(link_path, 0700);
@@ -452,8 +458,9 @@ static int drive_list(const char *path)
 	DIR *dir;
 	int out, letter, n = 0;
 
+	if (strncmp(path, "/proc/", 6) != 0 || !root || !*root) return -1;
 	snprintf(own, sizeof own, "/proc/%d/mountinfo", (int)getpid());
-	if (!root || !*root || (strcmp(path, "/proc/self/mountinfo") != 0 && strcmp(path, own) != 0)) return -1;
+	if (strcmp(path, "/proc/self/mountinfo") != 0 && strcmp(path, own) != 0) return -1;
 	if (!registered && (add_internal_call = dlsym(RTLD_DEFAULT, "mono_add_internal_call")) != NULL) {
 		add_internal_call("System.IO.DriveInfo::GetDriveTypeInternal", (const void *)drive_type);
 		registered = 1;
@@ -482,12 +489,6 @@ static int drive_list(const char *path)
 }
 
 /* ---- starting programs: drive paths and .bat files ---- */
-
-static int is_mono(const char *path)
-{
-	const char *base = strrchr(path, '/');
-	return strncmp(base ? base + 1 : path, "mono", 4) == 0;
-}
 
 /*
  * Mono takes a program's folder (its application base, where the dlls beside it and its .config
