@@ -79,7 +79,7 @@ Public Class FlashinatorTests
         Tap(f.cbtnCommConnect)
         Tap(f.cbtn_DSP_StartReprogram)
         Assert.False(f.cbtnQuit.Enabled)
-        ScreenFormTests.WaitFor(Function() f.cbtn_DSP_StartReprogram.Enabled, 120)
+        QuickStartTests.WaitFor(Function() f.cbtn_DSP_StartReprogram.Enabled, 120)
         Return f
     End Function
 

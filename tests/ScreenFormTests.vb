@@ -68,16 +68,6 @@ Public Class ScreenFormTests
         Assert.Same(f.Adv_TabPage2_IntComm, f.System_CTabControl.SelectedTab)
     End Sub
 
-    ''' <summary>Runs the forms' messages and timers until the condition holds.</summary>
-    Friend Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Integer)
-        Dim until = DateTime.Now.AddSeconds(seconds)
-        While Not condition() And DateTime.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Assert.True(condition())
-    End Sub
-
     <Fact>
     Public Sub StartupDialogsWizardChoiceStartsTheWizardOnTheMainForm()
         Dim f = PortablePCApp.My.MyProject.Forms.ScreenForm
@@ -91,9 +81,9 @@ Public Class ScreenFormTests
             GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dlg.cbtnStartFlowMeter, New Object() {New MouseEventArgs(MouseButtons.Left, 1, center.X, center.Y, 0)})
         Next
         ' on its next second the dialog closes and hands over to the form's monitor timer
-        WaitFor(Function() Not dlg.Visible, 5)
+        QuickStartTests.WaitFor(Function() Not dlg.Visible, 5)
         Assert.Equal(Settings_Reload.Use_Wizard, dlgStartupSetup.StartupSelection)
-        WaitFor(Function() f.commInternalComm IsNot Nothing AndAlso f.StatusBar1.mSelectedStatusPanel = SelectedStatusBar.Wizard, 10)
+        QuickStartTests.WaitFor(Function() f.commInternalComm IsNot Nothing AndAlso f.StatusBar1.mSelectedStatusPanel = SelectedStatusBar.Wizard, 10)
         Assert.True(f.Visible)
     End Sub
 

@@ -17,8 +17,10 @@ Public Class SystemTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        F?.timerShutdownCounter.Stop()
-        F?.commInternalComm?.closeport()
+        If F IsNot Nothing AndAlso Not F.IsDisposed Then
+            F.timerShutdownCounter.Stop()
+            ScreenFormTests.EndApp()
+        End If
         PortablePCApp.My.MyProject.Forms.ScreenForm = Nothing
         PortablePCApp.My.MyProject.Forms.dlgStartupSetup = Nothing
         If Meter IsNot Nothing Then Process.Start("kill", Meter.Id.ToString).WaitForExit() : Meter.WaitForExit()
@@ -99,18 +101,18 @@ Public Class SystemTests
         Assert.StartsWith("meter: /dev/ttyACM ->", Meter.StandardOutput.ReadLine())
         ShowForm()
         FlashinatorTests.Tap(PortablePCApp.My.MyProject.Forms.dlgStartupSetup.cbtnStartFlowMeter)
-        ScreenFormTests.WaitFor(Function() F.commInternalComm IsNot Nothing AndAlso F.commInternalComm.EMBVersionReceived, 20)
+        QuickStartTests.WaitFor(Function() F.commInternalComm IsNot Nothing AndAlso F.commInternalComm.EMBVersionReceived, 20)
         ' a log recording on a site, started a few seconds after the site is chosen, as by hand
         F.tcmboSiteSelector.TSelectedIndex = 1
         Dim chosen = DateTime.Now.AddSeconds(4)
-        ScreenFormTests.WaitFor(Function() DateTime.Now > chosen, 20)
+        QuickStartTests.WaitFor(Function() DateTime.Now > chosen, 20)
         F.tcmbo_Log_Status.TSelectedIndex = 1
-        ScreenFormTests.WaitFor(Function() F.commInternalComm.LiveDataLog.LiveLogState_File = DataLogHandlerClass.DataLogState.Recording, 20)
+        QuickStartTests.WaitFor(Function() F.commInternalComm.LiveDataLog.LiveLogState_File = DataLogHandlerClass.DataLogState.Recording, 20)
 
         SlideToShutDown()
         Assert.False(F.Enabled)
-        ScreenFormTests.WaitFor(Function() heard.Contains("<- L4000i0"), 20)
-        ScreenFormTests.WaitFor(Function() HostLog().Contains("xpepm.exe -shutdown"), 20)
+        QuickStartTests.WaitFor(Function() heard.Contains("<- L4000i0"), 20)
+        QuickStartTests.WaitFor(Function() HostLog().Contains("xpepm.exe -shutdown"), 20)
         Assert.Equal({"DeviceIoControl \\?\d: FSCTL_LOCK_VOLUME", "DeviceIoControl \\?\d: FSCTL_DISMOUNT_VOLUME", "xpepm.exe -shutdown"},
                      HostLog().Where(Function(l) l.Contains("DeviceIoControl") Or l.Contains("xpepm")).Take(3))
         Assert.Equal(DataLogHandlerClass.DataLogState.Stopped, F.commInternalComm.LiveDataLog.LiveLogState_File)
@@ -121,7 +123,7 @@ Public Class SystemTests
         Environment.SetEnvironmentVariable("WINHOST_OS", "desktop")
         ShowForm().commInternalComm = New clsSYMEDORBusComm_Portable
         SlideToShutDown()
-        ScreenFormTests.WaitFor(Function() F.IsDisposed, 10)
+        QuickStartTests.WaitFor(Function() F.IsDisposed, 10)
         Assert.DoesNotContain(HostLog(), Function(l) l.Contains("DeviceIoControl") Or l.Contains("xpepm"))
     End Sub
 
@@ -140,7 +142,7 @@ Public Class SystemTests
         Dim dialog = PortablePCApp.My.MyProject.Forms.dlgStartupSetup
         Assert.Equal("Entering Hibernation", dialog.lbl_Splash_RevLevel.Text)
         Assert.False(File.Exists(marker))
-        ScreenFormTests.WaitFor(Function() dialog.timerSetupDialog.Enabled, 20)
+        QuickStartTests.WaitFor(Function() dialog.timerSetupDialog.Enabled, 20)
         Assert.Equal({"DeviceIoControl \\?\d: FSCTL_LOCK_VOLUME", "DeviceIoControl \\?\d: FSCTL_DISMOUNT_VOLUME",
                       "DeviceIoControl \\?\e: FSCTL_LOCK_VOLUME", "DeviceIoControl \\?\e: FSCTL_DISMOUNT_VOLUME", "xpepm.exe -hibernate",
                       "DeviceIoControl \\.\PHYSICALDRIVE1 FSCTL_UNLOCK_VOLUME", "ChangeDisplaySettingsA 800x480x16 0x0", "ChangeDisplaySettingsA 800x480x32 0x0"},
