@@ -130,7 +130,7 @@ Public Class UpdaterForm
         LogStatus(ci.p_mlCap_UpdateStatus_SubNet & sSubnet)
         iFailures += RunTool("netsh", "firewall add allowedprogram program=""C:\Program Files\PortableFlowmeter\app\PortablePCApp.exe"" name=PortablePCApp mode=ENABLE")
         LogStatus(ci.p_mlCap_UpdateStatus_Firewall)
-        iFailures += RunTool("reg", "add HKLM\SYSTEM\CurrentControlSet\Control\TimeZoneInformation /v DisableAutoDaylightTimeSet /t REG_DWORD /d 1 /f")
+        iFailures += RunTool("reg", "add ""HKLM\SYSTEM\CurrentControlSet\Control\TimeZoneInformation"" /v DisableAutoDaylightTimeSet /t REG_DWORD /d 1 /f")
         LogStatus(ci.p_mlCap_UpdateStatus_Timezone)
         iFailures += RunTool("reg", "add ""HKLM\SOFTWARE\Microsoft\Windows NT\CurrentVersion\SystemRestore"" /v DisableSR /t REG_DWORD /d 1 /f")
         LogStatus(ci.p_mlCap_UpdateStatus_SystemRestore)
