@@ -110,8 +110,8 @@ Public Class FlowmeterSettings_ControlContents
         mlCap_UpdaterInsertUSB.Du = "USB-schijf" & vbCrLf & "voor update" & vbCrLf & "insteken" & vbCrLf
         mlCap_UpdaterInsertUSB.Sw = "För in USB" & vbCrLf & "Updateringsminne" & vbCrLf & vbCrLf
         mlCap_UpdaterInsertUSB.Nw = "Sett inn" & vbCrLf & "oppdatert USB-disk" & vbCrLf & vbCrLf
-        mlCap_UpdaterInsertUSB.Pl = "Sett inn" & vbCrLf & "oppdatert USB-disk" & vbCrLf & vbCrLf
-        mlCap_UpdaterInsertUSB.Kr = "Sett inn" & vbCrLf & "oppdatert USB-disk" & vbCrLf & vbCrLf
+        mlCap_UpdaterInsertUSB.Pl = "Włóż" & vbCrLf & "dysk USB" & vbCrLf & "z aktualizacją" & vbCrLf
+        mlCap_UpdaterInsertUSB.Kr = "USB 업데이트" & vbCrLf & "드라이브 삽입" & vbCrLf & vbCrLf
 
         mlCap_UpdaterStart.En = "Software Update"
         mlCap_UpdaterStart.De = "Software Update"
@@ -171,8 +171,8 @@ Public Class FlowmeterSettings_ControlContents
         mlCap_About_Copyright.Du = "©2013 Example Instruments, Inc. Alle rechten voorbehouden.  www.vendor.example"
         mlCap_About_Copyright.Sw = "©2013 Example Instruments, Inc. Alla rättigheter förbehålls.  www.vendor.example"
         mlCap_About_Copyright.Nw = "©2013 Example Instruments, Inc. Alle rettigheter forbeholdt.  www.vendor.example"
-        mlCap_About_Copyright.Pl = "©2013 Example Instruments, Inc. Alle rettigheter forbeholdt.  www.vendor.example"
-        mlCap_About_Copyright.Kr = "©2013 Example Instruments, Inc. Alle rettigheter forbeholdt.  www.vendor.example"
+        mlCap_About_Copyright.Pl = "©2013 Example Instruments, Inc. Wszelkie prawa zastrzeżone.  www.vendor.example"
+        mlCap_About_Copyright.Kr = "©2013 Example Instruments, Inc. 모든 권리 보유.  www.vendor.example"
 
         'STATUS LABELS
         mlCap_Status_NormalStartAPP.En = "Flow Meter ..."
@@ -580,6 +580,7 @@ Public Class FlowmeterSettings_ControlContents
         ' it.
         If pLanguage = mLanguage And mIsValidUpdate = IsValidUpdate And mStatusLabelState = statuslabelstate Then Return
         mIsValidUpdate = IsValidUpdate
+        mStatusLabelState = statuslabelstate
         ' The marker is rewritten only on a language change, or on the first call that gets past
         ' the check above.
         If Not pLanguage = mLanguage Or mFirstTimer Then
@@ -600,12 +601,12 @@ Public Class FlowmeterSettings_ControlContents
         If IsValidUpdate Then
             MultiLanguage_ChangeControl(QuickStart.lblInsertUSB, pLanguage, Me.mlCap_UpdaterStart, Me.m_CommonButtonFontSize, FontStyle.Bold)
         Else
-            MultiLanguage_ChangeControl(QuickStart.lblInsertUSB, pLanguage, Me.mlCap_UpdaterStart, Me.m_CommonButtonFontSize, FontStyle.Bold)
+            MultiLanguage_ChangeControl(QuickStart.lblInsertUSB, pLanguage, Me.mlCap_UpdaterInsertUSB, Me.m_CommonButtonFontSize, FontStyle.Bold)
         End If
         'status
         Select Case Me.mStatusLabelState
             Case StatusLabel.DebugModeLaunchAPP
-                MultiLanguage_ChangeControl(QuickStart.lblStatus, pLanguage, Me.mlCap_UpdaterInsertUSB, Me.m_CommonButtonFontSize, FontStyle.Bold)
+                MultiLanguage_ChangeControl(QuickStart.lblStatus, pLanguage, Me.mlCap_Status_DebugModeLaunchAPP, Me.m_StatusFontSize, Me.m_StatusFontWeight)
             Case StatusLabel.DebugModeLaunchFAT
             Case StatusLabel.ErrorAPP
             Case StatusLabel.ErrorFAT
