@@ -409,7 +409,7 @@ Partial Public Class TKeyBoardKeys
             cbtn_scolon.ColorFillBlend = mShiftColorFillBlend
             cbtn_scolon.ForeColor = mShiftFontColor
 
-            cbtn_quote.Text = "''"
+            cbtn_quote.Text = """"
             cbtn_quote.ColorFillBlend = mShiftColorFillBlend
             cbtn_quote.ForeColor = mShiftFontColor
 
@@ -486,7 +486,7 @@ Partial Public Class TKeyBoardKeys
     Private Sub DeleteChar()
 
         If (mCurrentString.Length > (mCursorLocationFromEnd + 1)) Then
-            mCurrentString = mCurrentString.Remove((mCurrentString.Length - mCursorLocationFromEnd) + 1, 1)
+            mCurrentString = mCurrentString.Remove(mCurrentString.Length - mCursorLocationFromEnd, 1)
         End If
 
         RaiseEvent TStringChange()
