@@ -81,7 +81,7 @@ Public Class TKeyPad
             End If
         ElseIf CurrMyControl.Text = "." And mDecimalPlacesCounter < 0 Then
             If mDigitCounter = 0 Then
-                lblTouchKeyPad_Value.Text = "0"
+                lblTouchKeyPad_Value.Text &= "0"
             End If
             lblTouchKeyPad_Value.Text &= "."
             mDecimalPlacesCounter = 0
@@ -95,7 +95,11 @@ Public Class TKeyPad
                 ' Once the integer part is full, the point is added automatically and the decimal
                 ' button is disabled.
                 If mDigitCounter = mIntegerDigits Then
-                    lblTouchKeyPad_Value.Text &= "."
+                    If mDecimalPlaces > 0 Then
+                        lblTouchKeyPad_Value.Text &= "."
+                    Else
+                        TKeyPadEnableNumbers(False)
+                    End If
                     mDecimalPlacesCounter = 0
                     CButtonD.Enabled = False
                 End If
@@ -134,17 +138,17 @@ Public Class TKeyPad
                 ' down, so -2.5 shows as -3.
                 Return Str(Math.Floor(_mTUDValue))
             Case 1
-                Return Format(_mTUDValue, "#0.0")
+                Return _mTUDValue.ToString("#0.0", System.Globalization.CultureInfo.InvariantCulture)
             Case 2
-                Return Format(_mTUDValue, "#0.00")
+                Return _mTUDValue.ToString("#0.00", System.Globalization.CultureInfo.InvariantCulture)
             Case 3
-                Return Format(_mTUDValue, "#0.000")
+                Return _mTUDValue.ToString("#0.000", System.Globalization.CultureInfo.InvariantCulture)
             Case 4
-                Return Format(_mTUDValue, "#0.0000")
+                Return _mTUDValue.ToString("#0.0000", System.Globalization.CultureInfo.InvariantCulture)
             Case 5
-                Return Format(_mTUDValue, "#0.00000")
+                Return _mTUDValue.ToString("#0.00000", System.Globalization.CultureInfo.InvariantCulture)
             Case 6
-                Return Format(_mTUDValue, "#0.000000")
+                Return _mTUDValue.ToString("#0.000000", System.Globalization.CultureInfo.InvariantCulture)
             ' Only 0 to 6 decimal places are supported.
             Case Else
                 Return ("DesignErr")
