@@ -67,7 +67,7 @@ Public Class TKeyPadNetAddresses
             ' With no integer digits yet, a leading 0 keeps the text readable by Val, so "."
             ' becomes "0.".
             If mDigitCounter = 0 Then
-                lblTouchKeyPad_Value.Text = "0"
+                lblTouchKeyPad_Value.Text = lblTouchKeyPad_Value.Text & "0"
             End If
             lblTouchKeyPad_Value.Text = lblTouchKeyPad_Value.Text & "."
             mDecimalPlacesCounter = 0
@@ -82,7 +82,11 @@ Public Class TKeyPadNetAddresses
                 ' When the integer limit is reached, the decimal point is added automatically and
                 ' the "." key is turned off.
                 If mDigitCounter = mIntegerDigits Then
-                    lblTouchKeyPad_Value.Text = lblTouchKeyPad_Value.Text & "."
+                    If mDecimalPlaces > 0 Then
+                        lblTouchKeyPad_Value.Text = lblTouchKeyPad_Value.Text & "."
+                    Else
+                        TKeyPadEnableNumbers(False)
+                    End If
                     mDecimalPlacesCounter = 0
                     CButtonD.Enabled = False
                 End If
@@ -118,17 +122,17 @@ Public Class TKeyPadNetAddresses
             Case 0
                 Return (Str(Math.Floor(_mTUDValue)))
             Case 1
-                Return Format(CDbl(_mTUDValue), "#0.0")
+                Return CDbl(_mTUDValue).ToString("#0.0", System.Globalization.CultureInfo.InvariantCulture)
             Case 2
-                Return Format(CDbl(_mTUDValue), "#0.00")
+                Return CDbl(_mTUDValue).ToString("#0.00", System.Globalization.CultureInfo.InvariantCulture)
             Case 3
-                Return Format(CDbl(_mTUDValue), "#0.000")
+                Return CDbl(_mTUDValue).ToString("#0.000", System.Globalization.CultureInfo.InvariantCulture)
             Case 4
-                Return Format(CDbl(_mTUDValue), "#0.0000")
+                Return CDbl(_mTUDValue).ToString("#0.0000", System.Globalization.CultureInfo.InvariantCulture)
             Case 5
-                Return Format(CDbl(_mTUDValue), "#0.00000")
+                Return CDbl(_mTUDValue).ToString("#0.00000", System.Globalization.CultureInfo.InvariantCulture)
             Case 6
-                Return Format(CDbl(_mTUDValue), "#0.000000")
+                Return CDbl(_mTUDValue).ToString("#0.000000", System.Globalization.CultureInfo.InvariantCulture)
             Case Else
                 Return "DesignErr"
         End Select
