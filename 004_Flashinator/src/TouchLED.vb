@@ -123,7 +123,7 @@ Public Class TouchLED
                     LEDIndicator.FillGradientColor = Color.Gainsboro
                 End If
         End Select
-        Me.tledLabel.Width = Me.Width * 5 - Me.Height - 1
+        Me.tledLabel.Width = Me.Width - Me.Height - 1
         ' The caption starts one pixel past the lamp's square, which is Height wide.
         Me.tledLabel.Location = New Point(Me.Height + 1, 0)
         Me.tledLabel.Height = Me.Height - 0
