@@ -101,6 +101,7 @@ Public Class XpePMDotNet
             ' and ExitWindowsEx is called whether or not the privilege was granted.
             retval = AdjustTokenPrivileges(tkh, 0, tkp2, Marshal.SizeOf(tkpPrevious), tkpPrevious, Tmp)
             retval = ExitWindowsEx(flg, HWND_BROADCAST)
+            CloseHandle(tkh.ToInt32())
         Else
             ' Outside NT no privilege is needed, and this branch always sends a fixed forced
             ' shutdown and reboot request rather than flg.
@@ -129,6 +130,7 @@ Public Class XpePMDotNet
                 ' EWX_FORCEIFHUNG closes only applications that stop responding; the others may
                 ' still hold up the logoff.
                 retval = ExitWindowsEx(EWX_LOGOFF Or EWX_FORCEIFHUNG, GENERIC_READ)
+                CloseHandle(tkh.ToInt32())
             Else
                 retval = ExitWindowsEx(EWX_SHUTDOWN Or EWX_REBOOT Or EWX_FORCE, GENERIC_READ)
             End If
@@ -156,6 +158,7 @@ Public Class XpePMDotNet
                 tkp2.Attributes = SE_PRIVILEGE_ENABLED
                 retval = AdjustTokenPrivileges(tkh, 0, tkp2, Marshal.SizeOf(tkpPrevious), tkpPrevious, Tmp)
                 retval = ExitWindowsEx(EWX_REBOOT Or EWX_FORCEIFHUNG, GENERIC_READ)
+                CloseHandle(tkh.ToInt32())
             Else
                 retval = ExitWindowsEx(EWX_REBOOT Or EWX_POWEROFF Or EWX_FORCEIFHUNG, GENERIC_READ)
             End If
@@ -208,6 +211,7 @@ Public Class XpePMDotNet
                     tkp2.Attributes = SE_PRIVILEGE_ENABLED
                     retval = AdjustTokenPrivileges(tkh, 0, tkp2, Marshal.SizeOf(tkpPrevious), tkpPrevious, Tmp)
                     retval = ExitWindowsEx(EWX_POWEROFF Or EWX_FORCEIFHUNG, GENERIC_READ)
+                    CloseHandle(tkh.ToInt32())
                 Else
                     retval = ExitWindowsEx(EWX_POWEROFF Or EWX_FORCEIFHUNG, GENERIC_READ)
                 End If
