@@ -11,6 +11,7 @@ Public Class clsCommunications
     Private WithEvents tmrDSPResetReady As New Timer
     Public ComboInits As New FlowmeterSettings_ControlContents
     Private LogSizeCounter As Integer = 0
+    Private bTrimmingLog As Boolean = False
     Private WithEvents rtxtOutputText As RichTextBox
     Private bIsOutputTextBoxCreated As Boolean = False
     Private TxMsgQueue As New Queue
@@ -370,7 +371,9 @@ Public Class clsCommunications
         Dim ctr As Integer = 0
         Dim ctrUSB As Integer = 0
         For i = 0 To stringTemp.GetUpperBound(0)
-            If stringTemp(i).Length = 5 Then
+            If stringTemp(i) Is Nothing Then
+                'No port name to sort
+            ElseIf stringTemp(i).Length = 5 Then
                 ReDim Preserve stringUSB(ctrUSB)
                 stringUSB(ctrUSB) = stringTemp(i)
                 ctrUSB += 1
@@ -385,8 +388,8 @@ Public Class clsCommunications
             'Nothing to copy over
         Else
             For i = 0 To stringUSB.GetUpperBound(0)
-                ReDim Preserve ComPortList(ComPortList.Length)
-                ComPortList(ComPortList.Length - 1) = stringUSB(i)
+                ReDim Preserve ComPortList(ctr + i)
+                ComPortList(ctr + i) = stringUSB(i)
             Next
         End If
     End Sub
@@ -503,7 +506,7 @@ Public Class clsCommunications
         ' The presence of this file alone requests reprogramming; its contents are not read. The
         ' request is taken once: the file goes, or every tick would start the update over.
         Dim fiReprogramMode As New IO.FileInfo("D:\Program Files\PortableFlowmeter\state\AutoDSPUpdate.inf")
-        If fiReprogramMode.Exists Then
+        If fiReprogramMode.Exists AndAlso Not mReProgrammingMode Then
             fiReprogramMode.Delete()
             EnterReprogrammingMode()
         End If
@@ -1088,6 +1091,11 @@ Public Class clsCommunications
                         ReprogrammingTransaction.SubStateCounter = 2
                     End If
                 End If
+                ReprogrammingTransaction.StateCounter += 1
+                If ReprogrammingTransaction.StateCounter > ReprogrammingTransaction.StateCounter_Limit Then
+                    ReprogrammingTransaction.State = ReprogrammingState.CriticalError
+                    ReprogrammingTransaction.StateCounter = 0
+                End If
                 If ReprogrammingTransaction.SubStateCounter = 3 Then
                     ReprogrammingTransaction.State = ReprogrammingState.WaitForReady
                     ReprogrammingTransaction.StateCounter = 0
@@ -1337,7 +1345,7 @@ Public Class clsCommunications
                 If 0 < bytesAvailable Then
                     If ReprogrammingTransaction.EraseState = 2 Then
                         Dim lenBase As Integer = ReprogrammingTransaction.EraseRxBytes.Length
-                        ReDim ReprogrammingTransaction.EraseRxBytes(lenBase + bytesAvailable - 1)
+                        ReDim Preserve ReprogrammingTransaction.EraseRxBytes(lenBase + bytesAvailable - 1)
                         For Each cc As Byte In ReprogrammingTransaction.RxBytes
                             ReprogrammingTransaction.EraseRx = ReprogrammingTransaction.EraseRx & Chr(cc)
                             ReprogrammingTransaction.EraseRxBytes(lenBase - 1) = cc
@@ -1485,7 +1493,7 @@ Public Class clsCommunications
                 If 0 < bytesAvailable Then
                     If ReprogrammingTransaction.LineTxState = 2 Then
                         Dim lenBase As Integer = ReprogrammingTransaction.ProgramVerifyRxBytes.Length
-                        ReDim ReprogrammingTransaction.ProgramVerifyRxBytes(lenBase + bytesAvailable - 1)
+                        ReDim Preserve ReprogrammingTransaction.ProgramVerifyRxBytes(lenBase + bytesAvailable - 1)
                         For Each cc As Byte In ReprogrammingTransaction.RxBytes
                             ReprogrammingTransaction.ProgramVerifyRx = ReprogrammingTransaction.ProgramVerifyRx & Chr(cc)
                             ReprogrammingTransaction.ProgramVerifyRxBytes(lenBase - 1) = cc
@@ -1817,11 +1825,14 @@ Public Class clsCommunications
     Private Sub rtxtOutputText_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtxtOutputText.TextChanged
         ' Automatically scroll down with new text.
         rtxtOutputText.ScrollToCaret()
+        If bTrimmingLog Then Exit Sub
         LogSizeCounter += 1
         If 1500 <= LogSizeCounter Then
             rtxtOutputText.SelectionStart = 0
             rtxtOutputText.SelectionLength = rtxtOutputText.Text.IndexOf(vbLf(0), 0) + 1
+            bTrimmingLog = True
             rtxtOutputText.SelectedText = ""
+            bTrimmingLog = False
             LogSizeCounter -= 1
             rtxtOutputText.SelectionStart = rtxtOutputText.TextLength
         End If
