@@ -1107,7 +1107,7 @@ Module modSYMEDORBusComm_Constants
         Hybrid_Power = 1111
         Hybrid_Energy = 1113
         Hybrid_FlowVel = 1101
-        Hybrid_Quality = 1101
+        Hybrid_Quality = 1121
         TT_FlowRateUserUnits = 1204
         TT_NetTotalUserUnits = 1205
         TT_Reynolds = 1218
@@ -1124,7 +1124,7 @@ Module modSYMEDORBusComm_Constants
         DOP_FlowRateUserUnits = 1302
         DOP_NetTotalUserUnits = 1303
         DOP_Reynolds = 1310
-        DOP_FluidSOS = 1310
+        DOP_FluidSOS = 1314
         DOP_Frequency = 1304
         DOP_Gain = 1308
         DOP_Quality = 1313
