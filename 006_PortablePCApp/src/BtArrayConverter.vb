@@ -38,8 +38,8 @@ Public Class BtArrayConverter
         Return ba
     End Function
     ''' <summary>
-    ''' Every endianness other than LittleEndian is fully reversed here, ModbusEndian included, so
-    ''' writes never produce the word-swapped layout that reads accept.
+    ''' ModbusEndian swaps the bytes inside each 16-bit word, the layout that reads accept. Every
+    ''' other endianness apart from LittleEndian is fully reversed here.
     ''' </summary>
     Private Function SwapBytes(ByVal src() As Byte, ByVal Endian As btConverter_Endianness) As Byte()
         Dim i As UInteger
@@ -54,6 +54,11 @@ Public Class BtArrayConverter
         If Endian = btConverter_Endianness.LittleEndian Then
             ' The same array instance is returned, not a copy.
             retval = src
+        ElseIf Endian = btConverter_Endianness.ModbusEndian AndAlso src.Length > 1 Then
+            For i = 0 To src.Length - 1 Step 2
+                retval(i) = src(i + 1)
+                retval(i + 1) = src(i)
+            Next
         Else
             For i = 0 To src.Length - 1
                 retval(i) = src(src.Length - 1 - i)
@@ -78,7 +83,7 @@ Public Class BtArrayConverter
                 dest = CType(btTmp, SByte)
             Else
                 ' Two's complement by hand: &HC8 (200) gives 72 - 128 = -56.
-                dest = CType(btTmp And &H7FS, SByte) - 128
+                dest = CType((btTmp And &H7FS) - 128, SByte)
             End If
         ElseIf TypeOf dest Is Byte Then
             len = 1
@@ -130,7 +135,7 @@ Public Class BtArrayConverter
     ''' read.
     ''' </summary>
     Public Sub ReadWaveString(ByRef dest() As UShort, Optional ByVal Endian As btConverter_Endianness = btConverter_Endianness.LittleEndian)
-        Dim i As UInteger
+        Dim i As Integer
         For i = 0 To dest.Length - 1
             Me.Read(dest(i), Endian)
         Next
@@ -215,7 +220,7 @@ Public Class BtArrayConverter
         Poke(src, Endian, DoAppend:=True)
     End Sub
     Public Sub AppendWaveString(ByVal src() As UShort, Optional ByVal Endian As btConverter_Endianness = btConverter_Endianness.LittleEndian)
-        Dim i As UInteger
+        Dim i As Integer
         For i = 0 To src.Length - 1
             Me.Append(src(i), Endian)
         Next
