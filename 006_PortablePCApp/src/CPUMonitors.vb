@@ -77,12 +77,11 @@ Public Class CPUMonitors
         Try
             Me.cpuIdleCounter = New PerformanceCounter("Processor", "% Idle Time", "_Total")
             Me.cpuProcessorCounter = New PerformanceCounter("Processor", "% Processor Time", "_Total")
-            ' The "_Total" instance sums over all processes, so on a multi-core machine the value
-            ' can exceed 100.
-            Me.cpuThisCounter = New PerformanceCounter("Process", "% Processor Time", "_Total")
+            ' The instance is this process; on a multi-core machine the value can exceed 100.
+            Me.cpuThisCounter = New PerformanceCounter("Process", "% Processor Time", Process.GetCurrentProcess().ProcessName)
 
             Me.ramTotalCounter = New PerformanceCounter("Memory", "Commit Limit", String.Empty)
-            Me.ramThisCounter = New PerformanceCounter("Process", "Working Set", "_Total")
+            Me.ramThisCounter = New PerformanceCounter("Process", "Working Set", Process.GetCurrentProcess().ProcessName)
             Me.ramAvailableCounter = New PerformanceCounter("Memory", "Available MBytes", String.Empty)
             Me.ramCommittedCounter = New PerformanceCounter("Memory", "Committed Bytes", String.Empty)
 
