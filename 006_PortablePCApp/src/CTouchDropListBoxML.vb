@@ -97,7 +97,10 @@ Public Class CTouchDropListBoxML
 
         ' Items are drawn in the list's ForeColor within the item bounds, and the focus rectangle
         ' is drawn after the text.
-        e.Graphics.DrawString(clstbxDropDownList.Items.Item(e.Index), myfont, New SolidBrush(clstbxDropDownList.ForeColor), e.Bounds)
+        Using myBrush As New SolidBrush(clstbxDropDownList.ForeColor)
+            e.Graphics.DrawString(clstbxDropDownList.Items.Item(e.Index), myfont, myBrush, e.Bounds)
+        End Using
+        myfont.Dispose()
         e.DrawFocusRectangle()
 
     End Sub
