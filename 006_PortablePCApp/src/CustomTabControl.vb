@@ -44,7 +44,7 @@ Partial Public Class CustomTabControl
                 Return _TabFont
             Else
                 If Not Parent Is Nothing Then _TabFont = Font
-                _TabFont = System.Windows.Forms.Control.DefaultFont
+                If Parent Is Nothing Then _TabFont = System.Windows.Forms.Control.DefaultFont
                 Return _TabFont
             End If
         End Get
@@ -90,7 +90,7 @@ Partial Public Class CustomTabControl
     End Property
 
     Private _IsUpperLevel As Boolean = True
-    <DefaultValue(False), Category("Appearance")> _
+    <DefaultValue(True), Category("Appearance")> _
     Public Property IsUpperLevel() As Boolean
         Get
             Return _IsUpperLevel
@@ -283,6 +283,7 @@ Partial Public Class CustomTabControl
             End If
 
             If index = SelectedIndex Then
+                backBrush.Dispose()
                 If _DisplayManager.Equals(TabControlDisplayManager.Hybrid) Then
                     backBrush = New LinearGradientBrush(rect, _TabColor_Selected_Secondary, _TabColor_Selected_Primary, LinearGradientMode.Vertical)
 
@@ -310,16 +311,19 @@ Partial Public Class CustomTabControl
         borderPath.Reset()
 
         If index = SelectedIndex Then
+            pen2.Dispose()
             pen2 = New Pen(Me.colorPageBorder3D_Top_Tab_1)
             borderPath.Reset()
             borderPath.AddLine(rect.Left, rect.Top, rect.Right, rect.Top)
             graph.DrawPath(pen2, borderPath)
 
+            pen2.Dispose()
             pen2 = New Pen(Me.colorPageBorder3D_Left_1)
             borderPath.Reset()
             borderPath.AddLine(rect.Left - 1, rect.Top, rect.Left - 1, rect.Bottom)
             graph.DrawPath(pen2, borderPath)
 
+            pen2.Dispose()
             pen2 = New Pen(Me.colorPageBorder3D_Right_1)
             borderPath.Reset()
             borderPath.AddLine(rect.Right, rect.Top, rect.Right, rect.Bottom)
@@ -327,6 +331,7 @@ Partial Public Class CustomTabControl
         Else
             borderPath.Reset()
 
+            pen2.Dispose()
             pen2 = New Pen(Color.Blue)
             borderPath.AddLine(rect.Left, rect.Bottom, rect.Left, rect.Top)
             borderPath.AddLine(rect.Left, rect.Top, rect.Right, rect.Top)
@@ -337,18 +342,21 @@ Partial Public Class CustomTabControl
             borderPath.AddLine(rect.Left + 1, rect.Top + 1, rect.Right - 1, rect.Top + 1)
             graph.DrawPath(pen2, borderPath)
 
+            pen2.Dispose()
             pen2 = New Pen(Color.Black)
             borderPath.Reset()
             borderPath.AddLine(rect.Left + 2, rect.Bottom - 2, rect.Left + 2, rect.Top + 2)
             borderPath.AddLine(rect.Left + 2, rect.Top + 2, rect.Right - 2, rect.Top + 2)
             graph.DrawPath(pen2, borderPath)
 
+            pen2.Dispose()
             pen2 = New Pen(Color.LightGray)
             borderPath.Reset()
             borderPath.AddLine(rect.Right, rect.Top + 1, rect.Right, rect.Bottom)
             borderPath.AddLine(rect.Right, rect.Bottom, rect.Left + 1, rect.Bottom)
             graph.DrawPath(pen2, borderPath)
 
+            pen2.Dispose()
             pen2 = New Pen(Color.LightGray)
             borderPath.Reset()
             borderPath.AddLine(rect.Left + 1, rect.Bottom + 1, rect.Right, rect.Bottom + 1)
@@ -398,6 +406,7 @@ Partial Public Class CustomTabControl
         tabFont = _TabFont
         tabFont = New Font(_TabFont, System.Drawing.FontStyle.Regular)
         If index = SelectedIndex Then
+            tabFont.Dispose()
             tabFont = New Font(_TabFont, System.Drawing.FontStyle.Bold)
 
             If index = 0 Then
@@ -406,6 +415,8 @@ Partial Public Class CustomTabControl
         End If
 
         graph.DrawString(tabText, tabFont, textBrush, rect, stringFlags)
+        tabFont.Dispose()
+        stringFlags.Dispose()
     End Sub
 
     Private Sub PaintPageBorder(ByVal graph As Graphics, ByVal index As Integer)
@@ -416,6 +427,7 @@ Partial Public Class CustomTabControl
         Dim pen2 = New Pen(Color.MidnightBlue)
         borderPath.Reset()
 
+        pen2.Dispose()
         pen2 = New Pen(Me.colorPageBorder3D_Top_Page_1)
         borderPath.Reset()
 
@@ -426,16 +438,19 @@ Partial Public Class CustomTabControl
         borderPath.AddLine(itemRect.Right, pageRect.Top - 1, pageRect.Right, pageRect.Top - 1)
         graph.DrawPath(pen2, borderPath)
 
+        pen2.Dispose()
         pen2 = New Pen(Me.colorPageBorder3D_Left_1)
         borderPath.Reset()
         borderPath.AddLine(pageRect.Left - 1, pageRect.Top, pageRect.Left - 1, pageRect.Bottom)
         graph.DrawPath(pen2, borderPath)
 
+        pen2.Dispose()
         pen2 = New Pen(Me.colorPageBorder3D_Right_1)
         borderPath.Reset()
         borderPath.AddLine(pageRect.Right, pageRect.Top, pageRect.Right, pageRect.Bottom)
         graph.DrawPath(pen2, borderPath)
 
+        pen2.Dispose()
         pen2 = New Pen(Me.colorPageBorder3D_Bottom_1)
         borderPath.Reset()
         borderPath.AddLine(pageRect.Left, pageRect.Bottom - 0, pageRect.Right, pageRect.Bottom - 0)
@@ -452,8 +467,12 @@ Partial Public Class CustomTabControl
     ByVal Msg As Integer, ByVal wParam As IntPtr, _
     ByVal lParam As IntPtr) As IntPtr
     End Function
+    <DllImport("gdi32.dll")> _
+    Private Shared Function DeleteObject(ByVal hObject As IntPtr) As Boolean
+    End Function
     Private Const WM_SETFONT As Integer = &H30
     Private Const WM_FONTCHANGE As Integer = &H1D
+    Private _hFont As IntPtr = IntPtr.Zero
     Protected Overrides Sub OnSelecting(ByVal e As TabControlCancelEventArgs)
         If e.Action = TabControlAction.Selecting AndAlso _
             e.TabPage IsNot Nothing AndAlso Not e.TabPage.Enabled Then
@@ -499,8 +518,17 @@ Partial Public Class CustomTabControl
 
         Dim hFont As IntPtr = Me.Font.ToHfont
         SendMessage(Me.Handle, WM_SETFONT, hFont, CType(-1, IntPtr))
+        If _hFont <> IntPtr.Zero Then DeleteObject(_hFont)
+        ' Windows makes a new GDI font on each ToHfont; Mono hands back the font's own
+        ' handle, and its gdi32 (libgdiplus) has no DeleteObject.
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then _hFont = hFont
         SendMessage(Me.Handle, WM_FONTCHANGE, IntPtr.Zero, IntPtr.Zero)
         Me.UpdateStyles()
+    End Sub
+
+    Protected Overrides Sub OnHandleDestroyed(ByVal e As EventArgs)
+        MyBase.OnHandleDestroyed(e)
+        If _hFont <> IntPtr.Zero Then DeleteObject(_hFont) : _hFont = IntPtr.Zero
     End Sub
 
     ''' <summary>
