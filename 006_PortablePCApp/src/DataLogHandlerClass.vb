@@ -288,7 +288,7 @@ Public Class DataLogHandlerClass
 
         GetFormattedDataString_ByIndex = "Invalid"
 
-        Select Case Index
+        Select Case DataTyper(Index)
             Case Is = 0
                 tmpIntValue = CType(DataArray(Index), Integer)
                 ' With these patterns a zero value prints as an empty string.
@@ -612,16 +612,16 @@ Public Class DataLogHandlerClass
             tmpStrLines = StrLine.Split(","c)
             If IndexToParameter(1) = 1101 Or IndexToParameter(1) = 1201 Or IndexToParameter(1) = 1301 Then
                 ' Feet to metres, e.g. 10 ft gives 3.048.
-                tmpStrLines(2) = (CDbl(tmpStrLines(2)) * 0.3048).ToString("0,0.000")
+                tmpStrLines(2) = (CDbl(tmpStrLines(2)) * 0.3048).ToString("00.000")
             End If
             If IndexToParameter(2) = 1101 Or IndexToParameter(2) = 1201 Or IndexToParameter(2) = 1301 Then
-                tmpStrLines(3) = (CDbl(tmpStrLines(3)) * 0.3048).ToString("0,0.000")
+                tmpStrLines(3) = (CDbl(tmpStrLines(3)) * 0.3048).ToString("00.000")
             End If
             If IndexToParameter(3) = 1101 Or IndexToParameter(3) = 1201 Or IndexToParameter(3) = 1301 Then
-                tmpStrLines(4) = (CDbl(tmpStrLines(4)) * 0.3048).ToString("0,0.000")
+                tmpStrLines(4) = (CDbl(tmpStrLines(4)) * 0.3048).ToString("00.000")
             End If
             If IndexToParameter(0) = 1101 Or IndexToParameter(0) = 1201 Or IndexToParameter(0) = 1301 Then
-                tmpStrLines(1) = (CDbl(tmpStrLines(1)) * 0.3048).ToString("0,0.000")
+                tmpStrLines(1) = (CDbl(tmpStrLines(1)) * 0.3048).ToString("00.000")
             End If
             'Parameter 1221 (Ft/Min)
             If IndexToParameter(1) = 1221 Then
@@ -891,6 +891,10 @@ Public Class DataLogHandlerClass
 
         If e.Error IsNot Nothing Then
             'Write error
+            LiveLogState_File = DataLogState.Stopped
+            LiveLogState_UserRequest = DataLogState.Stopped
+            RaiseEvent LiveLogState_Stopped()
+            Return
         ElseIf e.Cancelled Then
             'Fine, watchdog FIN
         End If
