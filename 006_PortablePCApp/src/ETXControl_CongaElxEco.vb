@@ -43,7 +43,11 @@ Public Class ETXControl_CongaElxEco
                
 			' Open the board
                
-			CgosClr.Cgos.CgosBoardOpen(0, 0, 0, hCgos)
+			If Not CgosClr.Cgos.CgosBoardOpen(0, 0, 0, hCgos) Then
+				mIsCongaPresent = False
+				CgosClr.Cgos.CgosLibUninitialize()
+				Return
+			End If
                
 			' Read the board information
                
@@ -52,10 +56,10 @@ Public Class ETXControl_CongaElxEco
 			' Atleast 2 sensors are supported and at maximum 3.
                
 			mTempSensorCount = CgosClr.Cgos.CgosTemperatureCount(CType(hCgos, UInteger))
-			' Limits are read only when exactly two sensors are reported. With any other
-			' count, the field defaults of 200 and -50 remain and both IsValid flags stay
+			' Limits are read only when at least two sensors are reported. With fewer,
+			' the field defaults of 200 and -50 remain and both IsValid flags stay
 			' False.
-			If mTempSensorCount = 2 Then
+			If mTempSensorCount >= 2 Then
 				' Now the 0'th index refers CPU and 1'st index refers board
 				Dim ti As New CGOSTEMPERATUREINFO()
 				If CgosClr.Cgos.CgosTemperatureGetInfo( CType(hCgos, UInteger), 0, ti) Then
