@@ -62,6 +62,8 @@ Public Class FlexDisplay
     Public mDropDownFont As Font
     Public mDropDownFontColor As Color = Color.Lime
 
+    Private mSmallTComboFont As New Font("Microsoft Sans Serif", 6, FontStyle.Bold)
+
 #End Region
 
     Public Sub SetValuesFromSnapshot(ByRef SnapshotData As PortableFullSnapshotV1, ByRef Settings As FlowmeterSettings)
@@ -188,6 +190,8 @@ Public Class FlexDisplay
         Dim one_control_font As Font = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         Dim TCbox_font As Font = one_control_font
         Dim iWidth As Integer = 1
+        Dim oldUnitsFont As Font = mUnitsFont
+        Dim oldValueFont As Font = mValueFont
 
         Dim u, v, w, x As Single
         SuspendLayout()
@@ -245,7 +249,7 @@ Public Class FlexDisplay
                         x = 70
                         v = 20
                         w = 0
-                        FD_TCombo_SelectParam.Font = New Font("Microsoft Sans Serif", 6, FontStyle.Bold)
+                        FD_TCombo_SelectParam.Font = mSmallTComboFont
                         TCbox_font = no_controls_font
                         If mIsPlusSized Then
                             mUnitsFont = New Font("Lucida Console", 32, FontStyle.Bold)
@@ -275,7 +279,7 @@ Public Class FlexDisplay
                 x = 60
                 v = 20
                 w = 0
-                FD_TCombo_SelectParam.Font = New Font("Microsoft Sans Serif", 6, FontStyle.Bold)
+                FD_TCombo_SelectParam.Font = mSmallTComboFont
                 TCbox_font = one_control_font
                 If mIsPlusSized Then
                     mUnitsFont = New Font("Lucida Console", 18, FontStyle.Bold)
@@ -333,6 +337,10 @@ Public Class FlexDisplay
 
         FD_Label_Value.Font = mValueFont
         FD_Label_Units.Font = mUnitsFont
+        If oldUnitsFont IsNot Nothing AndAlso oldUnitsFont IsNot mUnitsFont AndAlso oldUnitsFont IsNot FD_Label_Units.Font Then oldUnitsFont.Dispose()
+        If oldValueFont IsNot Nothing AndAlso oldValueFont IsNot mValueFont AndAlso oldValueFont IsNot FD_Label_Value.Font Then oldValueFont.Dispose()
+        no_controls_font.Dispose()
+        one_control_font.Dispose()
         ResumeLayout()
     End Sub
 
