@@ -537,7 +537,7 @@ Public Class FlowmeterSetting
 
         Select Case (mDataType)
             Case (SettingsDataType.TypeBoolean)
-                mDSPValue = ConvertGUItoBASE(CUInt(Value_gui))
+                mDSPValue = CUInt(Value_gui)
                 'in case of setting that can be toggled at end of wizard and restart without settings preserved
                 If (mIsTime1224Setting) Then
                     ' Keeping the factory default equal to the current choice lets a restore keep
@@ -1903,7 +1903,7 @@ Public Class FlowmeterSetting
                     mFontComboList = New Drawing.Font(strFont_En, mFontComboList_Design.Size, mFontComboList_Design.Style)
                     mFontComboShow = New Drawing.Font(strFont_En, mFontComboShow_Design.Size, mFontComboShow_Design.Style)
 
-                    If (mDataType = SettingsDataType.TypeList Or mDataType = SettingsDataType.TypeList2) Then
+                    If ((mDataType = SettingsDataType.TypeList Or mDataType = SettingsDataType.TypeList2) And Not (mmlccGUIComboContents.En Is Nothing)) Then
                         mBASEList = mmlccGUIComboContents.En
                     End If
 
