@@ -74,6 +74,7 @@ Partial Public Class FlowmeterSettings
 		Next
         PortableScreen.tnud_DTTL_Master_GPM.Value = 200
         PortableScreen.tnud_DTTN_Master_GPM.Value = 200
+        PortableScreen.tnud_DTTH_Master_GPM.Value = 200
         PortableScreen.tnud_DTTSU_Master_GPM.Value = 50
         PortableScreen.tnud_DOP_Master_GPM.Value = 200
 
@@ -145,6 +146,7 @@ Partial Public Class FlowmeterSettings
         If IsInitialized = False Then Exit Sub
 
 		ditempCAL = New DirectoryInfo("C:\Program Files\PortableFlowmeter\state")
+		If Not ditempCAL.Exists Then ditempCAL.Create()
         Dim fiCalFile As FileInfo = New FileInfo("C:\Program Files\PortableFlowmeter\state\MeterCal.inf")
 		WriteCALFile(fiCalFile)
 
