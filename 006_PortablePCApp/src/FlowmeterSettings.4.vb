@@ -392,7 +392,6 @@ Public Sub Exchange()
     IsTime1224SettingHasChanged = False
     IsUnitsEntrySetting_Changed = False
     IsLanguageSettingHasChanged = False
-    IsUnitsEntrySettingHasChanged = False
 
     ' All shared change flags are cleared on every initialized call. That includes the flow
     ' volume, rate, total, power and energy flags, which this method never reads.
@@ -486,6 +485,7 @@ Public Sub Exchange()
         PortableScreen.commInternalComm.AddMessageRequest(temp_msg11)
 
     End If
+    IsUnitsEntrySettingHasChanged = False
 
     ' A pipe or liner material change each re-reads one dependent value.
     If IsPipeMaterial_Changed = True Then
