@@ -267,7 +267,7 @@ Partial Public Class FlowmeterSettings_ControlContents
                 "TT SNR", _
                 "Relación de señales TT", _
                 "Velocidad del fluido DOP", _
-                "Velocidad del fluido DOP", _
+                "Frecuencia DOP", _
                 "DOP K Reynolds", _
                 "Personalizar DOP K", _
                 "Nivel de señal DOP", _
@@ -327,7 +327,7 @@ Partial Public Class FlowmeterSettings_ControlContents
                 "TT液体濁度", _
                 "TT信号強度", _
                 "TTS/N比", _
-                "TT信号強度", _
+                "TT信号比", _
                 "DOP流速", _
                 "DOP周波数", _
                 "DOP　レイノルズ数", _
@@ -794,7 +794,7 @@ Partial Public Class FlowmeterSettings_ControlContents
                 "TT-antall", _
                 "DOP-strøm", _
                 "DOP-vekt", _
-                "DOP-strøm", _
+                "DOP-antall", _
                 "TT-fluidhastighet", _
                 "TT DeltaT", _
                 "TT DeltaT rå", _
@@ -1696,7 +1696,7 @@ Partial Public Class FlowmeterSettings_ControlContents
                                 "時間差RXクロス相関", _
                                 "時間差RXクロス交互相関", _
                                 "時間差RX外被", _
-                                "時間差RXノイズ", _
+                                "時間差RX交互", _
                                 "時間差TX波形出力", _
                                 "Transit Diagnostic Signals", _
                                 "Transit Diagnostic Envelope", _
@@ -1725,7 +1725,7 @@ Partial Public Class FlowmeterSettings_ControlContents
                                 "Pipe Thickness Signals", _
                                 "Pipe Thickness Envelope", _
                                 "Наилучшая автокорреляция по доплеровской частоте", _
-                                "Наилучшая автокорреляция по доплеровской частоте", _
+                                "Наилучшая доплеровская частота", _
                                 "Полная доплеровская частота", _
                                 "Высокая доплеровская частота", _
                                 "Средняя доплеровская частота", _
