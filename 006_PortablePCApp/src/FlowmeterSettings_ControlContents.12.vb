@@ -399,7 +399,7 @@ Partial Public Class FlowmeterSettings_ControlContents
         ' and maximum. A translation should keep both steps on separate lines.
         mlCap_Wizard_FlowLimits.En = "Adjust Low Flow Limit " & Chr(13) & "Verify Minimum and Maximum Limits as needed"
         mlCap_Wizard_FlowLimits.De = "Passen Low Flow-Grenze " & Chr(13) & "Stellen Sie sicher, Mindest- und Höchstgrenzen nach Bedarf"
-        mlCap_Wizard_FlowLimits.Fr = "er la limite faible débit " & Chr(13) & "Vérifiez limites minimales et maximales en fonction des besoins"
+        mlCap_Wizard_FlowLimits.Fr = "Ajustez la limite faible débit " & Chr(13) & "Vérifiez limites minimales et maximales en fonction des besoins"
         mlCap_Wizard_FlowLimits.Sp = "Ajuste Límite de flujo bajo " & Chr(13) & "Verifique límites mínimo y máximo, según sea necesario"
         mlCap_Wizard_FlowLimits.Jp = "低流量制限を調整 " & Chr(13) & "必要に応じて下限と上限を確認してください"
         mlCap_Wizard_FlowLimits.Ru = "Настройте нижний предел расхода " & Chr(13) & "Проверьте минимальные и максимальные пределы по мере необходимости"
