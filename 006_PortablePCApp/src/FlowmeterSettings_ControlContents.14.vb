@@ -231,6 +231,8 @@ Partial Public Class FlowmeterSettings_ControlContents
                 STemp = mlccc_Local.Pg
             Case UserLanguage.User_It
                 STemp = mlccc_Local.It
+            Case UserLanguage.User_Du
+                STemp = mlccc_Local.Du
             Case UserLanguage.User_Sw
                 STemp = mlccc_Local.Sw
             Case UserLanguage.User_Nw
@@ -275,7 +277,7 @@ Partial Public Class FlowmeterSettings_ControlContents
                 CCmbo.ctDropDownList.Font = New Font(strFont_Kr, iFontSzList, iFontWtList)
             Case UserLanguage.User_Jp
                 CCmbo.Font = New Font(strFont_Jp, iFontSz, iFontWt)
-                CCmbo.ctDropDownList.Font = New Font(strFont_Jp, iFontSz, iFontWt)
+                CCmbo.ctDropDownList.Font = New Font(strFont_Jp, iFontSzList, iFontWtList)
             Case UserLanguage.User_Ru
                 CCmbo.Font = New Font("Microsoft Sans Serif", iFontSz, iFontWt)
                 CCmbo.ctDropDownList.Font = New Font("Microsoft Sans Serif", iFontSzList, iFontWtList)
