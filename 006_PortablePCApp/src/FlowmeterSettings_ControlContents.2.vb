@@ -125,7 +125,7 @@ Partial Public Class FlowmeterSettings_ControlContents
             .Fr = {"Définir sortie", "L'échelle sortie", "Définir données", "Tester"}
             .Sp = {"Conf. salida", "Fuera escala", "Conf. entrada", "Probar"}
             .Jp = {"セットアップ出力", "スケール出力", "セットアップ入力", "テスト出力"}
-            .Ru = {"Задать выход", "обмер", "Задать выход", "Тест выхода"}
+            .Ru = {"Задать выход", "обмер", "Задать вход", "Тест выхода"}
             .Cs = {"设定输出", "向外扩展", "设定输入", "测试输出"}
             .Kr = {"출력 설정", "출력 확장", "입력 설정", "출력 테스트"}
             .Pg = {"Ajuste saída", "Escala saída", "Entrada", "Testar"}
