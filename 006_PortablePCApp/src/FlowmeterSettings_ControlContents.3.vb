@@ -369,6 +369,7 @@ Partial Public Class FlowmeterSettings_ControlContents
         mlccc_MenuDepth.Cs = New String() {"Advanced", "Mid", "Full (Debug)"}
         mlccc_MenuDepth.Kr = New String() {"Advanced", "Mid", "Full (Debug)"}
         mlccc_MenuDepth.Pg = New String() {"Advanced", "Mid", "Full (Debug)"}
+        mlccc_MenuDepth.It = New String() {"Advanced", "Mid", "Full (Debug)"}
         mlccc_MenuDepth.Du = New String() {"Advanced", "Mid", "Full (Debug)"}
         mlccc_MenuDepth.Sw = New String() {"Advanced", "Mid", "Full (Debug)"}
         mlccc_MenuDepth.Nw = New String() {"Advanced", "Mid", "Full (Debug)"}
