@@ -150,7 +150,7 @@ Partial Public Class FlowmeterSettings_ControlContents
             .Fr = "Unités de débit - Taux"
             .Sp = "Unidades de Caudal - Instantáneo"
             .Jp = "時間単位"
-            .Ru = "Единицы расхода - объём"
+            .Ru = "Единицы расхода - скорость"
             .Cs = "流量单位 - 速率"
             .Kr = "흐름 단위 - 비율"
             .Pg = "Unidades de caudal - Cadência"
@@ -165,7 +165,7 @@ Partial Public Class FlowmeterSettings_ControlContents
         With mlccc_Units_FlowRate
             .En = {"Custom", "Seconds", "Minutes", "Hours", "Days"}
             .De = {"Custom", "Sekunden", "Minuten", "Stunden", "Tage"}
-            .Fr = {"Custom", "Secondes", "Minutes", "Heures", "Semaines"}
+            .Fr = {"Custom", "Secondes", "Minutes", "Heures", "Jours"}
             .Sp = {"Custom", "Segundos", "Minutos", "Horas", "Días"}
             .Jp = {"Custom", "sec", "分", "時", "日"}
             .Ru = {"Custom", "секунды", "минуты", "часы", "дни"}
