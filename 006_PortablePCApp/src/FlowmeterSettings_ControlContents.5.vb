@@ -207,7 +207,7 @@ Partial Public Class FlowmeterSettings_ControlContents
         mlCap_Filter_Mode.Jp = "フィルター種類"
         mlCap_Filter_Mode.Ru = "Метод фильтрации"
         mlCap_Filter_Mode.Cs = "过滤方法"
-        mlCap_Filter_Mode.Kr = "대체 흐름"
+        mlCap_Filter_Mode.Kr = "필터 방법"
         mlCap_Filter_Mode.Pg = "Método de filtragem"
         mlCap_Filter_Mode.It = "Modo  filtro"
         mlCap_Filter_Mode.Du = "Filtermethode"
