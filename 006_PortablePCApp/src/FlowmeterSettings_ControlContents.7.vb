@@ -181,7 +181,7 @@ Partial Public Class FlowmeterSettings_ControlContents
         mlCap_TT_TransducerSpacing.De = "Erforderlicher Abstand"
         mlCap_TT_TransducerSpacing.Fr = "Espacement requis"
         mlCap_TT_TransducerSpacing.Sp = "Espacio requerido"
-        mlCap_TT_TransducerSpacing.Jp = "取り付け方法"
+        mlCap_TT_TransducerSpacing.Jp = "必要な間隔"
         mlCap_TT_TransducerSpacing.Ru = "Расстояние между УЗП"
         mlCap_TT_TransducerSpacing.Cs = "所需间隔"
         mlCap_TT_TransducerSpacing.Kr = "필수 간격"
