@@ -194,7 +194,7 @@ Partial Public Class FlowmeterSettings_ControlContents
         mlCap_THX_SetRefrenceTubing.Du = "Apply Transducer and Couplant To Pipe" & vbCrLf & "THEN Check to Lock Reference"
         mlCap_THX_SetRefrenceTubing.Sw = "Apply Transducer and Couplant To Pipe" & vbCrLf & "THEN Check to Lock Reference"
         mlCap_THX_SetRefrenceTubing.Nw = "Apply Transducer and Couplant To Pipe" & vbCrLf & "THEN Check to Lock Reference"
-        mlCap_THX_SetRefrenceTubing.Pl = "Zamontuj przetwornik i substancję sprzęgającą na rurze," & vbCrLf & "a NASTĘPNIE zaznacz, by zablokować "
+        mlCap_THX_SetRefrenceTubing.Pl = "Zamontuj przetwornik i substancję sprzęgającą na rurze," & vbCrLf & "a NASTĘPNIE zaznacz, by zablokować punkt odniesienia"
 
         mlCap_THX_Store.En = "Store to Pipe Wall Setting"
         mlCap_THX_Store.De = "Speichern, um Rohrwand Setting"
