@@ -404,7 +404,7 @@ Partial Public Class FlowmeterSettings_PipeSchedules
                 ' through Val. So a row needs both a usable ID and a numeric label.
                 If (Val(mlccc_Nominal_Sz_Eng.En(i + 1)) = 0.0#) Then mlccc_Active_NominalSizes.Valids(i + 1) = 0
             Else
-                If (Val(mlccc_Nominal_Sz_Eng.En(i + 1)) = 0.0#) Then mlccc_Active_NominalSizes.Valids(i + 1) = 0
+                If (Val(mlccc_Nominal_Sz_Met.En(i + 1)) = 0.0#) Then mlccc_Active_NominalSizes.Valids(i + 1) = 0
             End If
             Active_OD_Array(i) = tmpOD(i)
             ' Wall thickness is half the difference between OD and ID. For example, (4.5 -
