@@ -110,17 +110,17 @@ Public Class MeterData
         FlowSnapShots_minutely(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly(FlowSnapShots_secondly_ptrWrite)
         FlowSnapShots_minutely_Time(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly_Time(FlowSnapShots_secondly_ptrWrite)
         FlowSnapShots_minutely_LiveSelectionA(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly_LiveSelectionA(FlowSnapShots_secondly_ptrWrite)
-        FlowSnapShots_minutely_LiveSelectionB(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly_LiveSelectionA(FlowSnapShots_secondly_ptrWrite)
+        FlowSnapShots_minutely_LiveSelectionB(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly_LiveSelectionB(FlowSnapShots_secondly_ptrWrite)
 
         FlowSnapShots_hourly(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_secondly(FlowSnapShots_secondly_ptrWrite)
         FlowSnapShots_hourly_Time(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_secondly_Time(FlowSnapShots_secondly_ptrWrite)
         FlowSnapShots_hourly_LiveSelectionA(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_secondly_LiveSelectionA(FlowSnapShots_secondly_ptrWrite)
-        FlowSnapShots_hourly_LiveSelectionB(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_secondly_LiveSelectionA(FlowSnapShots_secondly_ptrWrite)
+        FlowSnapShots_hourly_LiveSelectionB(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_secondly_LiveSelectionB(FlowSnapShots_secondly_ptrWrite)
 
         FlowSnapShots_daily(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_secondly(FlowSnapShots_secondly_ptrWrite)
         FlowSnapShots_daily_Time(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_secondly_Time(FlowSnapShots_secondly_ptrWrite)
         FlowSnapShots_daily_LiveSelectionA(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_secondly_LiveSelectionA(FlowSnapShots_secondly_ptrWrite)
-        FlowSnapShots_daily_LiveSelectionB(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_secondly_LiveSelectionA(FlowSnapShots_secondly_ptrWrite)
+        FlowSnapShots_daily_LiveSelectionB(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_secondly_LiveSelectionB(FlowSnapShots_secondly_ptrWrite)
 
         ' The write pointer has already been advanced, so ptrWrite - 2 is never negative here.
         ' Because 600 is a multiple of 60, this fires at secondly write positions 2, 62, ...,
@@ -129,7 +129,7 @@ Public Class MeterData
         If FlowSnapShots_secondly_ptrWrite Mod 60 = 2 Then
             FlowSnapShots_minutely(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly(FlowSnapShots_secondly_ptrWrite - 2)
             FlowSnapShots_minutely_LiveSelectionA(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly_LiveSelectionA(FlowSnapShots_secondly_ptrWrite - 2)
-            FlowSnapShots_minutely_LiveSelectionB(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly_LiveSelectionA(FlowSnapShots_secondly_ptrWrite - 2)
+            FlowSnapShots_minutely_LiveSelectionB(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly_LiveSelectionB(FlowSnapShots_secondly_ptrWrite - 2)
             FlowSnapShots_minutely_Time(FlowSnapShots_minutely_ptrWrite) = FlowSnapShots_secondly_Time(FlowSnapShots_secondly_ptrWrite - 2)
             FlowSnapShots_minutely_ptrWrite += 1
             If (FlowSnapShots_minutely_ptrWrite > FlowSnapShots_minutely_MaxSize - 1) Then
@@ -142,7 +142,7 @@ Public Class MeterData
         If FlowSnapShots_secondly_ptrWrite Mod 60 = 1 And FlowSnapShots_minutely_ptrWrite Mod 60 = 1 Then
             FlowSnapShots_hourly(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_minutely(FlowSnapShots_minutely_ptrWrite - 1)
             FlowSnapShots_hourly_LiveSelectionA(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_minutely_LiveSelectionA(FlowSnapShots_minutely_ptrWrite - 1)
-            FlowSnapShots_hourly_LiveSelectionB(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_minutely_LiveSelectionA(FlowSnapShots_minutely_ptrWrite - 1)
+            FlowSnapShots_hourly_LiveSelectionB(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_minutely_LiveSelectionB(FlowSnapShots_minutely_ptrWrite - 1)
             FlowSnapShots_hourly_Time(FlowSnapShots_hourly_ptrWrite) = FlowSnapShots_minutely_Time(FlowSnapShots_minutely_ptrWrite - 1)
             FlowSnapShots_hourly_ptrWrite += 1
             If (FlowSnapShots_hourly_ptrWrite > FlowSnapShots_hourly_MaxSize - 1) Then
@@ -155,7 +155,7 @@ Public Class MeterData
         If FlowSnapShots_secondly_ptrWrite Mod 60 = 1 And FlowSnapShots_minutely_ptrWrite Mod 60 = 1 And FlowSnapShots_hourly_ptrWrite Mod 24 = 1 Then
             FlowSnapShots_daily(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_hourly(FlowSnapShots_hourly_ptrWrite - 1)
             FlowSnapShots_daily_LiveSelectionA(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_hourly_LiveSelectionA(FlowSnapShots_hourly_ptrWrite - 1)
-            FlowSnapShots_daily_LiveSelectionB(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_hourly_LiveSelectionA(FlowSnapShots_hourly_ptrWrite - 1)
+            FlowSnapShots_daily_LiveSelectionB(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_hourly_LiveSelectionB(FlowSnapShots_hourly_ptrWrite - 1)
             FlowSnapShots_daily_Time(FlowSnapShots_daily_ptrWrite) = FlowSnapShots_hourly_Time(FlowSnapShots_hourly_ptrWrite - 1)
             FlowSnapShots_daily_ptrWrite += 1
             If (FlowSnapShots_daily_ptrWrite > FlowSnapShots_daily_MaxSize - 1) Then
@@ -272,10 +272,9 @@ Public Class MeterData
         ElseIf FlowSnapShots_minutely_ptrRead < FlowSnapShots_minutely_ptrWrite Then
             MinutelyCount = FlowSnapShots_minutely_ptrWrite - FlowSnapShots_minutely_ptrRead
         Else
-            ' When the read pointer is ahead of the write pointer, a full buffer of MaxSize
-            ' entries is returned, starting at the read pointer. The read loop then wraps the
-            ' pointer back to where it started.
-            MinutelyCount = FlowSnapShots_minutely_MaxSize
+            ' When the read pointer is ahead of the write pointer, only the run up to the end
+            ' of the buffer is returned, and the rest comes on the next call.
+            MinutelyCount = FlowSnapShots_minutely_MaxSize - FlowSnapShots_minutely_ptrRead
         End If
 
         If FlowSnapShots_hourly_ptrRead = FlowSnapShots_hourly_ptrWrite Then
@@ -283,14 +282,14 @@ Public Class MeterData
         ElseIf FlowSnapShots_hourly_ptrRead < FlowSnapShots_hourly_ptrWrite Then
             HourlyCount = FlowSnapShots_hourly_ptrWrite - FlowSnapShots_hourly_ptrRead
         Else
-            HourlyCount = FlowSnapShots_hourly_MaxSize
+            HourlyCount = FlowSnapShots_hourly_MaxSize - FlowSnapShots_hourly_ptrRead
         End If
         If FlowSnapShots_daily_ptrRead = FlowSnapShots_daily_ptrWrite Then
             DailyCount = 0
         ElseIf FlowSnapShots_daily_ptrRead < FlowSnapShots_daily_ptrWrite Then
             DailyCount = FlowSnapShots_daily_ptrWrite - FlowSnapShots_daily_ptrRead
         Else
-            DailyCount = FlowSnapShots_daily_MaxSize
+            DailyCount = FlowSnapShots_daily_MaxSize - FlowSnapShots_daily_ptrRead
         End If
         ' ReDim x(n) makes n+1 elements, so each returned array is one longer than its count
         ' and its last element stays 0. With a count of 0 the array still holds one zero.
@@ -473,12 +472,12 @@ Public Class MeterData
     Dim FlowData_ptrRead As Integer = 0
     Dim FlowData_ptrCircled As Boolean = False
     Dim FlowData_MaxSize As Integer = 360
-    Dim FlowData() As FlowDataStructure
+    Dim FlowData() As FlowDataStructure = New FlowDataStructure(FlowData_MaxSize - 1) {}
     Dim WaveSignal_ptrWrite As Integer = 0
     Dim WaveSignal_ptrRead As Integer = 0
     Dim WaveSignal_ptrCircled As Boolean = False
     Dim WaveSignal_ArraySize As Integer = 1
-    Dim WaveSignal() As WaveSignalStructure
+    Dim WaveSignal() As WaveSignalStructure = New WaveSignalStructure(WaveSignal_ArraySize - 1) {}
 
     Dim EntryUnitsStr As String = "In"
     Dim FlowUnitsStr As String = "GPM"
