@@ -325,6 +325,7 @@ Public Class ModbusTCPSlave
 
         ' The Register column is read-only everywhere else and must be writable here to store the
         ' live address.
+        SyncLock mbusDataTable.modbusData
         mbusDataTable.modbusData.Columns(0).ReadOnly = False
         mbusDataTable.modbusData.Columns(1).ReadOnly = False
 
@@ -352,6 +353,7 @@ Public Class ModbusTCPSlave
 
         ' Locking the column again keeps register numbers from being changed outside this method.
         mbusDataTable.modbusData.Columns(0).ReadOnly = True
+        End SyncLock
 
 
     End Sub
@@ -566,6 +568,7 @@ Friend Class MyDatatable
         ' Activity is flagged for every request, including failed ones.
         modbusActivityKick = True
 
+        SyncLock modbusData
         Try
             ' Setting the key throws if two rows share a register number. That can happen while
             ' some rows still hold their initial numbers and others already hold live addresses,
@@ -624,6 +627,7 @@ Friend Class MyDatatable
         '2) ..mix of available and not available
         modbusData.PrimaryKey = Nothing
         Return False
+        End SyncLock
 
     End Function
    
