@@ -614,15 +614,15 @@ Public Class PortableFullSnapshotV1
         GetHeaderString_ByMonitor = Me.DataStringer(myIndex)
     End Function
     ''' <summary>
-    ''' Chooses the format by the Index value itself. Only indices 0, 1 and 2 are formatted, and any
-    ''' other index returns "Invalid". With only # placeholders a zero formats as an empty string,
+    ''' Chooses the format by the slot's data type. Only types 0, 1 and 2 are formatted, and any
+    ''' other type returns "Invalid". With only # placeholders a zero formats as an empty string,
     ''' and 3.14159 with "##.###" gives "3.142".
     ''' </summary>
     Public Function GetFormattedDataString_ByIndex(ByVal Index As Integer) As String
         Dim returnVal As String = "Invalid"
         Dim myInt As Integer
         Dim mySing As Single
-        Select Case Index
+        Select Case Me.DataTyper(Index)
             Case 0
                 myInt = Me.DataArray(Index)
                 returnVal = myInt.ToString("####")
