@@ -25,7 +25,7 @@ Public Class RFIOSVersion
         Public wReserved As Byte
     End Structure
 
-    Private Declare Function GetVersionEx Lib "kernel32" Alias "GetVersionExA" (ByRef lpVersionInformation As OSVERSIONINFOEX) As Long
+    Private Declare Function GetVersionEx Lib "kernel32" Alias "GetVersionExA" (ByRef lpVersionInformation As OSVERSIONINFOEX) As Integer
 
     Private Enum SUITEMASK
         VER_SUITE_SMALLBUSINESS = &H1
@@ -131,7 +131,7 @@ Public Class RFIOSVersion
 
                 Else
                     strVersion = "Windows XP "
-                    If (osvi.wSuiteMask And SUITEMASK.VER_SUITE_SMALLBUSINESS) <> 0 Then
+                    If (osvi.wSuiteMask And SUITEMASK.VER_SUITE_EMBEDDEDNT) <> 0 Then
                         strVersion = "XPE "
                         mIsEmbeddedTarget = True
                     End If
