@@ -60,7 +60,7 @@ Module RFIbus_MsgRouter
         End If
 
         'get command data if it exists
-        If reply.Length > 7 Then
+        If reply.Length > 8 Then
             ' The payload starts at byte 7 and leaves out the frame's last two bytes; a 12-byte
             ' frame copies bytes 7 to 9.
             ReDim cmdData(reply.Length - 9)
