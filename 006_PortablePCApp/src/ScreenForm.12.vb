@@ -127,7 +127,7 @@ Partial Public Class ScreenForm
 
                     index = tcmbo_Graph_Setup_TimeRange.TSelectedIndex
                     ' Zoom out steps forward one entry in the time-range list.
-                    If index < tcmbo_Graph_Setup_TimeRange.Items.Length Then
+                    If index < tcmbo_Graph_Setup_TimeRange.Items.Length - 1 Then
                         index += 1
                         tcmbo_Graph_Setup_TimeRange.TSelectedIndex = index
                         tcmbo_Graph_Setup_TimeRange.Invalidate()
@@ -354,8 +354,8 @@ Partial Public Class ScreenForm
     End Sub
 
     Public Sub CreateNewSite(ByVal NewSiteName As String)
-        ' An empty name creates nothing.
-        If NewSiteName = "" Then
+        ' An empty name, or the name of the default site folder, creates nothing.
+        If NewSiteName = "" OrElse String.Compare(NewSiteName, "Default", True) = 0 Then
         Else
             ' The current site is left first, so the new one is applied even where it takes the
             ' current one's place in the list.
@@ -514,6 +514,7 @@ Partial Public Class ScreenForm
         ' next one.
         System_SiteManager_VerifyDeleteAll.Checked = False
         System_SiteManager_VerifyDeleteSite.Checked = False
+        System_SiteManager_VerifyDeleteSiteLogs.Checked = False
         Update_SiteManager_GUI()
     End Sub
     Private Sub System_SiteManager_VerifyDeleteSite_TCheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles System_SiteManager_VerifyDeleteSite.TCheckedChanged
