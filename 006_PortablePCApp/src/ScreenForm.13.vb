@@ -51,6 +51,7 @@ Partial Public Class ScreenForm
             StatusBar1.lblStatus_About_Version.Text = "Please Insert USB to Copy Data to Flash"
         Else
 
+            directory2.Create()
             If (directory2.Exists) Then
                 ' Delete the previous information in the CF backup
                 ' Delete the previous information in the flash
@@ -110,17 +111,17 @@ Partial Public Class ScreenForm
     End Sub
 
     Private Sub System_SiteManager_DeleteSite_ClickButtonArea(ByVal Sender As Object, ByVal e As System.EventArgs) Handles System_SiteManager_DeleteSite.ClickButtonArea
-        ' Index 0 can never be deleted. The success message is shown for any index above 0, even
-        ' when the active site was left in place.
+        ' Index 0 can never be deleted. The success message is shown only when a site other than
+        ' the active one was deleted.
         If (System_SiteManager_Select.TSelectedIndex > 0) Then
             ' Delete Site and all live config info
             If (System_SiteManager_Select.TSelectedIndex <> tcmboSiteSelector.TSelectedIndex) Then
                 ' Directory.Delete with True removes the folder recursively and throws if the path
                 ' is gone. In that case the confirmations below are not reset.
                 Directory.Delete(Sites_PathList(System_SiteManager_Select.TSelectedIndex), True)
+                StatusBar1.ForcePanel(SelectedStatusBar.About)
+                StatusBar1.lblStatus_About_Version.Text = "Deleted Site Successful"
             End If
-            StatusBar1.ForcePanel(SelectedStatusBar.About)
-            StatusBar1.lblStatus_About_Version.Text = "Deleted Site Successful"
         Else
             'Can not delete default state
         End If
@@ -144,9 +145,9 @@ Partial Public Class ScreenForm
                 ' Only .csv logs are removed here, while the delete-all-logs action also removes
                 ' .bmp captures.
                 DeleteLogs(Sites_PathList(System_SiteManager_Select.TSelectedIndex), "*.csv")
+                StatusBar1.ForcePanel(SelectedStatusBar.About)
+                StatusBar1.lblStatus_About_Version.Text = "Deleted Site Logs Successful"
             End If
-            StatusBar1.ForcePanel(SelectedStatusBar.About)
-            StatusBar1.lblStatus_About_Version.Text = "Deleted Site Logs Successful"
         Else
             'Can not delete default state
         End If
@@ -300,11 +301,10 @@ Partial Public Class ScreenForm
         Dim dirs As DirectoryInfo() = dir.GetDirectories()
 
         ' If the destination directory doesn't exist, create it. 
-        If (Directory.Exists(destDirPath) = False) Then
+        Dim dirCreated As Boolean = (Directory.Exists(destDirPath) = False)
+        If (dirCreated) Then
             Directory.CreateDirectory(destDirPath)
             Directory.SetCreationTime(destDirPath, Directory.GetCreationTime(sourceDirPath))
-            Directory.SetLastAccessTime(destDirPath, Directory.GetLastAccessTime(sourceDirPath))
-            Directory.SetLastWriteTime(destDirPath, Directory.GetLastWriteTime(sourceDirPath))
         End If
 
         ' Get the files in the directory and copy them to the new location.
@@ -320,6 +320,10 @@ Partial Public Class ScreenForm
                 Dim temppath As String = Path.Combine(destDirPath, subdir.Name)
                 DirectoryCopyRestore(subdir.FullName, temppath, copySubDirs)
             Next
+        End If
+        If (dirCreated) Then
+            Directory.SetLastAccessTime(destDirPath, Directory.GetLastAccessTime(sourceDirPath))
+            Directory.SetLastWriteTime(destDirPath, Directory.GetLastWriteTime(sourceDirPath))
         End If
     End Sub
 
