@@ -94,8 +94,10 @@ Partial Public Class ScreenForm
                     InternalIndex += 1
                 End If
             Next
-            SYMEDORVal = commInternalComm.Settings.ComboInits.mlccc_Monitor_GraphMeterTable.SYMEDORVals(i)
-            LiveGraph_ConfigureByMonitor(SYMEDORVal, IsLeft)
+            If (i < commInternalComm.Settings.ComboInits.mlccc_Monitor_GraphMeterTable.Valids.Length) Then
+                SYMEDORVal = commInternalComm.Settings.ComboInits.mlccc_Monitor_GraphMeterTable.SYMEDORVals(i)
+                LiveGraph_ConfigureByMonitor(SYMEDORVal, IsLeft)
+            End If
         Else
 
         End If
