@@ -17,7 +17,7 @@ Partial Public Class ScreenForm
         Dim XOffset As Double
 
         ' Types not named in the Select below keep these defaults: scale 1, step 1 and offset 1.
-        ' That includes DOP_HI_RATE, so its first sample is plotted at X = -1.
+        ' Such a type has its first sample plotted at X = -1.
         XStep = 1.0
         XOffset = 1.0
 
@@ -32,7 +32,8 @@ Partial Public Class ScreenForm
                     MONITOR_WAVEFORM_SELECTTYPE.MONITOR_WAVEFORM_SELECTTYPE_TT_TX_SIGNALS, _
                     MONITOR_WAVEFORM_SELECTTYPE.MONITOR_WAVEFORM_SELECTTYPE_DOP_FULL_RATE, _
                     MONITOR_WAVEFORM_SELECTTYPE.MONITOR_WAVEFORM_SELECTTYPE_DOP_MED_RATE, _
-                    MONITOR_WAVEFORM_SELECTTYPE.MONITOR_WAVEFORM_SELECTTYPE_DOP_LO_RATE
+                    MONITOR_WAVEFORM_SELECTTYPE.MONITOR_WAVEFORM_SELECTTYPE_DOP_LO_RATE, _
+                    MONITOR_WAVEFORM_SELECTTYPE.MONITOR_WAVEFORM_SELECTTYPE_DOP_HI_RATE
                 ScaleDown = 1.0
                 ScaleUp = 1.0
                 XStep = 1.0
