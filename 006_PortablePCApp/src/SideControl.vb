@@ -132,8 +132,11 @@ Public Class SideControl
 
             Select Case Me.mSideBarType
                 Case SelectedSideControl.LiveGraph, SelectedSideControl.HistoricGraph
-                    ' Only the panel for the chosen side is shown and moved to the edge. Panels
-                    ' shown earlier are not hidden here.
+                    ' Only the panel for the chosen side is shown and moved to the edge. The scroll
+                    ' panel shown for the previous mode is hidden here.
+                    If mPreviousSelectedPanel = SelectedSideControl.ScrollingPanel1 Then
+                        Me.SubPanelLeft_ScrollNavigation.Visible = False
+                    End If
                     If Me.mRightSideControl Then
                         Me.SubPanelRight_GraphNavigation.Visible = True
                         Me.SubPanelRight_GraphNavigation.Location = New Point(5, 0)
