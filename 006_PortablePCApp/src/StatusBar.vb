@@ -342,6 +342,7 @@ Public Class StatusBar
         ' limits use the height of the whole control, not of the panel.
         If GetLocalRefdCursor().Y < 0 Or GetLocalRefdCursor().Y > Me.Height Or GetLocalRefdCursor().X < 0 Then
             ReturnShutdownButtonHome()
+            Exit Sub
         End If
 
 		'when mouse across end of SubPanel_ShutDown1 -- Lock to end?
@@ -634,7 +635,7 @@ Public Class StatusBar
                 End If
             End If
         Else
-            StatusBar_Power.ImageIndex = 11
+            If Not PowerData.IsBatteryConnected Then StatusBar_Power.ImageIndex = 11
             If mChargerAlreadyConnected = True Then
                 LowPowerShutoffMode_Off()
             End If
