@@ -179,9 +179,9 @@ Public Class SystemControl
         dm800x480x32_Is = False
 
         While C <> 0
-            ' Interlocked.Increment returns the new value, which is the larger argument, so
-            ' queries run 1, 2, 3… until EnumDisplaySettings returns 0.
-            C = GetSettings(display, Math.Max(Interlocked.Increment(iModeNum), iModeNum - 1))
+            ' Interlocked.Increment returns the new value, so subtracting 1 gives the old one and
+            ' queries run 0, 1, 2… until EnumDisplaySettings returns 0.
+            C = GetSettings(display, Interlocked.Increment(iModeNum) - 1)
             If (display.dmPelsWidth = 800) And (display.dmPelsHeight = 480) And (display.dmBitsPerPel = 16) Then
                 dm800x480x16 = display
                 dm800x480x16_Is = True
@@ -208,7 +208,7 @@ Public Class SystemControl
         Dim C As Integer = 1
 
         While C <> 0
-            C = GetSettings(display, Math.Max(Interlocked.Increment(iModeNum), iModeNum - 1))
+            C = GetSettings(display, Interlocked.Increment(iModeNum) - 1)
             If (display.dmPelsWidth = 800) And (display.dmPelsHeight = 480) And (display.dmBitsPerPel = 16) Then
                 dm800x480x16 = display
                 dm800x480x16_Is = True
