@@ -22,6 +22,7 @@ Public Class TKeyPad
     ''' mIntegerDigits, so later digits count as decimals.
     ''' </summary>
     Private mDigitCounter As Integer = 0
+    Private mExternalFont As Font = Nothing
 
     '=============================================================
     '** Button Events
@@ -79,7 +80,7 @@ Public Class TKeyPad
             If CB.Text = "." And mDecimalPlacesCounter < 0 Then
                 ' A leading point is shown as "0.".
                 If mDigitCounter = 0 Then
-                    lblTouchKeyPad_Value.Text = "0"
+                    lblTouchKeyPad_Value.Text = lblTouchKeyPad_Value.Text + "0"
                 End If
                 lblTouchKeyPad_Value.Text = lblTouchKeyPad_Value.Text + "."
                 mDecimalPlacesCounter = 0
@@ -93,7 +94,11 @@ Public Class TKeyPad
                     ' The point is added automatically once the integer part is full. For example,
                     ' with 3 integer digits, typing 1, 2, 3 shows "123.".
                     If mDigitCounter = mIntegerDigits Then
-                        lblTouchKeyPad_Value.Text = lblTouchKeyPad_Value.Text + "."
+                        If mDecimalPlaces > 0 Then
+                            lblTouchKeyPad_Value.Text = lblTouchKeyPad_Value.Text + "."
+                        Else
+                            TKeyPadEnableNumbers(False)
+                        End If
                         mDecimalPlacesCounter = 0
                         CButtonD.Enabled = False
                     End If
@@ -133,17 +138,17 @@ Public Class TKeyPad
                 ' numbers, and Floor rounds negatives down, so -2.5 shows as "-3".
                 Return (Str(Math.Floor(_mTUDValue)))
             Case 1
-                Return (Format(_mTUDValue, "#0.0"))
+                Return (_mTUDValue.ToString("#0.0", System.Globalization.CultureInfo.InvariantCulture))
             Case 2
-                Return (Format(_mTUDValue, "#0.00"))
+                Return (_mTUDValue.ToString("#0.00", System.Globalization.CultureInfo.InvariantCulture))
             Case 3
-                Return (Format(_mTUDValue, "#0.000"))
+                Return (_mTUDValue.ToString("#0.000", System.Globalization.CultureInfo.InvariantCulture))
             Case 4
-                Return (Format(_mTUDValue, "#0.0000"))
+                Return (_mTUDValue.ToString("#0.0000", System.Globalization.CultureInfo.InvariantCulture))
             Case 5
-                Return (Format(_mTUDValue, "#0.00000"))
+                Return (_mTUDValue.ToString("#0.00000", System.Globalization.CultureInfo.InvariantCulture))
             Case 6
-                Return (Format(_mTUDValue, "#0.000000"))
+                Return (_mTUDValue.ToString("#0.000000", System.Globalization.CultureInfo.InvariantCulture))
             Case Else
                 Return ("DesignErr")
         End Select
@@ -241,9 +246,13 @@ Public Class TKeyPad
 
         ' Only the family is taken from StrFonts; size and style stay fixed, and the value label
         ' keeps its designer font.
-        lblTouchKeyPad_MinLabel.Font = New Drawing.Font(StrFonts.FontFamily, 12.0F, FontStyle.Bold)
-        lblTouchKeyPad_MaxLabel.Font = New Drawing.Font(StrFonts.FontFamily, 12.0F, FontStyle.Bold)
-        lblTouchKeyPad_Caption.Font = New Drawing.Font(StrFonts.FontFamily, 12.0F, FontStyle.Bold)
+        Dim oldFont As Font = mExternalFont
+        mExternalFont = New Drawing.Font(StrFonts.FontFamily, 12.0F, FontStyle.Bold)
+        lblTouchKeyPad_MinLabel.Font = mExternalFont
+        lblTouchKeyPad_MaxLabel.Font = mExternalFont
+        lblTouchKeyPad_Caption.Font = mExternalFont
+        ' The framework's labels keep their font when handed an equal one, so the old font may still be theirs.
+        If oldFont IsNot Nothing AndAlso oldFont IsNot lblTouchKeyPad_Caption.Font Then oldFont.Dispose()
         TKeyPadStartOver()
     End Sub
 End Class
