@@ -169,8 +169,8 @@ Public Class ThicknessModule
                 End If
             End If
 
-            ' There is no PkM case, so a PkM pick leaves the Pk1 and Pk2 markers as they were last
-            ' set.
+            ' A PkM pick hides the Pk1 and Pk2 markers, the same as when there is no automatic
+            ' pick.
             Select Case mAutoPick
                 Case BestValue.Pk1
                     mschartThickness.Annotations(2).Visible = True
@@ -182,7 +182,7 @@ Public Class ThicknessModule
                     mschartThickness.Annotations(3).Visible = False
                     mschartThickness.Annotations(4).Visible = True
                     mschartThickness.Annotations(5).Visible = True
-                Case BestValue.ManualorNone
+                Case BestValue.PkM, BestValue.ManualorNone
                     mschartThickness.Annotations(2).Visible = False
                     mschartThickness.Annotations(3).Visible = False
                     mschartThickness.Annotations(4).Visible = False
