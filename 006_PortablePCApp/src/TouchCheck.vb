@@ -16,7 +16,7 @@ Public Class TouchCheck
     Public Event TCheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     <System.ComponentModel.Category("Data")> _
-    <System.ComponentModel.DefaultValue(True)> _
+    <System.ComponentModel.DefaultValue(GetType(UShort), "1")> _
     Public Property [Checked]() As UShort
         Get
             Return mChecked
