@@ -46,14 +46,14 @@ Public Class TouchCombo
     <ComponentModel.TypeConverter(GetType(ComboBox.ObjectCollection))> _
     Public Property Items() As String()
         Get
-            If IsDBNull(m_string) = True Then
+            If m_string Is Nothing Then
                 ReDim m_string(0)
             End If
             Return m_string
         End Get
         Set(value As String())
-            If IsDBNull(value) = True Then
-                ReDim value(0)
+            If value Is Nothing Then
+                value = New String() {}
             End If
             ' Replacing the items leaves the stored selected index untouched. Set TSelectedIndex
             ' afterwards to clamp it to the new count and refresh the button text.
@@ -79,7 +79,7 @@ Public Class TouchCombo
             ElseIf value >= Me.ctDropDownList.clstbxDropDownList.Items.Count Then
                 Me.mProtectedSelectedIndex = Me.ctDropDownList.clstbxDropDownList.Items.Count - 1
             Else
-                Me.mProtectedSelectedIndex = 0
+                Me.mProtectedSelectedIndex = Math.Min(0, Me.ctDropDownList.clstbxDropDownList.Items.Count - 1)
             End If
 
             ' set the index of the list box
@@ -237,10 +237,10 @@ Public Class TouchCombo
         Dim ScreenClientDropDown As Point
         Dim NativeClientDropDown As Point
 
-        If (Me.m_IsDropped = True) Or (ForcedState = ForceDropDownState.ForceClosed) Then
+        If (Me.m_IsDropped = True And ForcedState <> ForceDropDownState.ForceOpen) Or (ForcedState = ForceDropDownState.ForceClosed) Then
             Me.m_IsDropped = False
             Me.ToolStripDropDown_Popup.Close()
-        ElseIf (Me.m_IsDropped = False) Or (ForcedState = ForceDropDownState.ForceOpen) Then
+        ElseIf (Me.m_IsDropped = False) Then
             Me.m_IsDropped = True
 
             ScreenClientMainForm = Me.TopLevelControl.Location + Me.TopLevelControl.Size
