@@ -17,14 +17,14 @@ Public Class TouchCombo2
     ' These Items are not Populated When Designer1 is Accessed!! 
     <System.ComponentModel.TypeConverter(GetType(System.Windows.Forms.ComboBox.ObjectCollection)), System.ComponentModel.Category("Data")> Property Items() As String()
         Get
-            If IsDBNull(m_string) Then
+            If m_string Is Nothing Then
                 m_string = New String(0) {}
             End If
             Return m_string
         End Get
         Set(ByVal value As String())
-            If IsDBNull(value) Then
-                value = New String(0) {}
+            If value Is Nothing Then
+                value = New String(-1) {}
             End If
 
             m_string = value
@@ -48,7 +48,7 @@ Public Class TouchCombo2
                 mProtectedSelectedIndex = 0
             End If
 
-            ctDropDownList.clstbxDropDownList.SelectedIndex = value
+            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
 
             ' Disaply Location as Combo Box Value. 
             cbtnFakeCombo.Text = GetSelectedString()
@@ -95,10 +95,10 @@ Public Class TouchCombo2
         End Get
         Set(ByVal Value As Double)
             If Value > 90.0 Then
-                m_LabelSizePct = 90.0
+                Value = 90.0
             End If
             If Value < 5.0 Then
-                m_LabelSizePct = 5.0
+                Value = 5.0
             End If
             m_LabelSizePct = Value
             TCMBOLayout()
@@ -111,10 +111,10 @@ Public Class TouchCombo2
         End Get
         Set(ByVal Value As Double)
             If Value > 100.0 Then
-                m_ExtraDropDownSizePct = 100.0
+                Value = 100.0
             End If
             If Value < 0.0 Then
-                m_ExtraDropDownSizePct = 0.0
+                Value = 0.0
             End If
             m_ExtraDropDownSizePct = Value
             TCMBOLayout()
@@ -225,9 +225,9 @@ Public Class TouchCombo2
             ToolStripDropDown_Popup.Size = New System.Drawing.Size(Me.Width + FormOverSize, OffsetPosition.Y)
             ToolStripDropDown_Popup.Location = New Point(Me.Left - FormOverSize, Me.cbtnFakeCombo.Bottom + 1)
             ctDropDownList.Size = ToolStripDropDown_Popup.Size
-            ToolStripDropDown_Popup.Show(Me, New Point(Me.Left - FormOverSize, Me.cbtnFakeCombo.Bottom + 1))
+            ToolStripDropDown_Popup.Show(Me, New Point(-FormOverSize, Me.cbtnFakeCombo.Bottom + 1))
             ' Initialize the Selected Index Now that Popup Has Expanded on first Show() Statement. 
-            ctDropDownList.clstbxDropDownList.SelectedIndex = mProtectedSelectedIndex
+            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
             OffsetPosition = New Point(0, 0)
             ' Set Focus to Me so that the Leave Event closes the Popup. 
             Me.Focus()
@@ -305,14 +305,14 @@ Public Class TouchCombo2
         ' Puts the list back to the stored choice before toggling, so closing with this button
         ' discards an item that was only browsed.
         If m_IsDropped = True Then
-            ctDropDownList.clstbxDropDownList.SelectedIndex = mProtectedSelectedIndex
+            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
         End If
         DropDown_Control(ForceDropDownState.Toggled)
     End Sub
 
     Private Sub cbtnComboOpen_ClickButtonArea(ByVal Sender As Object, ByVal e As System.EventArgs) Handles cbtnComboOpen.ClickButtonArea
         If m_IsDropped = True Then
-            ctDropDownList.clstbxDropDownList.SelectedIndex = mProtectedSelectedIndex
+            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
         End If
         DropDown_Control(ForceDropDownState.Toggled)
     End Sub
@@ -323,7 +323,7 @@ Public Class TouchCombo2
     ''' </summary>
     Private Sub TouchCombo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
         If m_IsDropped = True Then
-            ctDropDownList.clstbxDropDownList.SelectedIndex = mProtectedSelectedIndex
+            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
         End If
         DropDown_Control(ForceDropDownState.ForceClosed)
 
@@ -368,7 +368,7 @@ Public Class TouchCombo2
     Private Sub ctDropDownList_TDropDownCancelled(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctDropDownList.TDropDownCancelled
         ' Restores the confirmed choice before closing, so the list never keeps a cancelled
         ' selection.
-        ctDropDownList.clstbxDropDownList.SelectedIndex = mProtectedSelectedIndex
+        ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
         DropDown_Control(ForceDropDownState.ForceClosed)
     End Sub
 End Class
