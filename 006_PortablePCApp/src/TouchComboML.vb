@@ -36,11 +36,11 @@ Public Class TouchComboML
     <CategoryAttribute("Data")> _
     Public Property Items() As String()
         Get
-            If IsDBNull(m_string) Then m_string = New String(0) {}
+            If m_string Is Nothing Then m_string = New String(0) {}
             Return m_string
         End Get
         Set(ByVal value() As String)
-            If IsDBNull(value) Then value = New String(0) {}
+            If value Is Nothing Then value = New String(-1) {}
             m_string = value
             With ctDropDownList
                 .SuspendLayout()
@@ -68,7 +68,7 @@ Public Class TouchComboML
             ElseIf value >= ctDropDownList.clstbxDropDownList.Items.Count Then
                 mProtectedSelectedIndex = ctDropDownList.clstbxDropDownList.Items.Count - 1
             Else
-                mProtectedSelectedIndex = 0
+                mProtectedSelectedIndex = Math.Min(0, ctDropDownList.clstbxDropDownList.Items.Count - 1)
 
             End If
 
@@ -213,12 +213,12 @@ Public Class TouchComboML
     Public Sub DropDown_Control(ByVal ForcedState As ForceDropDownState)
         Dim drawnSize As Point
         ' In Toggled mode the popup closes when it is open and opens when it is closed.
-        If m_IsDropped Or ForcedState = ForceDropDownState.ForceClosed Then
+        If (m_IsDropped And ForcedState <> ForceDropDownState.ForceOpen) Or ForcedState = ForceDropDownState.ForceClosed Then
 
             m_IsDropped = False
             ToolStripDropDown_Popup.Close()
 
-        ElseIf m_IsDropped = False Or ForcedState = ForceDropDownState.ForceOpen Then
+        ElseIf m_IsDropped = False Then
             m_IsDropped = True
             Dim RHSOnForm As Point = Me.TopLevelControl.Location + Me.TopLevelControl.Size
             Dim AbsoluteScreenCoord As Point = Me.Parent.PointToScreen(New Point(Me.Left, Me.Bottom))
