@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Public Class TouchControlUpDown
     Public Event TValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-    <Category("Data"), DefaultValue(-5.0)> Public Property Value() As Double
+    <Category("Data"), DefaultValue(1.1)> Public Property Value() As Double
         Get
             Return mTUDValue
         End Get
@@ -56,7 +56,7 @@ Public Class TouchControlUpDown
         End Set
     End Property
 
-    <Category("Appearance"), DefaultValue(0.95)> Public Property ButtonSizeRatio() As Double
+    <Category("Appearance"), DefaultValue(0.2)> Public Property ButtonSizeRatio() As Double
         Get
             Return mHButtonSize
         End Get
@@ -148,7 +148,7 @@ Public Class TouchControlUpDown
 
     Public Function ShouldSerializeNumericFont() As Boolean
         ' The designer writes NumericFont only when it differs from the default font.
-        If mNumericFont.Equals(mDefaultNumericFont) Then
+        If mNumericFont Is Nothing OrElse mNumericFont.Equals(mDefaultNumericFont) Then
             Return False
         End If
         Return True
@@ -175,11 +175,11 @@ Public Class TouchControlUpDown
             lblTUDCaption.Size = New Size(Math.Floor(Width * mLabelSizePercentDec), Height)
             lblTUDCaption.Text = mLabelString
             ' With Width 502, Height 50, ratio 0.2 and 30%, the buttons are 10 px, the caption is
-            ' 150 px wide, and the number label is floor(351.4) - 20 = 331 px wide.
+            ' 150 px wide, and the number label is floor(351.4) - 22 = 329 px wide.
             mButtonSizePercent = Math.Floor(mHButtonSize * Height)
             tudUp.Size = New Size(mButtonSizePercent, mButtonSizePercent)
             tudDown.Size = New Size(mButtonSizePercent, mButtonSizePercent)
-            tudLabel.Size = New Size(Math.Floor(Width * mTUDSizeDec) - (mButtonSizePercent * 2), Height)
+            tudLabel.Size = New Size(Math.Floor(Width * mTUDSizeDec) - (mButtonSizePercent * 2) - 2, Height)
             ' The layout runs left to right as caption, plus button, number label, then minus
             ' button, with 1 px gaps. The buttons are centred vertically.
             tudUp.Location = New Point(Math.Floor(Width * mLabelSizePercentDec), Math.Floor((Height - mButtonSizePercent) / 2))
@@ -191,7 +191,7 @@ Public Class TouchControlUpDown
             mButtonSizePercent = Math.Floor(mHButtonSize * Height)
             tudUp.Size = New Size(mButtonSizePercent, mButtonSizePercent)
             tudDown.Size = New Size(mButtonSizePercent, mButtonSizePercent)
-            tudLabel.Size = New Size(Math.Floor(Width - (mButtonSizePercent * 2)), Height)
+            tudLabel.Size = New Size(Math.Floor(Width - (mButtonSizePercent * 2)) - 2, Height)
             tudUp.Location = New Point(0, Math.Floor((Height - mButtonSizePercent) / 2))
             tudLabel.Location = New Point(tudUp.Location.X + mButtonSizePercent + 1, 0)
             tudDown.Location = New Point(tudLabel.Location.X + tudLabel.Width + 1, tudUp.Location.Y)
@@ -203,11 +203,11 @@ Public Class TouchControlUpDown
     Private Sub CheckValue(ByVal _mTUDValue As Double)
         Dim ValueLabelString As String
         Dim Val As Double
-        ' The value is formatted to the current decimal places and then read back with Val, so the
+        ' The value is formatted to the current decimal places and then read back as a number, so the
         ' stored value always matches the display. For example, with 2 places 1.239 becomes "1.24"
         ' and is stored as 1.24.
         ValueLabelString = DisplayValueString(_mTUDValue)
-        Val = Microsoft.VisualBasic.Val(ValueLabelString)
+        Val = Double.Parse(ValueLabelString)
         ' Limits are compared against the rounded value. An out-of-range value is replaced by the
         ' formatted limit, so the limit is rounded the same way.
         If Val < mValueMinimum Then
@@ -217,7 +217,7 @@ Public Class TouchControlUpDown
             ValueLabelString = DisplayValueString(mValueMaximum)
         End If
 
-        Val = Microsoft.VisualBasic.Val(ValueLabelString)
+        Val = Double.Parse(ValueLabelString)
         mTUDValue = (Val)
         ' The label raises TextChanged only when its text actually changes, so TValueChanged is
         ' not raised when the value is set to what is already shown.
@@ -228,7 +228,7 @@ Public Class TouchControlUpDown
     Private Function DisplayValueString(ByVal _mTUDValue As Double) As String
         Select Case mDecimalPlaces
             ' With 0 places the value is floored rather than rounded, so -2.5 becomes -3. Str puts
-            ' a leading space before positive numbers, and Val skips it.
+            ' a leading space before positive numbers, and the parse skips it.
             Case 0 : Return Str(Math.Floor(_mTUDValue))
             Case 1 : Return Format(_mTUDValue, "#0.0")
             Case 2 : Return Format(_mTUDValue, "#0.00")
@@ -325,6 +325,7 @@ Public Class TouchControlUpDown
         TouchUpDownTimer.Start()
         mPrevTimerElapsedTime = 0
         mTimerElapsedTime = 0
+        mTimerAccelerationCounter = 0
         KickFocusTimer()
     End Sub
 
