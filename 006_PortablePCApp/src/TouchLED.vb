@@ -118,9 +118,9 @@ Partial Public Class TouchLED
             Case LedColor.White
                 Select Case CBool(mValue)
                     Case True
-                        Me.LEDIndicator.BorderColor = Color.Crimson
-                        Me.LEDIndicator.FillColor = Color.Red
-                        Me.LEDIndicator.FillGradientColor = Color.MistyRose
+                        Me.LEDIndicator.BorderColor = Color.Silver
+                        Me.LEDIndicator.FillColor = Color.White
+                        Me.LEDIndicator.FillGradientColor = Color.Snow
                     ' White when off uses the same grey colours the designer sets at start.
                     Case False
                         Me.LEDIndicator.BorderColor = Color.LightGray
@@ -128,7 +128,7 @@ Partial Public Class TouchLED
                         Me.LEDIndicator.FillGradientColor = Color.Gainsboro
                 End Select
         End Select
-        Me.tledLabel.Width = (Me.Width * 5I) - (Me.Height + 1I)
+        Me.tledLabel.Width = Me.Width - (Me.Height + 1I)
         ' Label starts one pixel right of x = Height, clear of the lamp, which spans at most
         ' Height.
         Me.tledLabel.Location = New Point(Me.Height + 1I, 0 * 2I)
