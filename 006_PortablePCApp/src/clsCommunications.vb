@@ -467,11 +467,11 @@ Public Class clsCommunications
                 Exit Sub
             Else
                 For loopcounter As Integer = 0 To VirtualPorts.GetUpperBound(0)
-                    ' ReDim Preserve to the current Length adds exactly one slot, which the next
-                    ' line fills. Example: with 2 names the new upper bound is 2 and the new name
-                    ' goes at index 2.
-                    ReDim Preserve ComPortList(ComPortList.Length)
-                    ComPortList(ComPortList.Length - 1) = VirtualPorts(loopcounter)
+                    ' ReDim Preserve to ComPortCounter + loopcounter keeps the other-length names
+                    ' and adds one slot, which the next line fills. Example: with 2 other names
+                    ' the first five-character name goes at index 2.
+                    ReDim Preserve ComPortList(ComPortCounter + loopcounter)
+                    ComPortList(ComPortCounter + loopcounter) = VirtualPorts(loopcounter)
                 Next loopcounter
                 Exit Sub
             End If
@@ -604,7 +604,6 @@ Public Class clsCommunications
     ''' </summary>
     Private Sub tmrCommunicationsMain_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrCommunicationsMain.Tick
         Dim LoopCount As Integer = 10
-        mReProgrammingMode = False
 
         If mReProgrammingMode Then
             ReprogrammingStateMachine()
@@ -774,6 +773,7 @@ Public Class clsCommunications
         tmrDSPResetReady.Stop()
         tmrDSPResetReady.Enabled = False
         mReProgrammingMode = False
+        tmrCommunicationsMain.Interval = 1
         ResetRecent_Monitor = True
         InReset = False
 
@@ -1966,7 +1966,7 @@ Public Class clsCommunications
                     If ReprogrammingTransaction.EraseState = 2 Then
                         'Waiting to receive some information about the 
                         Dim EraseRxBytesLength As Integer = ReprogrammingTransaction.EraseRxBytes.Length
-                        ReDim ReprogrammingTransaction.EraseRxBytes(EraseRxBytesLength + ReadNumberOfBytes - 1)
+                        ReDim Preserve ReprogrammingTransaction.EraseRxBytes(EraseRxBytesLength + ReadNumberOfBytes - 1)
 
                         'prepare display of bytes.
                         For Each singleByte As Byte In ReprogrammingTransaction.RxBytes
@@ -2165,7 +2165,7 @@ Public Class clsCommunications
                     If ReprogrammingTransaction.LineTxState = 2 Then
                         'Waiting to receive some information about the 
                         Dim ProgramVerifyRxBytesLength As Integer = ReprogrammingTransaction.ProgramVerifyRxBytes.Length
-                        ReDim ReprogrammingTransaction.ProgramVerifyRxBytes(ProgramVerifyRxBytesLength + ReadNumberOfBytes - 1)
+                        ReDim Preserve ReprogrammingTransaction.ProgramVerifyRxBytes(ProgramVerifyRxBytesLength + ReadNumberOfBytes - 1)
 
                         'prepare display of bytes.
                         For Each singleByte As Byte In ReprogrammingTransaction.RxBytes
