@@ -591,7 +591,8 @@ Public Class clsSYMEDORBusComm_Portable
         ' do nothing.
         If True = CurrentTransaction.bPortValid Then Exit Sub
 
-        ' With no port selected, the first listed port is used.
+        ' With no port listed there is nothing to open; with none selected, the first listed is used.
+        If PortableScreen.lbx_IntComm_Port.Items.Count = 0 Then Exit Sub
         If PortableScreen.lbx_IntComm_Port.SelectedIndex < 0 Then PortableScreen.lbx_IntComm_Port.SelectedIndex = 0
 
         PortableScreen.commInternalComm.StartComm(clsCommunications.CommunicationsMode.RFIbus, _
