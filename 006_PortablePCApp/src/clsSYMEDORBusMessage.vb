@@ -47,16 +47,15 @@ Public Class clsSYMEDORBusMessage
         Me.Tx_Cmd = Cmd
         Me.Tx_Param = Param
         Me.Tx_DataTypeChar = "i"c
-        ' The "#####" format turns 0 into an empty string, so a zero value is sent with no data
-        ' characters.
-        AssembleMessage(Me.Tx_Cmd, Me.Tx_Param, Me.Tx_DataTypeChar, data.ToString("#####"))
+        ' The "0" format keeps at least one digit, so a zero value is sent as "0".
+        AssembleMessage(Me.Tx_Cmd, Me.Tx_Param, Me.Tx_DataTypeChar, data.ToString("0"))
     End Sub
     Public Sub New(ByVal Cmd As Char, ByVal Param As UShort, ByVal data As Short)
         Me.Tx_Cmd = Cmd
         Me.Tx_Param = Param
         Me.Tx_DataTypeChar = "i"c
-        ' Negative values keep their sign, e.g. -42 becomes "-42". Zero becomes an empty string.
-        AssembleMessage(Me.Tx_Cmd, Me.Tx_Param, Me.Tx_DataTypeChar, data.ToString("######"))
+        ' Negative values keep their sign, e.g. -42 becomes "-42". Zero becomes "0".
+        AssembleMessage(Me.Tx_Cmd, Me.Tx_Param, Me.Tx_DataTypeChar, data.ToString("0"))
     End Sub
     Public Sub New(ByVal Cmd As Char, ByVal Param As UShort, ByVal data() As Byte)
     End Sub
