@@ -173,7 +173,7 @@ Public Class dlgStartupSetup
                 p_mlCap_Startup_Seconds = "segundos"
                 lbl_Splash_ProductTitle.Text = "TALLANEX"
                 lbl_Splash_Copyright.Text = "©" & "2020 Contoso Instruments, Inc. All rights reserved.  www.contoso-instruments.example"
-                If (IsBirthday) Then lbl_Splash_Copyright.Text = "©" & "2020 Contoso Instruments, Inc. Joyeux anniversaire, TALLANEX!"
+                If (IsBirthday) Then lbl_Splash_Copyright.Text = "©" & "2020 Contoso Instruments, Inc. Feliz cumpleaños, TALLANEX!"
 
             Case UserLanguage.Japanese '= 4 'Japanese
                 tchkStartUsingFactoryDefaults.LabelText = "そのままお待ちください" & vbCrLf
@@ -184,7 +184,7 @@ Public Class dlgStartupSetup
                 p_mlCap_Startup_Seconds = "秒"
                 lbl_Splash_ProductTitle.Text = "TALLANEX"
                 lbl_Splash_Copyright.Text = "©" & "2020 Contoso Instruments, Inc. All rights reserved.  www.contoso-instruments.example"
-                If (IsBirthday) Then lbl_Splash_Copyright.Text = "©" & "2020 Contoso Instruments, Inc. Joyeux anniversaire, TALLANEX!"
+                If (IsBirthday) Then lbl_Splash_Copyright.Text = "©" & "2020 Contoso Instruments, Inc. お誕生日おめでとう、TALLANEX！"
 
             Case UserLanguage.Ruskie '= 5
 
