@@ -363,13 +363,13 @@ exitloop1:
             ' A field ends at a comma or at the last character. At the last character the span
             ' includes that character, since no comma follows it.
             If Msg.SYMEDORRxDataChars(comcount) = "," Or comcount = Msg.SYMEDORRxDataChars.Length - 1 Then
-                If comcount = Msg.SYMEDORRxDataChars.Length - 1 Then
+                If comcount = Msg.SYMEDORRxDataChars.Length - 1 AndAlso Msg.SYMEDORRxDataChars(comcount) <> "," Then
                     commatotal = comcount - lastcomma
                 Else
                     commatotal = comcount - lastcomma - 1
                 End If
-                ' Only a non-empty span is stored and counted, and lastcomma moves only here, so
-                ' paramindex advances once per stored field.
+                ' Only a non-empty span is stored, but lastcomma and paramindex advance at every
+                ' field end, so an empty field keeps its position.
                 If commatotal > 0 Then
                     If commatotal < 1 Then
                         Exit Sub
@@ -385,9 +385,9 @@ exitloop1:
                     Else
                         Exit Sub
                     End If
-                    lastcomma = comcount
-                    paramindex = paramindex + 1
                 End If
+                lastcomma = comcount
+                paramindex = paramindex + 1
             End If
             comcount = comcount + 1
         Next
