@@ -1251,7 +1251,7 @@ Public Module modSYMEDORBusComm_Constants
         Hybrid_Power = 1111
         Hybrid_Energy = 1113
         Hybrid_FlowVel = 1101
-        Hybrid_Quality = 1101
+        Hybrid_Quality = 1121
         ''' <summary>
         ''' The TT_* members take RFIBUS_MONITOR_TRANSIT_* codes. For example, TT_NetTotalUserUnits
         ''' = 1205 is TRANSIT_TOTALIZER and TT_SoundSpeed = 1221 is TRANSIT_FLUIDSOS.
@@ -1276,7 +1276,7 @@ Public Module modSYMEDORBusComm_Constants
         DOP_FlowRateUserUnits = 1302
         DOP_NetTotalUserUnits = 1303
         DOP_Reynolds = 1310
-        DOP_FluidSOS = 1310
+        DOP_FluidSOS = 1314
         DOP_Frequency = 1304
         DOP_Gain = 1308
         DOP_Quality = 1313
