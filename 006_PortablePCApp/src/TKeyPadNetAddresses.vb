@@ -11,6 +11,7 @@ Public Class TKeyPadNetAddresses
     ''' stays 4 until AddDigitDot("") resets it to 0.
     ''' </summary>
     Dim mOctetCounter As Integer = 4
+    Dim mCaptionFont As Font = Nothing
     '-------------------------------------------------------------------------------
     Private Sub TCancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TCancel_Button.Click
         ' Cancel never writes mCurrentValue, so the caller still sees the value given to
@@ -274,7 +275,11 @@ Public Class TKeyPadNetAddresses
         End If
         Me.lblTouchKeyPad_Caption.Text = LabelString & " = " & mCurrentValue
         ' Only the font family is taken from the caller; the size and style are fixed.
-        Me.lblTouchKeyPad_Caption.Font = New Font(StrFonts.FontFamily, 12, FontStyle.Bold)
+        Dim oldFont As Font = mCaptionFont
+        mCaptionFont = New Font(StrFonts.FontFamily, 12, FontStyle.Bold)
+        Me.lblTouchKeyPad_Caption.Font = mCaptionFont
+        ' The framework's labels keep their font when handed an equal one, so the old font may still be theirs.
+        If oldFont IsNot Nothing AndAlso oldFont IsNot lblTouchKeyPad_Caption.Font Then oldFont.Dispose()
         '-------------------------------
         'resets the display
         AddDigitDot("")
