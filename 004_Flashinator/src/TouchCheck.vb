@@ -37,7 +37,7 @@ Public Class TouchCheck
 
 #Region "Properties"
 
-    <System.ComponentModel.DefaultValue(True), System.ComponentModel.Category("Data")> _
+    <System.ComponentModel.DefaultValue(GetType(UShort), "1"), System.ComponentModel.Category("Data")> _
     Public Shadows Property Checked() As UInt16
         Get
             Return mChecked
