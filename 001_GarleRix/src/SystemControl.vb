@@ -452,6 +452,7 @@ Public Class XpePMDotNet
                 ' Shut down everything running in the security context
                 ' of the process calling ExitWindowsEx.
                 rc = ExitWindowsEx(flg, &HFFFF&)
+                CloseHandle(hTok.ToInt32())
             Case Else
                 rc = ExitWindowsEx(7, &HFFFF)
         End Select
@@ -488,6 +489,7 @@ Public Class XpePMDotNet
                 ' Shut down everything running in the security context
                 ' of the process calling ExitWindowsEx.
                 rc = ExitWindowsEx(EWX_FORCEIFHUNG, &H80000000)
+                CloseHandle(hTok.ToInt32())
             Case Else
                 rc = ExitWindowsEx(7, &H80000000)
         End Select
@@ -526,6 +528,7 @@ Public Class XpePMDotNet
                     ' Shut down everything running in the security context
                     ' of the process calling ExitWindowsEx.
                     rc = ExitWindowsEx(EWX_REBOOT + EWX_FORCEIFHUNG, &H80000000)
+                    CloseHandle(hTok.ToInt32())
                 Case Else
                     rc = ExitWindowsEx(EWX_REBOOT + EWX_POWEROFF + EWX_FORCEIFHUNG, &H80000000)
             End Select
@@ -631,6 +634,7 @@ Public Class XpePMDotNet
                     ' Shut down everything running in the security context
                     ' of the process calling ExitWindowsEx.
                     rc = ExitWindowsEx(EWX_POWEROFF + EWX_FORCEIFHUNG, &H80000000)
+                    CloseHandle(hTok.ToInt32())
                 Case Else
                     rc = ExitWindowsEx(EWX_POWEROFF + EWX_FORCEIFHUNG, &H80000000)
             End Select
