@@ -343,8 +343,8 @@ Partial Public Class ScreenForm
             Call IntComm_UpdatePortDisplays()
             btn_IntComm_Connection.Text = ">>Connect"
         Else
-            ' With nothing selected the first port is used. Assigning index 0 to an empty list
-            ' throws.
+            ' With no port listed there is nothing to open; with none selected, the first listed is used.
+            If lbx_IntComm_Port.Items.Count = 0 Then Exit Sub
             If lbx_IntComm_Port.SelectedIndex < 0 Then lbx_IntComm_Port.SelectedIndex = 0
             ' The internal link always runs the RFIbus mode at 115200 baud.
             commInternalComm.StartComm(clsCommunications.CommunicationsMode.RFIbus, lbx_IntComm_Port.Text, 115200)
