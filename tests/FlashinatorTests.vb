@@ -116,4 +116,13 @@ Public Class FlashinatorTests
         Assert.Contains("Copy Files Complete 2 Files", f.RichTextBox1.Text)
     End Sub
 
+    <Fact>
+    Public Sub LogDropsOnlyItsOldestLinePerChangePastFifteenHundredChanges()
+        Dim f = Show()
+        For i As Integer = 1 To 1600
+            f.RichTextBox1.AppendText("line " & i & vbLf)
+        Next
+        Assert.Contains("line 1599" & vbLf & "line 1600" & vbLf, f.RichTextBox1.Text)
+    End Sub
+
 End Class

@@ -59,6 +59,52 @@ Public Class PortablePCAppRulesTests
         Assert.Equal(123.45D, Snapshot.GetDataDecimal(PortablePCApp.MonitorDataEnum.RFIBUS_MONITOR_METER_FLOWRATE))
         Assert.Equal(-13D, Snapshot.GetDataDecimal(PortablePCApp.MonitorDataEnum.RFIBUS_MONITOR_METER_REYNOLDS_NUMBER))
         Assert.Equal(7.5D, CDec(Snapshot.DataArray(58)))
+
+        ' an empty field keeps the fields after it in their places
+        Fields(3) = ""
+        Reply = New PortablePCApp.clsSYMEDORBusMessage With {.RxBytes = Frame("M1552s" & String.Join(",", Fields))}
+        Reply.DissassembleRx()
+        Decoder = New PortablePCApp.UniversalSnapshotDecoder
+        Decoder.SYMEDORBus_MonitorSnapshots_Decoder(Reply)
+        Assert.Equal(7.5D, CDec(Decoder.Snapshot_FlowData.DataArray(58)))
+    End Sub
+
+    <Fact>
+    Public Sub GraphHistoryThatWrappedGivesEachSampleOnce()
+        Dim Data As New PortablePCApp.MeterData
+        For i As Integer = 0 To PortablePCApp.MeterData.FlowSnapShots_minutely_MaxSize - 1
+            Data.FlowSnapShots_minutely(i) = New Double(58) {}
+        Next
+        ' the buffer has wrapped and the next write goes to slot 10; a first read gives the history
+        ' from slot 11 to the end, then from the start up to slot 10, then nothing new
+        Data.FlowSnapShots_minutely_ptrWrap = True
+        Data.FlowSnapShots_minutely_ptrWrite = 10
+        Dim Counts As New List(Of Integer)
+        For Each Pass In {1, 2, 3}
+            Dim sT(), sA(), sB(), mT(), mA(), mB(), hT(), hA(), hB(), dT(), dA(), dB() As Double
+            Dim Secondly, Minutely, Hourly, Daily As Integer
+            Data.GetLiveAB(sT, sA, sB, mT, mA, mB, hT, hA, hB, dT, dA, dB, Secondly, Minutely, Hourly, Daily, False, 0, 0)
+            Counts.Add(Minutely)
+        Next
+        Assert.Equal({589, 10, 0}, Counts)
+    End Sub
+
+    <Fact>
+    Public Sub StepperAndKeypadKeepTheFractionUnderACommaCulture()
+        Dim Saved = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim Box As New PortablePCApp.TouchControlUpDown With {.DecimalPlaces = 2}
+            Box.Value = 1.25
+            Assert.Equal(1.25, Box.Value, 3)
+            ' Cancel puts the starting value back as text, which the stepper reads with Val
+            Dim Pad As New PortablePCApp.TKeyPad
+            Pad.InitializeTKeyPad(2.5D, 0D, 10D, 1, "x")
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Pad.TCancel_Button, New Object() {EventArgs.Empty})
+            Assert.Equal(2.5, Val(Pad.lblTouchKeyPad_Value.Text))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Saved
+        End Try
     End Sub
 
     <Fact>

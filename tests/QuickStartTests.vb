@@ -145,7 +145,10 @@ Public Class QuickStartTests
         AddHandler f.Timer1.Tick, Sub() ticks += 1
         WaitFor(Function() ticks >= 2)
         Assert.Equal(chosen, f.lblStartFlowmeter.Text)
+        Dim updateCaption = f.lblInsertUSB.Text
         File.Delete(updater)
         WaitFor(Function() f.btnRunUpdater.ImageIndex = 1)
+        ' without the updater the label asks for the stick
+        Assert.NotEqual(updateCaption, f.lblInsertUSB.Text)
     End Sub
 End Class

@@ -103,6 +103,14 @@ Public Class SitesTests
     End Sub
 
     <Fact>
+    Public Sub TheDefaultSitesNameCreatesNoSiteAndLeavesItsFolder()
+        File.WriteAllText(OnDrive("D:\Flowmeter\Sites\Default\dlog.csv"), "")
+        NewSite("default")
+        Assert.Contains("dlog.csv", SiteFiles("Default"))
+        Assert.Equal({"<Default>"}, f.Sites_NameList)
+    End Sub
+
+    <Fact>
     Public Sub SiteManagerCopiesToTheStickRestoresAndDeletesBehindItsVerifyBoxes()
         NewSite("Pump1")
         NewSite("Pump2")
@@ -135,6 +143,13 @@ Public Class SitesTests
     End Sub
 
     <Fact>
+    Public Sub AllSitesAreCopiedToAStickWithoutTheSitesFolder()
+        NewSite("Pump1")
+        Tap(f.System_SiteManager_CopyToFlashAllSites)
+        Assert.True(Directory.Exists(OnDrive("E:\FlowMeter\Sites\Pump1")))
+    End Sub
+
+    <Fact>
     Public Sub CalTableIsGrabbedStoredResetAndReloadedAndSitesLeaveItAlone()
         ' a reference of 0 gives a ratio of one character
         f.tnud_DTTL_Master_GPM.Value = 0
@@ -150,8 +165,9 @@ Public Class SitesTests
         Assert.Contains(File.ReadAllLines(OnDrive("C:\Program Files\PortableFlowmeter\state\MeterCal.inf")), Function(l) l.StartsWith(" 9103 = ") And l.Contains(" = 1100 "))
         Tap(f.cbtn_StoreCalTableUSB)
         Assert.Equal(File.ReadAllLines(OnDrive("C:\Program Files\PortableFlowmeter\state\MeterCal.inf")), File.ReadAllLines(OnDrive("E:\FlowMeter\CalBackup\MeterCal_" & CInt(f.tnud_CAL_SerialNumber.Value) & ".inf")))
+        f.tnud_DTTH_Master_GPM.Value = 300
         Tap(f.cbtn_ResetCalValues)
-        Assert.Equal(1.0, f.tnud_CAL_DTTSU_GPM.Value)
+        Assert.Equal({1.0, 200.0}, {f.tnud_CAL_DTTSU_GPM.Value, f.tnud_DTTH_Master_GPM.Value})
         Tap(f.cbtn_Cal_FactoryTable)
         Assert.Equal(1.1, f.tnud_CAL_DTTSU_GPM.Value)
         ' Pump1's file was written before the calibration
@@ -189,5 +205,11 @@ Public Class SitesTests
             Assert.Equal(cycles > 400, f.tledBatteryCycles.LabelText.StartsWith(s.ComboInits.p_mlCap_Battery_CyclesReplace))
         Next
         Assert.Equal(LedColor.Red, f.tledBatteryCycles.LEDColor)
+    End Sub
+
+    <Fact>
+    Public Sub OnBatteryTheStatusBarShowsTheCharge()
+        f.StatusBar1.UpdateStatusBar_From_BatterySnapshot(New PortablePowerSnapshotV1 With {.IsBatteryConnected = True, .StateOfCharge_Pct = 100})
+        Assert.Equal(4, f.StatusBar1.StatusBar_Power.ImageIndex)
     End Sub
 End Class
