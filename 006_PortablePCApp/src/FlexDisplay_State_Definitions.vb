@@ -10,7 +10,7 @@ Public Enum FlexDisplay_MeterCount
     Three = 3
     Four = 4
 
-    'ScreenForm.11's layouts with one, three or four meters plus more; nothing sets them yet.
+    'ScreenForm.StatusBarAndZoom's layouts with one, three or four meters plus more; nothing sets them yet.
     OnePlus = 5
     ThreePlus = 6
     FourPlus = 7

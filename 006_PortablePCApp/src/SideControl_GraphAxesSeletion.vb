@@ -8,7 +8,7 @@ Public Enum SideControl_GraphAxesSeletion
     Control_Y1 = 3
     Control_Y2 = 4
 
-    'SideControl's and ScreenForm.12's names for the same axes.
+    'SideControl's and ScreenForm.ZoomAndSites's names for the same axes.
     Control_X = Control_X1
     Control_Y_Left = Control_Y1
     Control_Y_Right = Control_Y2

@@ -254,7 +254,7 @@ Public Module modSYMEDORBusComm_Constants
         MonitorData_PkmTime = RFIBUS_MONITOR_METER_WALLTHICKNESS_IDX_PKM
         MonitorData_Rpktime = RFIBUS_MONITOR_METER_WALLTHICKNESS_IDX_RPK
 
-        'ScreenForm.5's DataTable_SetValueByMonitor names these; the meter sends none of them, so they
+        'ScreenForm.GraphAndDataTable's DataTable_SetValueByMonitor names these; the meter sends none of them, so they
         'take numbers of their own above every monitor code.
         AP_Setpoint = 20001
         RESD__r = 20002
@@ -331,7 +331,7 @@ Public Module modSYMEDORBusComm_Constants
         ''' </summary>
         MONITOR_WAVEFORM_SELECTTYPE_END
 
-        'ScreenForm.7's name for the best autocorrelation view.
+        'ScreenForm.SignalsAndCal's name for the best autocorrelation view.
         MONITOR_WAVEFORM_SELECTTYPE_DOP_ACORR = MONITOR_WAVEFORM_SELECTTYPE_DOP_BEST_ACORR
     End Enum
 
