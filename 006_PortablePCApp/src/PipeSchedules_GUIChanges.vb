@@ -7,7 +7,7 @@ Public Enum PipeSchedules_GUIChanges
     Manual_NominalSize
     Manual_Liner
 
-    'FlowmeterSettings.5.vb's names for the same changes.
+    'FlowmeterSettings.DisplayAndWizard.vb's names for the same changes.
     ChangeduiMaterial = Manual_Materials
     ChangeduiSchedule = Manual_Schedules
     ChangeduiNominalSize = Manual_NominalSize

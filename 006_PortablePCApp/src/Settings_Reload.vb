@@ -18,7 +18,7 @@ Public Enum Settings_Reload
     Use_New_Site_Last_Settings
     Use_Wizard
 
-    'FlowmeterSettings.3.vb's NewSettingsReload has a Case for each of these; nothing passes them.
+    'FlowmeterSettings.SettingsFiles.vb's NewSettingsReload has a Case for each of these; nothing passes them.
     Use_Default_Site = 7
     Use_No_Site = 8
     Use_Last_Site = 9

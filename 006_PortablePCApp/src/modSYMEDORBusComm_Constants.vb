@@ -881,7 +881,7 @@ Public Module modSYMEDORBusComm_Constants
         ''' </summary>
         RFIBUS_MONITOR_UNKNOWN = 32766
 
-        'FlowmeterSettings.2.vb registers the settings under these names; each is the code the rest
+        'FlowmeterSettings.SettingsHive.vb registers the settings under these names; each is the code the rest
         'of the program looks the same setting up by. The filter sensitivity has no such code.
         RFIBUS_PARAM_DISPLAY_TIME224 = RFIBUS_PARAM_CLOCK_SET_TIMEZONE
         RFIBUS_PARAM_DISPLAY_BACKLIGHT_BRIGHTNESS = RFIBUS_PARAM_BACKLIGHT_BRIGHTNESS
@@ -1393,7 +1393,7 @@ Public Module modSYMEDORBusComm_Constants
         FlowUnitsTime_hour = FlowUnitsRate_Hour
         FlowUnitsTime_day = FlowUnitsRate_Day
 
-        'FlowmeterSettings.7.vb keeps the power units in this enum by position (W = 1 ... MJ/hr = 8);
+        'FlowmeterSettings.PowerEnergyUnits.vb keeps the power units in this enum by position (W = 1 ... MJ/hr = 8);
         'these are the last three positions.
         FlowUnitsRate_MegaBTUperHr = 6
         FlowUnitsRate_kJperHr = 7
