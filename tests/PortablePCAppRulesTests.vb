@@ -81,7 +81,8 @@ Public Class PortablePCAppRulesTests
         Data.FlowSnapShots_minutely_ptrWrite = 10
         Dim Counts As New List(Of Integer)
         For Each Pass In {1, 2, 3}
-            Dim sT(), sA(), sB(), mT(), mA(), mB(), hT(), hA(), hB(), dT(), dA(), dB() As Double
+            Dim sT As Double() = Nothing, sA As Double() = Nothing, sB As Double() = Nothing, mT As Double() = Nothing, mA As Double() = Nothing, mB As Double() = Nothing
+            Dim hT As Double() = Nothing, hA As Double() = Nothing, hB As Double() = Nothing, dT As Double() = Nothing, dA As Double() = Nothing, dB As Double() = Nothing
             Dim Secondly, Minutely, Hourly, Daily As Integer
             Data.GetLiveAB(sT, sA, sB, mT, mA, mB, hT, hA, hB, dT, dA, dB, Secondly, Minutely, Hourly, Daily, False, 0, 0)
             Counts.Add(Minutely)
