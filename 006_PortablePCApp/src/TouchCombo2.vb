@@ -48,7 +48,7 @@ Public Class TouchCombo2
                 mProtectedSelectedIndex = 0
             End If
 
-            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
+            SelectStoredIndexInList()
 
             ' Disaply Location as Combo Box Value. 
             cbtnFakeCombo.Text = GetSelectedString()
@@ -138,6 +138,13 @@ Public Class TouchCombo2
     Dim mTimedFocus As Boolean
     Private mProtectedSelectedIndex As Integer
     Private mPreviousSelectedIndex As Integer = -1000
+    ''' <summary>
+    ''' Selects the stored index in the list, or its last item when Items has since been replaced
+    ''' by a shorter list (none when it is empty).
+    ''' </summary>
+    Private Sub SelectStoredIndexInList()
+        ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
+    End Sub
 
     ' Alternative method of driving the DropDown from a ToolStripDropDown mimicking a 
     ' a combobox dropdown with a transparent groupbox Container and Custom ClistBox 
@@ -227,7 +234,7 @@ Public Class TouchCombo2
             ctDropDownList.Size = ToolStripDropDown_Popup.Size
             ToolStripDropDown_Popup.Show(Me, New Point(-FormOverSize, Me.cbtnFakeCombo.Bottom + 1))
             ' Initialize the Selected Index Now that Popup Has Expanded on first Show() Statement. 
-            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
+            SelectStoredIndexInList()
             OffsetPosition = New Point(0, 0)
             ' Set Focus to Me so that the Leave Event closes the Popup. 
             Me.Focus()
@@ -305,14 +312,14 @@ Public Class TouchCombo2
         ' Puts the list back to the stored choice before toggling, so closing with this button
         ' discards an item that was only browsed.
         If m_IsDropped = True Then
-            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
+            SelectStoredIndexInList()
         End If
         DropDown_Control(ForceDropDownState.Toggled)
     End Sub
 
     Private Sub cbtnComboOpen_ClickButtonArea(ByVal Sender As Object, ByVal e As System.EventArgs) Handles cbtnComboOpen.ClickButtonArea
         If m_IsDropped = True Then
-            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
+            SelectStoredIndexInList()
         End If
         DropDown_Control(ForceDropDownState.Toggled)
     End Sub
@@ -323,7 +330,7 @@ Public Class TouchCombo2
     ''' </summary>
     Private Sub TouchCombo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
         If m_IsDropped = True Then
-            ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
+            SelectStoredIndexInList()
         End If
         DropDown_Control(ForceDropDownState.ForceClosed)
 
@@ -368,7 +375,7 @@ Public Class TouchCombo2
     Private Sub ctDropDownList_TDropDownCancelled(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctDropDownList.TDropDownCancelled
         ' Restores the confirmed choice before closing, so the list never keeps a cancelled
         ' selection.
-        ctDropDownList.clstbxDropDownList.SelectedIndex = Math.Min(mProtectedSelectedIndex, ctDropDownList.clstbxDropDownList.Items.Count - 1)
+        SelectStoredIndexInList()
         DropDown_Control(ForceDropDownState.ForceClosed)
     End Sub
 End Class
