@@ -150,5 +150,11 @@ Public Class QuickStartTests
         WaitFor(Function() f.btnRunUpdater.ImageIndex = 1)
         ' without the updater the label asks for the stick
         Assert.NotEqual(updateCaption, f.lblInsertUSB.Text)
+        ' a click without the stick, then the stick comes back: the next click starts its updater
+        f.btnRunUpdater.PerformClick()
+        LayOutProgram("E:\PortableFlowmeter\updater\Flashinator.exe")
+        WaitFor(Function() f.btnRunUpdater.ImageIndex = 0)
+        f.btnRunUpdater.PerformClick()
+        WaitFor(Function() Running("Flashinator") = 1)
     End Sub
 End Class

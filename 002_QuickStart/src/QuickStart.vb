@@ -331,6 +331,9 @@ Partial Public Class QuickStart
             Return
         End If
 
+        ' The stick may have come or gone since the last click.
+        FindUpdatesE.Refresh()
+        FindUpdatesF.Refresh()
         If FindUpdatesE.Exists Then
             ' file exists
             ' do not tell end user explicitly
