@@ -33,10 +33,11 @@ Public Class EthernetTests
     Public Sub SettingsFile_TakesValidValuesOnly_AndKeepsAGatewayChange()
         File.WriteAllLines(Settings, {
             " 4102 = ETHERNET_IPADDRESS = 10.1.2 = String",
+            " 4102 = ETHERNET_IPADDRESS = 10.1.2.300 = String",
             " 4103 = ETHERNET_SUBNET = 255.255.0.0 = String",
             " 4105 = ETHERNET_MODBUS_PORT = 500 = Integer"})
         Dim ethernet As New PortablePCApp.clsEthernetControl
-        ' An address of three parts is no address: the factory one stays.
+        ' An address of three parts, or with a part past 255, is no address: the factory one stays.
         Assert.Equal("192.168.0.100", ethernet.strIPAddress)
         Assert.Equal("255.255.0.0", ethernet.strSubnet)
         ' The Modbus server serves port 502 alone.

@@ -159,9 +159,7 @@ Public Class clsEthernetControl
                     Case 4102
                         Dim strNewAddress As String = CStr(strArray(2))
                         strNewAddress = strNewAddress.Trim
-                        ' An address in the file that fails conversion throws from
-                        ' IsValidIPAddress rather than being skipped, so the load stops part
-                        ' way through.
+                        ' An address in the file that fails conversion is skipped.
                         If IsValidIPAddress(strNewAddress) Then
                             strIPAddress = strNewAddress
                         End If
@@ -336,10 +334,17 @@ Public Class clsEthernetControl
         IsValidIPAddress = False
         If IsArray(strValue) Then
             Dim count As Long = 0
-            For i As Long = LBound(strValue) To UBound(strValue)
-                count = count + 1
-                strValue(i) = CByte(strValue(i))
-            Next i
+            ' A part that is no number, or past 255, makes the address invalid.
+            Try
+                For i As Long = LBound(strValue) To UBound(strValue)
+                    count = count + 1
+                    strValue(i) = CByte(strValue(i))
+                Next i
+            Catch ex As InvalidCastException
+                Return False
+            Catch ex As OverflowException
+                Return False
+            End Try
             ' Split with limit -1 returns every part, so "192.168.0" gives three parts and
             ' returns False.
             IsValidIPAddress = (count = 4)
@@ -356,10 +361,17 @@ Public Class clsEthernetControl
         IsValidSubnet = False
         If IsArray(strValue) Then
             Dim count As Long = 0
-            For i As Long = LBound(strValue) To UBound(strValue)
-                count = count + 1
-                strValue(i) = CByte(strValue(i))
-            Next i
+            ' A part that is no number, or past 255, makes the address invalid.
+            Try
+                For i As Long = LBound(strValue) To UBound(strValue)
+                    count = count + 1
+                    strValue(i) = CByte(strValue(i))
+                Next i
+            Catch ex As InvalidCastException
+                Return False
+            Catch ex As OverflowException
+                Return False
+            End Try
             IsValidSubnet = (count = 4)
         End If
 
@@ -371,10 +383,17 @@ Public Class clsEthernetControl
         IsValidDGateway = False
         If IsArray(strValue) Then
             Dim count As Long = 0
-            For i As Long = LBound(strValue) To UBound(strValue)
-                count = count + 1
-                strValue(i) = CByte(strValue(i))
-            Next i
+            ' A part that is no number, or past 255, makes the address invalid.
+            Try
+                For i As Long = LBound(strValue) To UBound(strValue)
+                    count = count + 1
+                    strValue(i) = CByte(strValue(i))
+                Next i
+            Catch ex As InvalidCastException
+                Return False
+            Catch ex As OverflowException
+                Return False
+            End Try
             IsValidDGateway = (count = 4)
         End If
 
